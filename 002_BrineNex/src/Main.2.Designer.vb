@@ -1,0 +1,52 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ETsettings As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExportMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ReadTimer As System.Windows.Forms.Timer
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Protected WithEvents ControllerCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents UpdateFirmwareToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton13 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents WriteListTimer As System.Windows.Forms.Timer
+    Friend WithEvents WriteTimer As System.Windows.Forms.Timer
+    Friend WithEvents AddMapToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StopButton As System.Windows.Forms.Button
+    Friend WithEvents ReadListTimer As System.Windows.Forms.Timer
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton14 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label_ControllerUpdate As System.Windows.Forms.Label
+    Friend WithEvents Label_DataBaseUpdate As System.Windows.Forms.Label
+    Friend WithEvents Sec_Timer As System.Windows.Forms.Timer
+    Friend WithEvents ServerConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_WifiConfig As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetControllerPasswordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents ContactsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ReadFromControllerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WriteToControllerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ProgramStatusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PasswordListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WeatherTerminalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents CommTimer As System.Windows.Forms.Timer
+    Friend WithEvents TimerWeather As System.Windows.Forms.Timer
+    Friend WithEvents AddImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label_ServerIndications As System.Windows.Forms.Label
+End Class

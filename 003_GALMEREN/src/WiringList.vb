@@ -1,0 +1,18 @@
+Partial Public Class WiringList
+    ''' <summary>
+    ''' Upper index 97, so 98 entries each.
+    ''' </summary>
+    Dim TextboxArray(97) As TextBox
+    Dim LED(97) As Byte
+    Dim LEDswOn(97) As Byte
+    ''' <summary>
+    ''' Upper index 96, so 97 entries.
+    ''' </summary>
+    Dim ValvOnLed(96) As Label
+    Dim ValveOnLineLed(96) As Label
+    Dim ValveText(97) As Label
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+End Class
