@@ -114,7 +114,7 @@ L0:
             com = device.Properties("Name").value
             ' Returns the DeviceID, such as COM3, of the first device whose name starts with
             ' DRABETRO50. Returns an empty string when none match.
-            If Mid(com, 1, 5) = "DRABETRO50" Then
+            If Mid(com, 1, 10) = "DRABETRO50" Then
                 port = dev
                 Return port
             Else

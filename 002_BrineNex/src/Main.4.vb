@@ -30,7 +30,7 @@ Partial Public Class Main
             devicespassword = device.Properties("DevicePassword").Value
             devicesName = device.Properties("Name").Value
 
-            If Mid(devicesName, 1, 5) = "DRABETRO50" Then
+            If Mid(devicesName, 1, 10) = "DRABETRO50" Then
                 USBid = devicespassword
             End If
 

@@ -99,7 +99,7 @@ Error1:
         For Each CtrlBd In CtrlBdList
             DeviceID = CtrlBd.Properties("DeviceID").Value
             Name = CtrlBd.Properties("Name").Value
-            If Mid(Name, 1, 5) = "DRABETRO50" Then
+            If Mid(Name, 1, 10) = "DRABETRO50" Then
                 USBid = DeviceID
             End If
         Next
