@@ -27,7 +27,7 @@ Partial Public Class Main
 
         USBid = ""
         For Each device As ManagementObject In deviceCollection
-            devicespassword = device.Properties("DevicePassword").Value
+            devicespassword = device.Properties("DeviceID").Value
             devicesName = device.Properties("Name").Value
 
             If Mid(devicesName, 1, 10) = "DRABETRO50" Then
