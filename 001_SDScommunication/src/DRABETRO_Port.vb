@@ -23,7 +23,6 @@ Public Class DRABETRO_PORT
             .WriteBufferSize = 1024
             .RtsEnable = False
             .Handshake = Handshake.None
-            .ReceivedBytesThreshold = 1
             .ReadTimeout = 500
             .WriteTimeout = 500
         End With

@@ -141,7 +141,7 @@ L0:
     End Sub
 
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WiringListToolStripMenuItem.Click
 
         ' Checked marks that the window has been shown. It is only set here, so a second click
         ' just focuses the window.
@@ -156,7 +156,7 @@ L0:
     End Sub
 
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles keyboardToolStripMenuItem.Click, ToolStripButton1.Click
         KeyboardFrmEnable()
     End Sub
 
@@ -903,7 +903,7 @@ L0:
 
     End Sub
 
-    Private Sub ProgramListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProgramListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProgramListToolStripMenuItem.Click, ToolStripButton3.Click
 
         If ProgramListToolStripMenuItem.Checked = False Then
             Program.MdiParent = Me
@@ -914,7 +914,7 @@ L0:
         End If
     End Sub
 
-    Private Sub LogFileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LogFileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LogFileToolStripMenuItem.Click, ToolStripButton5.Click
 
         If LogFileToolStripMenuItem.Checked = False Then
             LogFile.MdiParent = Me
@@ -929,7 +929,7 @@ L0:
 
     End Sub
 
-    Private Sub CommandListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
+    Private Sub CommandListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click, CommandListToolStripMenuItem.Click
 
         If CommandListToolStripMenuItem.Checked = False Then
             CommandList.MdiParent = Me

@@ -86,7 +86,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub Main_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Main_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim Hight As Integer = Me.Height
         ' This keeps the status labels 90 pixels above the bottom edge of the form.
         Label_ControllerUpdate.Location = New Point(20, Size.Height - 90)
@@ -161,7 +161,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub AddControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click
+    Private Sub AddControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click, AddControllerToolStripMenuItem.Click
 
         Dim tmp_int As Integer
 

@@ -38,7 +38,7 @@ Partial Public Class Main
         Next
     End Sub
 
-    Private Sub Block_Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Block_Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Block_Timer.Tick
         blockTimerFlg = False
         Temp = Len(ProgramString(HeaderCounter)) - 1
         Dim DataP As Integer
@@ -87,7 +87,7 @@ Partial Public Class Main
 
 
     End Sub
-    Private Sub Header_Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Header_Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Header_Timer.Tick
         HeaderSubroutine()
     End Sub
     Private Sub HeaderSubroutine()
@@ -466,6 +466,7 @@ portError:
                     PictureFrm.InitialiseScan()
                     ControllerRead_Minute = 0
                     ControllerRead_Sec = 0
+                    LoadScanInterval()
                 End If
             End If
 
@@ -884,7 +885,6 @@ portError:
             .StopBits = System.IO.Ports.StopBits.One
             .ReadBufferSize = 4096
             .Handshake = System.IO.Ports.Handshake.None
-            .ReceivedBytesThreshold = 1
             .RtsEnable = False
             .DtrEnable = False
             .WriteTimeout = 100

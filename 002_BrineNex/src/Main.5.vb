@@ -37,7 +37,7 @@ Partial Public Class Main
 
 
 
-    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         AboutFrm.MdiParent = Me
         AboutFrm.Show()
     End Sub
@@ -56,7 +56,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub IndexToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub IndexToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndexToolStripMenuItem.Click
         Try
             System.Diagnostics.Process.Start("http://www.vendor.example/item/computer-control-and-monitoring-software-2.html")
         Catch

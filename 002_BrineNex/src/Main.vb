@@ -31,7 +31,7 @@ Partial Public Class Main
                 Try
                     Dim First() As String = NewLine(17).Split("="c)
                     Dim Second() As String = NewLine(18).Split("="c)
-                    If WeatherPort.Item(0) = ReceivedAddress Then
+                    If WeatherPort(0) = ReceivedAddress Then
                         CMDID = 0
                     End If
 
@@ -354,7 +354,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         WiringList.MdiParent = Me
         WiringList.Show()
     End Sub
@@ -363,7 +363,7 @@ Partial Public Class Main
         RxConter = 0
     End Sub
 
-    Private Sub ReadFromControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadFromControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
         ReadButtonClick()
     End Sub
     Private Sub ReadButtonClick()
@@ -387,7 +387,7 @@ Partial Public Class Main
             ReadStatus()
         End If
     End Sub
-    Private Sub InputListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InputListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InputListToolStripMenuItem.Click, ToolStripButton4.Click
         If InputListToolStripMenuItem.Checked = False Then
             InputFrm.MdiParent = Me
             InputFrm.Show()
@@ -397,7 +397,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub WriteToControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub WriteToControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
         writeToControllerClick()
     End Sub
     Private Sub writeToControllerClick()
@@ -597,7 +597,7 @@ Partial Public Class Main
             InputFrm.ReadBtn.Enabled = False
             InputFrm.WriteBtn.Enabled = False
         End If
-        WriteInputSetting()
+        If MessageBoxAns = 6 Then WriteInputSetting()
     End Sub
 
     Private Sub ReadWiringList()
@@ -633,7 +633,10 @@ Partial Public Class Main
         TxBuffer(7) = 25
         TxBuffer(8) = 0
         TxBuffer(9) = 8
-        MakingTxBuffer()
+        TxBuffer(4) = 12
+        TxBuffer(5) = Password1
+        TxBuffer(6) = Password2
+        MakeSumCheckAndsend(TxBuffer, 9, AddressScan)
     End Sub
 
 
@@ -680,6 +683,8 @@ Partial Public Class Main
     Private Sub WriteWiringList()
 
         TxBuffer(4) = 106
+        TxBuffer(5) = Password1
+        TxBuffer(6) = Password2
         TxBuffer(106) = CByte(PasswordList1(0))
         TxBuffer(105) = CByte(PasswordList2(0))
 
@@ -764,7 +769,7 @@ Partial Public Class Main
         TxBuffer(14) = 100
         TxBuffer(15) = 100
         TxBuffer(16) = 100
-        MakeSumCheckAndsend(TxBuffer, 239, Address)
+        MakeSumCheckAndsend(TxBuffer, 16, Address)
     End Sub
 
 End Class

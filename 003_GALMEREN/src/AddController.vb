@@ -80,8 +80,8 @@ Public Class AddController
         For r = 0 To 200
 
             DataGridView.Rows.Item(r).Cells(1).Value = Main.Controller(r)
-            DataGridView.Rows.Item(r).Cells(2).Value = Main.SIMnumber(r)
-            DataGridView.Rows.Item(r).Cells(3).Value = Main.IPaddress(r)
+            DataGridView.Rows.Item(r).Cells(2).Value = Main.DevicePassword(r)
+            DataGridView.Rows.Item(r).Cells(3).Value = Main.DeviceID(r)
 
         Next
 h:
@@ -247,11 +247,11 @@ h:
             End If
 
 
-            ' Column 2 (Password) is stored in Main.SIMnumber and column 3 (DeviceID) in
-            ' Main.IPaddress.
+            ' Column 2 (Password) is stored in Main.DevicePassword and column 3 (DeviceID) in
+            ' Main.DeviceID.
             Main.Controller(r) = DataGridView.Rows(r).Cells(1).Value.ToString
-            Main.SIMnumber(r) = DataGridView.Rows(r).Cells(2).Value.ToString
-            Main.IPaddress(r) = DataGridView.Rows(r).Cells(3).Value.ToString
+            Main.DevicePassword(r) = DataGridView.Rows(r).Cells(2).Value.ToString
+            Main.DeviceID(r) = DataGridView.Rows(r).Cells(3).Value.ToString
 
 
             ' A blank or single-space name clears the slot: it is dropped from all four groups and
@@ -262,8 +262,8 @@ h:
                 Main.GroupB(r) = "b"
                 Main.GroupC(r) = "c"
                 Main.GroupD(r) = "d"
-                Main.SIMnumber(r) = ""
-                Main.IPaddress(r) = ""
+                Main.DevicePassword(r) = ""
+                Main.DeviceID(r) = ""
 
 
             End If

@@ -58,7 +58,7 @@ Line1:
         End Try
     End Sub
 
-    Private Sub ProgramListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ProgramListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProgramListToolStripMenuItem.Click, ToolStripButton3.Click
         If ProgramListToolStripMenuItem.Checked = False Then
             Program.MdiParent = Me
             Program.Show()
@@ -69,7 +69,7 @@ Line1:
 
     End Sub
 
-    Private Sub LogFileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LogFileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LogFileToolStripMenuItem.Click, ToolStripButton5.Click
         If LogFileToolStripMenuItem.Checked = False Then
             LogFile.MdiParent = Me
             LogFile.Show()
@@ -82,7 +82,7 @@ Line1:
 
     End Sub
 
-    Private Sub CommandListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CommandListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandListToolStripMenuItem.Click, ToolStripButton6.Click
         If CommandListToolStripMenuItem.Checked = False Then
             CommandList.MdiParent = Me
             CommandList.Show()
@@ -94,13 +94,13 @@ Line1:
 
     End Sub
 
-    Private Sub ErrorReportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ErrorReportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         If ConnectController.Checked = False Then
             ConnectController.Checked = True
         End If
     End Sub
 
-    Private Sub ToolStripButton11_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ETsettings.Click
         ETfunction.MdiParent = Me
         ETfunction.Show()
 
@@ -117,7 +117,7 @@ Line1:
             PictureFrm.Close()
         End If
     End Sub
-    Private Sub ReadTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadTimer.Tick
 
         ' ReceveData = 1 means the last page was answered, so the next page is requested for the
         ' current mode: 0 program, 1 log, 2 database.
@@ -234,7 +234,7 @@ Line1:
     End Sub
 
 
-    Private Sub Main_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Main_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         ProgressBar1.Width = Me.Width
         StopButton.Left = Me.Width - 29
@@ -246,7 +246,7 @@ Line1:
 
     End Sub
 
-    Private Sub ExportMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ExportMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportMenu.Click
         If FormNumber = 9 Then
             DatabaseFrm.ExportExcel()
         End If
@@ -254,7 +254,7 @@ Line1:
             LogFile.ExportExcel()
         End If
     End Sub
-    Private Sub AddControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AddControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddControllerToolStripMenuItem.Click, ToolStripButton13.Click
         ' All child forms are closed first so that none keeps showing the previous controller's
         ' data.
         For Each mdichild As Form In Me.MdiChildren
@@ -266,7 +266,7 @@ Line1:
         AddController.MdiParent = Me
         AddController.Show()
     End Sub
-    Private Sub ControllerCombo_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ControllerCombo_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ControllerCombo.MouseClick
         ControllerCombo.Items.Clear()
 
         For C As Integer = 0 To 200
@@ -281,7 +281,7 @@ Line1:
 
     End Sub
 
-    Private Sub ControllerCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ControllerCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ControllerCombo.SelectedIndexChanged
         Dim addr As Byte
         ' If two controllers share a name, the last one wins. If none matches, address 0 is used.
         For i As Byte = 0 To 200
@@ -306,12 +306,12 @@ Line1:
 
     End Sub
 
-    Private Sub ControllerCombo_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ControllerCombo_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ControllerCombo.TextUpdate
         ' Typed text is replaced at once, so the combo only accepts names chosen from the list.
         ControllerCombo.Text = Controller(0)
     End Sub
 
-    Private Sub UpdateFirmwareToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateFirmwareToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateFirmwareToolStripMenuItem1.Click
         If UpdateFirmwareToolStripMenuItem1.Checked = False Then
             For Each mdichild As Form In Me.MdiChildren
                 Try
@@ -327,7 +327,7 @@ Line1:
             UpdateFirmwareToolStripMenuItem1.Checked = True
         End If
     End Sub
-    Private Sub ControllerScanToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ControllerScanToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ControllerScanToolStripMenuItem.Click, ToolStripButton12.Click
         If ControllerScanToolStripMenuItem.Checked = False Then
             DatabaseFrm.MdiParent = Me
             DatabaseFrm.Show()
@@ -335,7 +335,7 @@ Line1:
         End If
     End Sub
 
-    Private Sub DayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DayTimer.Tick
         Dim sData As String
         Dim AddressDev As Byte
         ' Each tick reopens the serial port if it has closed and reconnects to the server if the
@@ -352,12 +352,13 @@ Line1:
 
     Private Sub CheckPort()
         Dim PortName As String
+        On Error GoTo ErrP
         PortName = DRABETRO_PORT.CheckDRABETROPort()
         ' An empty name means no port was found; the stored port setting is left unchanged.
         If PortName = "" Then Exit Sub
         SystemSettings(0) = PortName
         DRABETRO_PORT.OpenPorts(PortName, 9600)
-
+ErrP:
     End Sub
 
 
@@ -539,7 +540,7 @@ Line1:
 
     End Sub
 
-    Private Sub WriteListTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteListTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteListTimer.Tick
         Dim NextLine As Integer = 1
         On Error GoTo Line1
         If ReceveData = 1 Then
@@ -637,7 +638,7 @@ Line1:
     End Sub
 
 
-    Private Sub WriteTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteTimer.Tick
         ' Feedback 21 is the acknowledgement this timer waits for before writing the next page.
         If Rx_FeedBack = 1 And FeedBackNumber = 21 Then
             FeedBackNumber = 0
@@ -680,7 +681,7 @@ Line1:
         End If
     End Sub
 
-    Private Sub AddMapToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AddMapToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddMapToolStripMenuItem.Click
         PictureFrm.Close()
         MapEdit.MdiParent = Me
         MapEdit.Show()
@@ -694,7 +695,7 @@ Line1:
         WiringList.UpdateWiringListBox()
     End Sub
 
-    Private Sub StopButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StopButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopButton.Click
         ReadTimer.Stop()
         WriteTimer.Stop()
         ProgressBar1.Value = ProgressBar1.Minimum
@@ -773,9 +774,9 @@ Line1:
             ControllerCombo.Text = Controller(Address)
             ' A remote device request is sent only when the SIM number is exactly 6 characters
             ' long and the IP address exactly 16.
-            If SIMnumber(Address).Length = 6 And IPaddress(Address).Length = 16 Then
-                If RemotePortId(j) = 0 Then
-                    ReqestRemotedevice(IPaddress(Address), SIMnumber(Address))
+            If DevicePassword(Address).Length = 6 And DeviceID(Address).Length = 16 Then
+                If RemotePortId(Address) = 0 Then
+                    ReqestRemotedevice(DeviceID(Address), DevicePassword(Address))
                 End If
             End If
         End If

@@ -32,7 +32,7 @@ Partial Public Class Main
     ''' Polls for the end of a list read: FeedBackNumber 18 ends a wiring list read and 23 an input
     ''' list read.
     ''' </summary>
-    Private Sub ReadListTimer_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub ReadListTimer_Tick(sender As System.Object, e As System.EventArgs) Handles ReadListTimer.Tick
         Dim Flg As Integer = 1
         On Error GoTo Error1
         If (ReceveData = 1) Then
@@ -105,7 +105,7 @@ Error1:
         Next
     End Sub
     '------------------------------------------------------------------------------
-    Private Sub Block_Timer_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Block_Timer_Tick(sender As System.Object, e As System.EventArgs) Handles Block_Timer.Tick
         ' Each tick sends 32 firmware bytes one at a time and drains the reply after each one, so
         ' a 1024-byte block takes 32 ticks.
         Dim No, temp1 As Integer
@@ -145,7 +145,7 @@ Error1:
         End If
     End Sub
     '-----------------------------------------------
-    Private Sub Header_Timer_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Header_Timer_Tick(sender As System.Object, e As System.EventArgs) Handles Header_Timer.Tick
         ' ResendFlg is non-zero once the controller has answered a block. A value of 1 moves to
         ' the next block, and any other value resends the same one.
         If (ResendFlg > 0) Then
@@ -209,7 +209,7 @@ Error1:
             End If
         End If
     End Sub
-    Public Sub MakeSumCheckAndsend(ByVal TxBu() As Byte, ByVal Total As Integer)
+    Public Sub MakeSumCheckAndsend(ByVal TxBu() As Byte, ByVal Total As Integer, Optional ByVal AddressCmd As Integer = 0)
         Dim tempB As Byte, tempI, Address As Integer
         Dim sumchk1, sumchk2 As Integer
         Dim TxBfst(255) As Byte
@@ -297,8 +297,8 @@ Error1:
             If (RemotePortId(Me.Address) > 0) Then
                 SendDataSdserver(TxBfst, Total + 1)
             Else
-                If (SIMnumber(Me.Address).Length = 6 And IPaddress(Me.Address).Length = 16) Then
-                    ReqestRemotedevice(IPaddress(Me.Address), SIMnumber(Me.Address))
+                If (DevicePassword(Me.Address).Length = 6 And DeviceID(Me.Address).Length = 16) Then
+                    ReqestRemotedevice(DeviceID(Me.Address), DevicePassword(Me.Address))
                 Else
                     ' Writes are skipped while PortErrorRecovery for the port is non-zero; a
                     ' successful write arms its activity timer at 10.
@@ -318,7 +318,7 @@ Error1:
                 Else
                     ' After a failed write the port is closed only when the stored address for it
                     ' has 5 characters or fewer.
-                    If (Len(IPaddress(Address)) <= 5) Then
+                    If (Len(DeviceID(Address)) <= 5) Then
                         DRABETRO_PORT.ClosePort()
                     End If
                 End If
@@ -326,13 +326,13 @@ Error1:
         End If
 Error1:
     End Sub
-    Private Sub ToolStripButton14_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton14_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton14.Click
         SendCommand.MdiParent = Me
         SendCommand.Show()
         Call SendCommand.UpdateDataBaseAll()
     End Sub
     '-----------------------------
-    Private Sub SettingsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SettingsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SettingsToolStripMenuItem.Click
         If (SettingsToolStripMenuItem.Checked = False) Then
             SystemSettingForm.MdiParent = Me
             SystemSettingForm.Show()
@@ -341,7 +341,7 @@ Error1:
         End If
     End Sub
     '---------------------
-    Private Sub Sec_Timer_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Sec_Timer_Tick(sender As System.Object, e As System.EventArgs) Handles Sec_Timer.Tick
         ' Both countdowns run as hour:minute:second, one second per tick; borrowing resets the
         ' lower fields to 59.
         If (ControllerRead_Sec > 0) Then
@@ -362,7 +362,7 @@ Error1:
                         ControllerSettingsToolStripMenuItem.Checked = True
                         PictureFrm.DataGridView1.Item(0, PictureFrm.DataGridView1.RowCount - 1).Selected = True
                     End If
-                    PictureFrm.UpdateGeneral()
+                    PictureFrm.InitialiseScan()
                     ControllerRead_Minute = 0
                     ControllerRead_Sec = 0
                     ' Settings "0" to "3" give 1, 4, 8 or 24 hours. Any other value leaves the
@@ -414,7 +414,7 @@ Error1:
         Label_DataBaseUpdate.Text = "Next database update after: " + Str(DtaBaseRead_Hour) + ":" + Str(DtaBaseRead_Minute) + ":" + Str(DtaBaseRead_Sec)
     End Sub
 
-    Private Sub ControllerSettingsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ControllerSettingsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ControllerSettingsToolStripMenuItem.Click
         Call PictureClick()
     End Sub
 
@@ -459,7 +459,7 @@ Error1:
             Label_ServerIndication.BackColor = Color.Red
         End Try
     End Sub
-    Dim DEviceId, password As String
+    Dim DviceTempId, password As String
     Private ServerDataPacketFlg As Boolean
     Private Sub ProcessServerData(ByVal data As Byte(), ByVal DataLenght As Integer)
         Dim tempI, i As Integer
@@ -518,7 +518,7 @@ Error1:
     End Sub
     Private Sub makePasskey()
         Dim a As Char
-        DEviceId = SystemSettings(56)
+        DviceTempId = SystemSettings(56)
         password = SystemSettings(57)
         TxBuffer(0) = &HFD
         TxBuffer(1) = 20
@@ -526,7 +526,7 @@ Error1:
             ' Mid past the end returns an empty string and Convert.ToChar throws. An ID shorter
             ' than 16 characters or a password shorter than 6 therefore sends nothing.
             For i = 1 To 16
-                a = Convert.ToChar(Mid(DEviceId, i, 1))
+                a = Convert.ToChar(Mid(DviceTempId, i, 1))
                 TxBuffer(i + 1) = Convert.ToByte(a)
             Next
             TxBuffer(18) = 44
@@ -607,10 +607,10 @@ Error1:
         For i = 7 To 22
             remotePort = remotePort + Convert.ToChar(RxBuffer(i))
         Next
-        ' Every IPaddress entry matching the 16-character ID gets the id, so the array needs at
+        ' Every DeviceID entry matching the 16-character ID gets the id, so the array needs at
         ' least 201 entries.
         For TEMPN = 0 To 200
-            If (IPaddress(TEMPN) = remotePort) Then
+            If (DeviceID(TEMPN) = remotePort) Then
                 RemotePortId(TEMPN) = RemoteId
             End If
         Next
@@ -622,11 +622,11 @@ Error1:
 #End Region
     Private ServerConnectFlg As Boolean
     Public RemotePortId() As Integer
-    Private Sub ServerConfigToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ServerConfigToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ServerConfigToolStripMenuItem.Click
         WifiConfig.MdiParent = Me
         WifiConfig.Show()
     End Sub
-    Private Sub WeatherStationToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub WeatherStationToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Menu_WifiConfig.Click
         If (Menu_WifiConfig.Checked = False) Then
             Weather_Frm.MdiParent = Me
             Weather_Frm.Show()
@@ -636,7 +636,7 @@ Error1:
         End If
     End Sub
 
-    Private Sub ResetControllerPasswordToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ResetControllerPasswordToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ResetControllerPasswordToolStripMenuItem.Click
         TxBuffer(7) = &H21
         TxBuffer(8) = 0
         TxBuffer(9) = 0

@@ -13,7 +13,7 @@ Partial Public Class Main
     Dim j As Integer
     Dim LastInPage As Integer
     Dim FeedBackNumber As Integer
-    Dim FormNumber As Byte
+    Public FormNumber As Integer
     Dim SerialData As String
 
 
@@ -74,7 +74,7 @@ Partial Public Class Main
     Friend WithEvents StopButton As System.Windows.Forms.Button
     Friend WithEvents ReadListTimer As System.Windows.Forms.Timer
 
-    Private Sub WriteToControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteToControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteToControllerToolStripMenuItem.Click, ToolStripButton8.Click
         ' FormNumber picks which list is written: 3 for wiring, 4 for program, 5 for input
         ' settings.
         If FormNumber = 3 Then WriteWiringlistClick()
@@ -226,8 +226,8 @@ Partial Public Class Main
             WriteListTimer.Start()
             InputFrm.ReadBtn.Enabled = False
             InputFrm.WriteBtn.Enabled = False
+            WriteInputSetting()
         End If
-        WriteInputSetting()
     End Sub
     Private Sub ReadWiringList()
 
@@ -449,7 +449,7 @@ Err1:
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WiringListToolStripMenuItem.Click, ToolStripButton2.Click
 
         If WiringListToolStripMenuItem.Checked = False Then
             WiringList.MdiParent = Me
@@ -461,7 +461,7 @@ Err1:
 
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles keyboardToolStripMenuItem.Click, ToolStripButton1.Click
         KeyboardFrmEnable()
     End Sub
     Public Sub KeyboardFrmEnable()
@@ -489,8 +489,8 @@ Err1:
             SeperatedStringsUIDCAR = ""
             posCC = 0
             Controller(i) = ""
-            SIMnumber(i) = ""
-            IPaddress(i) = ""
+            DevicePassword(i) = ""
+            DeviceID(i) = ""
             GroupA(i) = ""
             GroupB(i) = ""
             GroupC(i) = ""
@@ -514,8 +514,8 @@ Err1:
             SeperatedStringsUIDCAR = ""
             posCC = 0
             Controller(i) = ""
-            SIMnumber(i) = ""
-            IPaddress(i) = ""
+            DevicePassword(i) = ""
+            DeviceID(i) = ""
             GroupA(i) = ""
             GroupB(i) = ""
             GroupC(i) = ""
@@ -535,11 +535,11 @@ Err1:
 
                     End If
                     If posCC = 1 Then
-                        SIMnumber(i) = SeperatedStringsUIDCAR
+                        DevicePassword(i) = SeperatedStringsUIDCAR
                         SeperatedStringsUIDCAR = ""
                     End If
                     If posCC = 2 Then
-                        IPaddress(i) = SeperatedStringsUIDCAR
+                        DeviceID(i) = SeperatedStringsUIDCAR
                         SeperatedStringsUIDCAR = ""
                     End If
                     If posCC = 3 Then
@@ -590,8 +590,8 @@ NoFile:
             If MapPointerLat(a) Is Nothing = True Then MapPointerLat(a) = " "
             If MapPointerLng(a) Is Nothing = True Then MapPointerLng(a) = " "
             If Controller(a) Is Nothing = True Then Controller(a) = " "
-            If SIMnumber(a) Is Nothing = True Then SIMnumber(a) = " "
-            If IPaddress(a) Is Nothing = True Then IPaddress(a) = " "
+            If DevicePassword(a) Is Nothing = True Then DevicePassword(a) = " "
+            If DeviceID(a) Is Nothing = True Then DeviceID(a) = " "
         Next
 
     End Sub
@@ -603,7 +603,7 @@ NoFile:
         For i = 0 To 200
             ' Writes one line per slot with seven ';'-separated fields, in the order
             ' LoadControllers assigns them.
-            TempString = TempString & Controller(i) & ";" & SIMnumber(i) & ";" & IPaddress(i) & ";" & GroupA(i) & ";" & GroupB(i) & ";" & GroupC(i) & ";" & GroupD(i)
+            TempString = TempString & Controller(i) & ";" & DevicePassword(i) & ";" & DeviceID(i) & ";" & GroupA(i) & ";" & GroupB(i) & ";" & GroupC(i) & ";" & GroupD(i) & ";"
             TempString = TempString + vbCrLf
         Next
         Dim myStream As New StreamWriter(filenames, False)
@@ -840,7 +840,7 @@ errL:
         Temp = 0
         ' Uses the same four-character layout as the wiring list file, but ProgramBuffer is filled
         ' from index 0.
-        For sp = 2 To 23995 Step 4
+        For sp = 2 To 23998 Step 4
             j = Val(Mid(TempString, sp, 3))
             If j > 99 Then j = j - 100
             ProgramBuffer(Temp) = j

@@ -57,7 +57,7 @@ Public Class WifiConfig
         Next
 
         ' The main window adds the checksum over this frame using the length 121.
-        Main.MakeSumCheckAndsend(senddata, 121)
+        Main.MakeSumCheckAndsend(senddata, 121, Main.Address)
 
     End Sub
 

@@ -559,12 +559,62 @@ L0:
         TempByte = 0
     End Sub
 
-    Private Sub ReadBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadBtn.Click
         Main.ReadWiringlistClick()
     End Sub
 
-    Private Sub WriteBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WriteBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteBtn.Click
         Main.WriteWiringlistClick()
+    End Sub
+
+    ''' <summary>
+    ''' Drops the leading space Str leaves, so " 7" shows as "7".
+    ''' </summary>
+    Private Sub ReArrangeText()
+        For a As Integer = 1 To 96
+            TextboxArray(a).Text = Trim(TextboxArray(a).Text)
+        Next
+    End Sub
+
+    Private Sub WiringList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AddTextArray()
+        UpdateWiringListBox()
+        For a As Integer = 1 To 96
+            AddHandler TextboxArray(a).TextChanged, AddressOf TextboxArray_TextChanged
+        Next
+        RefreshTimer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' An edited box is highlighted against the others and the boxes are copied into
+    ''' Main.WiringListBuffers. A box whose value already equals its buffer entry (as when
+    ''' UpdateWiringListBox fills the boxes one by one) copies nothing, since boxes not yet filled
+    ''' would overwrite their entries.
+    ''' </summary>
+    Private Sub TextboxArray_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim n As Integer = Array.IndexOf(TextboxArray, sender)
+        ColorChange(n)
+        If Val(TextboxArray(n).Text) <> Main.WiringListBuffers(n) Then UpdateWiringListBuffer()
+    End Sub
+
+    Private Sub WiringList_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Main.FormNumber = 3
+        Main.ReadFromControllerToolStripMenuItem.Enabled = True
+        Main.WriteToControllerToolStripMenuItem.Enabled = True
+        Main.ToolStripButton7.Enabled = True
+        Main.ToolStripButton8.Enabled = True
+        Main.ExportMenu.Enabled = True
+        Main.ToolStripButton7.ToolTipText = "Read Wiring List"
+        Main.ToolStripButton8.ToolTipText = "Write Wiring List"
+    End Sub
+
+    Private Sub WiringList_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+        UpdateWiringListBuffer()
+    End Sub
+
+    Private Sub WiringList_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Main.WiringListToolStripMenuItem.Checked = False
+        RefreshTimer.Stop()
     End Sub
 
 End Class

@@ -11,6 +11,9 @@ Partial Public Class WiringList
     Dim ValvOnLed(96) As Label
     Dim ValveOnLineLed(96) As Label
     Dim ValveText(97) As Label
+    Dim value As Integer
+    Dim TempByte As Byte
+    Dim Online As Byte
 
     Public Sub New()
         InitializeComponent()

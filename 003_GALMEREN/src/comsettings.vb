@@ -92,7 +92,7 @@ Public Class comsettings
     Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim tempPort As String
-
+        On Error Resume Next
         tempPort = Main.DRABETRO_PORT.CheckDRABETROPort()
 
         ' An empty result means no DRABETRO50 was found.

@@ -15,5 +15,10 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = My.Forms.Main
         End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateSplashScreen()
+            Me.SplashScreen = My.Forms.SplashScreensds
+        End Sub
     End Class
 End Namespace

@@ -1,0 +1,196 @@
+Imports SDScommunication
+
+Partial Public Class Main
+    Inherits System.Windows.Forms.Form
+
+    Dim ResentCnt As Integer
+    Dim BulkReadFlg As Boolean
+    Public DeviceID(), DevicePassword() As String
+    Public DataBase(), Refferance(), LastDataDatabase() As String
+    Public DataBaseBuffer() As Byte
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Sec_Timer waits for the countdowns below, since the first-run message box lets timers tick.
+        Sec_Timer.Stop()
+        ReDim TxBuffer(255), BulkReadCntBuffer(185), ProgramString(1000), RxBuffer(511), byteData(1023)
+        ReDim Controller(200), SIMnumber(200), IPaddress(200), DeviceID(200), DevicePassword(200)
+        ReDim GroupA(200), GroupB(200), GroupC(200), GroupD(200), MapPointerLat(200), MapPointerLng(200)
+        ReDim ControllerNotes(200), RemotePortId(200), SystemSettings(99), WiringListBuffers(96)
+        ReDim InputSettingBuffer(43), ProgramBuffer(5999), PortActiveTimer(255), PortErrorRecovery(255), sorcePort(1)
+        ReDim DataBase(201), Refferance(201), LastDataDatabase(201), DataBaseBuffer(335)
+        DRABETRO_PORT = New DRABETRO_PORT
+
+        MakeCheckDirectory()
+        LoadSystemsettings()
+        If SystemSettings(55) = "" Then SystemSettings(55) = "0"
+        If SystemSettings(48) = "" Then SystemSettings(48) = "0"
+        If SystemSettings(1) = "" Then SystemSettings(1) = "9600"
+        For i As Integer = 0 To 3
+            If SystemSettings(40 + i) = "" Then SystemSettings(40 + i) = "Group " + Chr(65 + i)
+        Next
+
+        LoadControllers()
+        LoadCntrPosition()
+        LoadControllerNotes()
+        LoadETlog()
+        OpenDatabase()
+        OpenRefferance()
+        LastDateinDatabase()
+
+        Address = 0
+        LaodAllList()
+
+        If SystemSettings(0) <> "" Then
+            DRABETRO_PORT.OpenPorts(SystemSettings(0), Val(SystemSettings(1)))
+        Else
+            CheckPort()
+        End If
+        If SystemSettings(55) = "1" Then ConnectSDSserver("192.168.1.12", 10001)
+
+        ControllerRead_Hour = 1
+        If SystemSettings(48) = "1" Then ControllerRead_Hour = 4
+        If SystemSettings(48) = "2" Then ControllerRead_Hour = 8
+        If SystemSettings(48) = "3" Then ControllerRead_Hour = 24
+        DtaBaseRead_Hour = 25 - Now.Hour
+        Sec_Timer.Start()
+    End Sub
+
+    Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        SaveAll()
+        SaveDatabase()
+        SaveRefferance()
+        DRABETRO_PORT.ClosePort()
+        Dis_ConnectSDSserver()
+    End Sub
+
+    Public Sub SaveAll()
+        SaveControllers()
+        SaveSystemSettings()
+        SaveCntrPosition()
+        SaveControllerNotes()
+        SaveEtlog()
+        SaveALLList()
+    End Sub
+
+    Public Sub OpenPort(ByVal PortName As String, ByVal BaudRate As Integer)
+        If DRABETRO_PORT.OpenPorts(PortName, BaudRate) Then
+            MsgBox(PortName + " Connected")
+        Else
+            MsgBox(PortName + " not Connected", MsgBoxStyle.Critical)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Callers fill bytes 7 to 9 first; this sets address, code 12 and the passwords and sends 9 bytes.
+    ''' </summary>
+    Private Sub MakingTxBuffer()
+        TxBuffer(3) = Address
+        TxBuffer(4) = 12
+        TxBuffer(5) = Password1
+        TxBuffer(6) = Password2
+        MakeSumCheckAndsend(TxBuffer, 9, Address)
+    End Sub
+
+    Public Sub DisplayRequest(ByVal Time As Integer) ' 12
+        If Not WriteTimer.Enabled And Not ReadTimer.Enabled Then
+            TxBuffer(7) = 12
+            TxBuffer(8) = 0
+            TxBuffer(9) = Convert.ToByte(Time)
+            MakingTxBuffer()
+        End If
+    End Sub
+
+    Public Sub TwOnLineRequest(ByVal Time As Integer) ' 13
+        If Not WriteTimer.Enabled And Not ReadTimer.Enabled Then
+            TxBuffer(7) = 13
+            TxBuffer(8) = 0
+            TxBuffer(9) = Convert.ToByte(Time)
+            MakingTxBuffer()
+        End If
+    End Sub
+
+    Public Sub SendKeyNumber(ByVal Keynumber As String) ' 17
+        TxBuffer(7) = 17
+        TxBuffer(8) = 0
+        TxBuffer(9) = Convert.ToByte(Keynumber)
+        MakingTxBuffer()
+    End Sub
+
+    ''' <summary>
+    ''' Bytes 9 to 16 are a fixed sequence; the length of 16 must cover all of them.
+    ''' </summary>
+    Public Sub ResetController()
+        TxBuffer(3) = Address
+        TxBuffer(4) = 18
+        TxBuffer(5) = Password1
+        TxBuffer(6) = Password2
+        TxBuffer(7) = 27
+        TxBuffer(8) = 0
+        TxBuffer(9) = 85
+        TxBuffer(10) = 112
+        TxBuffer(11) = 100
+        TxBuffer(12) = 97
+        TxBuffer(13) = 116
+        TxBuffer(14) = 101
+        TxBuffer(15) = 70
+        TxBuffer(16) = 87
+        MakeSumCheckAndsend(TxBuffer, 16, Address)
+    End Sub
+
+    Private Sub ReadFromControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadFromControllerToolStripMenuItem.Click, ToolStripButton7.Click
+        If FormNumber = 3 Then ReadWiringlistClick()
+        If FormNumber = 4 Then ReadProgramlistClick()
+        If FormNumber = 5 Then ReadInputlistClick()
+        If FormNumber = 6 Then ReadLogClick()
+    End Sub
+
+    Private Sub InputListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InputListToolStripMenuItem.Click, ToolStripButton4.Click
+        If InputListToolStripMenuItem.Checked = False Then
+            InputFrm.MdiParent = Me
+            InputFrm.Show()
+            InputListToolStripMenuItem.Checked = True
+        Else
+            InputFrm.Focus()
+        End If
+    End Sub
+
+    Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsToolStripMenuItem.Click, ToolStripButton9.Click
+        comsettings.MdiParent = Me
+        comsettings.Show()
+    End Sub
+
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click, SaveToolStripButton.Click
+        SaveAll()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub CascadeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CascadeToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.Cascade)
+    End Sub
+
+    Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileVerticalToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.TileVertical)
+    End Sub
+
+    Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileHorizontalToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.TileHorizontal)
+    End Sub
+
+    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangeIconsToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.ArrangeIcons)
+    End Sub
+
+    Private Sub CloseAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseAllToolStripMenuItem.Click
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+    End Sub
+
+End Class
