@@ -576,6 +576,8 @@ portError:
     Private Sub OnConnect(ByVal ar As IAsyncResult)
         Try
             clientSocket.EndConnect(ar)
+            ServerConnectFlg = True
+            Label_ServerIndications.BackColor = Color.Green
             clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
         Catch ex As Exception
             ServerConnectFlg = False
@@ -667,6 +669,7 @@ portError:
 
     Private Sub Dis_ConnectSDSserver()
         Try
+            ServerConnectFlg = False
             clientSocket.Close()
             clientSocket = Nothing
             Label_ServerIndications.BackColor = Color.Red
@@ -943,6 +946,7 @@ errortrap:
         If SerialPort1.IsOpen Then
             SerialPort1.Write(ControlerAddress, 0, Lenght)
             ComTimerExpire = 500
+            CommTimer.Start()
         End If
         Return Nothing
     End Function

@@ -27,6 +27,7 @@ Partial Public Class Main
         If (SerialPort1.IsOpen) Then
             SerialPort1.Write(Message, 0, Lenght)
             ComTimerExpire = 500
+            CommTimer.Start()
             Return True
         Else
             Return False

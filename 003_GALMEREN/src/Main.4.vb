@@ -8,6 +8,8 @@ Partial Public Class Main
     Public DeviceID(), DevicePassword() As String
     Public DataBase(), Refferance(), LastDataDatabase() As String
     Public DataBaseBuffer() As Byte
+    ' Cleared by the shared UpdateFirmware form when it closes.
+    Public FirmwareUpdateFlg As Boolean
 
     Public Sub New()
         InitializeComponent()
