@@ -132,7 +132,7 @@ L0:
 
     Function DirectRead() As String
         Dim IncomingString As String = ""
-        If serialPort.IsOpen Then
+        If serialPort.IsOpen AndAlso serialPort.BytesToRead > 0 Then
             IncomingString = serialPort.ReadExisting()
         End If
         Return IncomingString

@@ -863,6 +863,7 @@ Endline:
 
             If FeedBackNumber = 34 Then
                 ReadListTimer.Stop()
+                TempBoolean = 0
             End If
 
             If FeedBackNumber = 35 Then
@@ -873,7 +874,7 @@ Endline:
                     PasswordListFrm.WriteBtn.Enabled = True
                     WrRdCounter = 0
                 End If
-
+                TempBoolean = 0
             End If
 
             FeedBackNumber = 0

@@ -935,7 +935,7 @@ errortrap:
         Dim received As String = ""
 
 
-        If SerialPort1.IsOpen Then
+        If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then
             received = SerialPort1.ReadExisting
         End If
         Return received

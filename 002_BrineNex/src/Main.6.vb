@@ -177,7 +177,7 @@ errortrap:
             If SerialRxCnt > 0 Or rx(i) = 253 Or rx(i) = 83 Then
                 SerialRx(SerialRxCnt) = rx(i)
                 SerialRxCnt = SerialRxCnt + 1
-                If rx(i) = 254 And (SerialRx(0) = 253 Or SerialRx(SerialRxCnt - 2) = 254) Then
+                If rx(i) = 254 AndAlso (SerialRx(0) = 253 Or SerialRx(SerialRxCnt - 2) = 254) Then
                     FrameReceived(SerialRx, SerialRxCnt - 1)
                     SerialRxCnt = 0
                 End If

@@ -4,12 +4,11 @@ Public Class AddController
     ''' Grid values are copied into the Main buffers before Main.SaveAll writes them out, so this
     ''' order must stay. Closing with the window's X also passes through here.
     ''' </summary>
-    Private Sub AddController_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub AddController_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         SaveController()
 
         Main.SaveAll()
 
-        Dispose()
     End Sub
 
     Private Sub AddController_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -206,6 +206,11 @@ Line1:
         If LogEEPROM_Flg = 2 Then
             ReadTimer.Stop()
             UpdateDatabase(Address)
+            ' Tells SendCommand's database run that this controller is done, so it moves on.
+            Try
+                If ActiveMdiChild.Name = "SendCommand" Then SendCommand.FeedBackExecute()
+            Catch ex As Exception
+            End Try
 
         End If
 

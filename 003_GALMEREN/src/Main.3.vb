@@ -441,6 +441,8 @@ Error1:
     Private Sub OnConnect(ByVal ar As IAsyncResult)
         Try
             clientSocket.EndConnect(ar)
+            ServerConnectFlg = True
+            Label_ServerIndication.BackColor = Color.Green
             clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
         Catch ex As Exception
             ServerConnectFlg = False
@@ -450,10 +452,9 @@ Error1:
     Private Sub OnRecieve(ByVal ar As IAsyncResult)
         Dim socket As Socket = ar.AsyncState()
         Try
-            Dim rlx As Integer = socket.EndReceive(ar)
-            ProcessServerData(byteData, rlx)
-            ' Receiving is re-armed after each chunk into the shared byteData buffer.
-            clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
+            ' UpdateSerialDataTimer handles the chunk and re-arms receiving into byteData.
+            ServerDataLen = socket.EndReceive(ar)
+            ServerDataAvailableFlg = True
         Catch ex As Exception
             ServerConnectFlg = False
             Label_ServerIndication.BackColor = Color.Red
@@ -481,17 +482,20 @@ Error1:
                 If (tempB = &HFE) Then
 
                     ServerDataPacketFlg = True
-                    ' On 0xFE the count steps back to the end marker's index. While
-                    ' ServerDataPacketFlg is set, later end markers are ignored.
+                    ' On 0xFE the count steps back to the end marker's index, and the frame is
+                    ' handled at once; serialPort1_OnComm clears the flag and the count.
                     If (RxBufferCnt > 1) Then
                         RxBufferCnt = RxBufferCnt - 1
                     End If
+                    serialPort1_OnComm(RxBuffer, 0)
                 End If
             End If
         Next
     End Sub
     Private Sub Dis_ConnectSDSserver()
         Try
+            ServerConnectFlg = False
+            Label_ServerIndication.BackColor = Color.Red
             clientSocket.Close()
             clientSocket = Nothing
         Catch ex As Exception
