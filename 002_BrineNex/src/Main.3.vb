@@ -109,58 +109,6 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub CreateTextFileOfWiringList()
-        Dim FirstDevice As Boolean
-        Dim WL_TextFile As String = ""
-        WL_TextFile = "      * Wiring List of " & Controller(Address) & " *" & vbCrLf & vbCrLf
-
-        Dim NewLineCount As Integer = 0
-
-        ' A blank line goes before stations 9, 18, 27 and so on. The count reaches 9 at station 9
-        ' and restarts at 0, so the first group has 8 stations and each later group has 9.
-        For StationCount = 1 To 96
-            NewLineCount = NewLineCount + 1
-            If NewLineCount > 8 Then
-                NewLineCount = 0
-                WL_TextFile = WL_TextFile & vbCrLf
-            End If
-            WL_TextFile = WL_TextFile & "Station " & StationCount.ToString("00") & " = "
-            For ValveCount = 1 To 96
-
-                If (WiringListBuffers(ValveCount) = StationCount) Then
-
-                    ' FirstDevice shows whether this station already lists a valve, so later
-                    ' valves get a comma and a station with none gets "Nothing Connected".
-                    If (FirstDevice) Then
-                        WL_TextFile = WL_TextFile & ", " & "V" & ValveCount.ToString("00")
-                    Else
-                        WL_TextFile = WL_TextFile & "V" & ValveCount.ToString("00")
-                    End If
-                    FirstDevice = True
-                End If
-            Next
-
-            If FirstDevice = False Then
-                WL_TextFile = WL_TextFile & "Nothing Connected"
-            End If
-            FirstDevice = False
-            WL_TextFile = WL_TextFile & vbCrLf
-        Next
-
-
-        ' The file is overwritten on every export and then opened in Notepad.
-        Dim path As String = "c:\WiringList.txt"
-        Dim Str As StreamWriter
-        ' create a writer and open the file
-        Str = New StreamWriter(path, False)
-        ' write the text
-        Str.Write(WL_TextFile)
-
-        Str.Close()
-        Process.Start("notepad.exe", "c:\WiringList.txt")
-
-    End Sub
-
     Private Sub AddControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click, AddControllerToolStripMenuItem.Click
 
         Dim tmp_int As Integer

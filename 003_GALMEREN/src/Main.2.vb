@@ -258,6 +258,9 @@ Line1:
         If FormNumber = 6 Then
             LogFile.ExportExcel()
         End If
+        If FormNumber = 3 Then
+            CreateTextFileOfWiringList()
+        End If
     End Sub
     Private Sub AddControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddControllerToolStripMenuItem.Click, ToolStripButton13.Click
         ' All child forms are closed first so that none keeps showing the previous controller's
