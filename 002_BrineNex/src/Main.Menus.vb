@@ -88,7 +88,10 @@ Partial Public Class Main
         Str.Write(WL_TextFile)
 
         Str.Close()
-        Process.Start("notepad.exe", "c:\WiringList.txt")
+        Try
+            Process.Start("notepad.exe", "c:\WiringList.txt")
+        Catch
+        End Try
 
     End Sub
 

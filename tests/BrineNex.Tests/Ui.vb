@@ -17,10 +17,11 @@ Public Class Ui
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ui-" & Path.GetRandomFileName())
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Errors As New List(Of Exception)
-    Public PickFile As String
+    Public PickFile As String ' given to a file dialog, whose InitialDirectory the test sets to its folder
     Private ReadOnly Forms As Object
     Private ReadOnly MainName As String
     Private ReadOnly OldFolder As String = Directory.GetCurrentDirectory()
+    Private Picked As Form
     Private WithEvents Closer As New Timer With {.Interval = 50}
 
     Public Sub New(ByVal DefaultForms As Object, Optional ByVal MainForm As String = "Main")
@@ -98,13 +99,16 @@ Public Class Ui
 
     Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
         For Each f As Form In Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
-            If f.GetType().Name = "MessageBoxForm" Then
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
                 Messages.Add(Fetch(f, "msgbox_text"))
                 f.DialogResult = DialogResult.OK
-            ElseIf f.GetType().Name = "DialogForm" AndAlso TypeOf Fetch(f, "owner") Is FileDialog Then
-                Dim d As Object = Fetch(f, "owner")
+            ElseIf f.GetType().Name = "DialogForm" AndAlso TypeOf Fetch(f, "owner") Is FileDialog AndAlso f IsNot Picked Then
+                Picked = f
+                Dim d As FileDialog = Fetch(f, "owner")
                 Fetch(d, "fileNameComboBox").Text = PickFile
-                Fetch(d, "openSaveButton").PerformClick()
+                ' Clicked after this tick: Mono fires no tick inside a tick, and Open may show a message box.
+                Dim b As Button = Fetch(d, "openSaveButton")
+                f.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
             End If
         Next
     End Sub
