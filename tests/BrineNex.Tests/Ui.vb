@@ -18,6 +18,7 @@ Public Class Ui
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Errors As New List(Of Exception)
     Public PickFile As String ' given to a file dialog, whose InitialDirectory the test sets to its folder
+    Public Answer As DialogResult = DialogResult.OK ' given to every message box
     Private ReadOnly Forms As Object
     Private ReadOnly MainName As String
     Private ReadOnly OldFolder As String = Directory.GetCurrentDirectory()
@@ -101,7 +102,7 @@ Public Class Ui
         For Each f As Form In Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
                 Messages.Add(Fetch(f, "msgbox_text"))
-                f.DialogResult = DialogResult.OK
+                f.DialogResult = Answer
             ElseIf f.GetType().Name = "DialogForm" AndAlso TypeOf Fetch(f, "owner") Is FileDialog AndAlso f IsNot Picked Then
                 Picked = f
                 Dim d As FileDialog = Fetch(f, "owner")
