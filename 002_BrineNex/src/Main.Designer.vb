@@ -201,6 +201,7 @@ Partial Class Main
         '
         'ExportMenu
         '
+        Me.ExportMenu.Enabled = False
         Me.ExportMenu.Name = "ExportMenu"
         Me.ExportMenu.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
         Me.ExportMenu.Size = New System.Drawing.Size(228, 22)

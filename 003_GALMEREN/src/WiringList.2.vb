@@ -614,6 +614,11 @@ L0:
 
     Private Sub WiringList_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Main.WiringListToolStripMenuItem.Checked = False
+        Main.ReadFromControllerToolStripMenuItem.Enabled = False
+        Main.WriteToControllerToolStripMenuItem.Enabled = False
+        Main.ToolStripButton7.Enabled = False
+        Main.ToolStripButton8.Enabled = False
+        Main.ExportMenu.Enabled = False
         RefreshTimer.Stop()
     End Sub
 
