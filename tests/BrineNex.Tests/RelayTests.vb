@@ -106,7 +106,9 @@ Public Class RelayTests
         Using u As New Ui(MyProject.Forms), r As New Relay("et=150", "rain=40")
             Dim m As Main = Paired(u)
             m.previousUpdated(0) = Now
-            m.TimerWeather.Interval = 100 ' the program asks on the third tick of a second
+            m.TimerWeather.Interval = 100 ' 1 s in the program, which asks on the third tick
+            ' The controller is paired as any send to it pairs it; otherwise the first ET frame would
+            ' go out as the pairing request and the next only when the station's totals rise.
             Until(Function() m.ControllerEtresult(0) = "Success", Sub()
                                                                        If m.RemotePortId(0) = 0 Then m.ReqestRemotedevice(Relay.ControllerID, Relay.ControllerPassword)
                                                                        m.SendWeatherRequest()
