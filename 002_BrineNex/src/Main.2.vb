@@ -577,6 +577,8 @@ L0:
         Dim SaveFileDialog1 As New SaveFileDialog()
 
         windowsPassword = "c:\SDScontroller\LastData\WiringList" & Str(Address) & ".swl"
+        ' A controller without a file gets an empty list, not the last controller's.
+        Array.Clear(WiringListBuffers, 0, WiringListBuffers.Length)
         On Error GoTo L0
         sr = New StreamReader(windowsPassword, False)
         TempString = sr.ReadToEnd()
@@ -596,12 +598,12 @@ L0:
             Temp += 1
         Next
         sr.Close()
+L0:
         If WiringList.Visible = True Then
             WiringList.UpdateWiringListBox()
 
         End If
 
-L0:
 
     End Sub
 
@@ -855,6 +857,7 @@ L0:
         Dim Data As Integer
         Dim SaveFileDialog1 As New SaveFileDialog()
         windowsPassword = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
+        Array.Clear(InputSettingBuffer, 0, InputSettingBuffer.Length)
         On Error GoTo L0
         sr = New StreamReader(windowsPassword, False)
         TempString = sr.ReadToEnd()

@@ -12,7 +12,8 @@ Partial Public Class Main
 
         FILE_NAME = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
         ' A missing or unreadable file skips the rest of the parsing but still refreshes the input
-        ' form with whatever the buffer already holds.
+        ' form, a missing file with an empty list.
+        Array.Clear(InputSettingBuffer, 0, InputSettingBuffer.Length)
         On Error GoTo Line1
         Dim FileReader As New System.IO.StreamReader(FILE_NAME, False)
         TempString = FileReader.ReadToEnd

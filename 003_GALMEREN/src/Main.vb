@@ -745,8 +745,9 @@ ErrL:
         Dim filenames As String
 
         ' Str adds a leading space, so address 5 gives "WiringList 5.swl". A missing file leaves
-        ' WiringListBuffers unchanged.
+        ' WiringListBuffers empty.
         filenames = "c:\SDScontroller\LastData\WiringList" & Str(Address) & ".swl"
+        Array.Clear(WiringListBuffers, 0, WiringListBuffers.Length)
         On Error GoTo ErrLB
         Dim myStreamReader As New StreamReader(filenames, False)
         TempString = myStreamReader.ReadToEnd()
@@ -764,8 +765,8 @@ ErrL:
         Next
         myStreamReader.Close()
 
-        If WiringList.Visible = True Then WiringList.UpdateWiringListBox()
 ErrLB:
+        If WiringList.Visible = True Then WiringList.UpdateWiringListBox()
     End Sub
 
     Sub SaveWiringList()
