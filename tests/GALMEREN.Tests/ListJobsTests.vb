@@ -1,0 +1,144 @@
+' The controller jobs of GALMEREN against the controller stand-in on a pseudo-terminal, from the
+' program's own start: the port opened as comsettings opens it, then the program's own handlers
+' and timers, the replies read by UpdateSerialDataTimer.
+Imports System.IO
+Imports Xunit
+Imports GALMEREN.My
+
+Public Class ListJobsTests
+
+    Private Shared Function Connect(ByVal u As Ui, ByVal s As StandIn) As Main
+        Dim m As Main = u.Start()
+        m.OpenPort(s.Line, 9600)
+        u.Answer = DialogResult.Yes
+        Return m
+    End Function
+
+    Private Shared Sub WaitFor(ByVal u As Ui, ByVal text As String, Optional ByVal seconds As Integer = 15)
+        WaitUntil(Function() u.Messages.Exists(Function(x) x.Contains(text)), seconds)
+    End Sub
+
+    Private Shared Sub WaitUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 15)
+        Dim t As Date = Now.AddSeconds(seconds)
+        While Not done() And Now < t
+            Ui.Pump(50)
+        End While
+        Assert.True(done())
+    End Sub
+
+    <Fact>
+    Public Sub Keypad_ComsettingsOpensPort_DisplayShownAndKeyReachesController()
+        Using u As New Ui(MyProject.Forms), s As New StandIn()
+            Dim m As Main = u.Start()
+            Ui.Call(m, "OptionsToolStripMenuItem_Click")
+            Dim c = MyProject.Forms.comsettings
+            CType(Ui.Fetch(c, "cbbCOMPorts"), ComboBox).Text = s.Line & "x"
+            Ui.Call(c, "btnConnect_Click")
+            WaitFor(u, s.Line & "x not Connected")
+            Ui.Call(m, "OptionsToolStripMenuItem_Click")
+            c = MyProject.Forms.comsettings
+            CType(Ui.Fetch(c, "cbbCOMPorts"), ComboBox).Text = s.Line
+            Ui.Call(c, "btnConnect_Click")
+            WaitFor(u, s.Line & " Connected")
+            Ui.Call(m, "ToolStripMenuItem2_Click")
+            Dim k = MyProject.Forms.Keyboard
+            WaitUntil(Function() k.LcdLabel.Text = "CONTROLLER      " & vbCrLf & "READY           ")
+            Ui.Call(k, "Key_Click", k.Key5, EventArgs.Empty)
+            WaitUntil(Function() k.LcdLabel.Text.EndsWith("KEY 53          "))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WiringList_WriteThenReadBringsItBack_OnlineLampsLit()
+        Using u As New Ui(MyProject.Forms), s As New StandIn()
+            Dim m As Main = Connect(u, s)
+            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Dim f = MyProject.Forms.WiringList
+            For v = 1 To 96
+                m.WiringListBuffers(v) = (v Mod 20) + 1
+            Next
+            Ui.Call(f, "WriteBtn_Click")
+            WaitFor(u, "Writing Wiring List Success")
+            Array.Clear(m.WiringListBuffers, 0, m.WiringListBuffers.Length)
+            Ui.Call(f, "ReadBtn_Click")
+            WaitFor(u, "Reading Wiring List Success")
+            Assert.Equal(7, m.WiringListBuffers(6))
+            Assert.Equal(17, m.WiringListBuffers(96))
+            ' The on-line reply lists the first 17 wired valves: their lamps turn red.
+            Dim lamps() As Label = Ui.Fetch(f, "ValveOnLineLed")
+            WaitUntil(Function() lamps(16).BackColor = Color.Red)
+            Assert.Equal(Color.LightGray, lamps(17).BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WiringList_WriteWithPortClosedTimesOut()
+        Using u As New Ui(MyProject.Forms)
+            Dim m As Main = u.Start()
+            u.Answer = DialogResult.Yes
+            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(MyProject.Forms.WiringList, "WriteBtn_Click")
+            WaitFor(u, "Time-out- Communication Error!")
+            Assert.True(MyProject.Forms.WiringList.WriteBtn.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InputList_NoSendsNothing_WriteThenReadBringsItBack()
+        Using u As New Ui(MyProject.Forms), s As New StandIn()
+            Dim m As Main = Connect(u, s)
+            Ui.Call(m, "InputListToolStripMenuItem_Click")
+            Dim f = MyProject.Forms.InputFrm
+            Dim boxes() As NumericUpDown = Ui.Fetch(f, "InputBox")
+            For i = 1 To 34
+                boxes(i).Value = i + 100
+            Next
+            u.Answer = DialogResult.No
+            Ui.Call(f, "WriteBtn_Click")
+            Ui.Pump(1500)
+            Assert.Equal(0, s.Logged("cmd 23 "))
+            u.Answer = DialogResult.Yes
+            Ui.Call(f, "WriteBtn_Click")
+            WaitFor(u, "Writing Input List Success")
+            For i = 1 To 34
+                boxes(i).Value = 0
+            Next
+            Ui.Call(f, "ReadBtn_Click")
+            WaitFor(u, "Reading Input List Success")
+            Assert.Equal(101D, boxes(1).Value)
+            Assert.Equal(134D, boxes(34).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ResetControllerPassword_ReachesControllerAndIsAcknowledged()
+        Using u As New Ui(MyProject.Forms), s As New StandIn()
+            Dim m As Main = Connect(u, s)
+            Ui.Call(m, "ResetControllerPasswordToolStripMenuItem_Click")
+            WaitUntil(Function() CInt(Ui.Fetch(m, "FeedBackNumber")) = 33)
+            Assert.Equal(1, s.Logged("cmd 33 len 14 SDS reply 8"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SwitchingControllers_KeepsEachControllersListsApart()
+        Using u As New Ui(MyProject.Forms), s As New StandIn()
+            Directory.CreateDirectory(Ui.Root & "LastData")
+            File.WriteAllText(Ui.Root & "controller.txt", "Alpha;;;;;;;" & vbCrLf & "Beta;;;;;;;" & vbCrLf)
+            Dim m As Main = Connect(u, s)
+            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Dim combo As ComboBox = Ui.Fetch(m, "ControllerCombo")
+            Ui.Call(m, "ControllerCombo_MouseClick", combo, Nothing)
+            m.WiringListBuffers(5) = 42
+            m.WriteWiringlistClick()
+            WaitFor(u, "Writing Wiring List Success")
+            combo.SelectedIndex = 1
+            Assert.Equal(0, m.WiringListBuffers(5))
+            Assert.EndsWith("Beta", MyProject.Forms.WiringList.Text)
+            combo.SelectedIndex = 0
+            Assert.Equal(42, m.WiringListBuffers(5))
+            Assert.EndsWith("Alpha", MyProject.Forms.WiringList.Text)
+        End Using
+    End Sub
+
+End Class
