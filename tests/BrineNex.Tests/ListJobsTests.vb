@@ -1,4 +1,4 @@
-' The list jobs of BrineNex against the controller stand-in on a pseudo-terminal, from the
+' The controller jobs of BrineNex against the controller stand-in on a pseudo-terminal, from the
 ' program's own start: what the program writes, the stand-in keeps, and a read brings it back.
 Imports System.IO
 Imports Xunit
@@ -15,11 +15,7 @@ Public Class ListJobsTests
     End Function
 
     Private Shared Sub WaitFor(ByVal u As Ui, ByVal text As String, Optional ByVal seconds As Integer = 15)
-        Dim t As Date = Now.AddSeconds(seconds)
-        While Not u.Messages.Exists(Function(x) x.Contains(text)) And Now < t
-            Ui.Pump(50)
-        End While
-        Assert.Contains(u.Messages, Function(x) x.Contains(text))
+        WaitUntil(Function() u.Messages.Exists(Function(x) x.Contains(text)), seconds)
     End Sub
 
     Private Shared Sub WaitUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 15)
