@@ -506,7 +506,7 @@ Public Class LogFile
 
             ' Grid row j goes to sheet row j + 2, leaving row 1 free. For example, grid row 0
             ' lands in row 2. Column A gets j + 1 instead of the grid's own serial cell.
-            For j = 0 To DataGridView.RowCount
+            For j = 0 To DataGridView.RowCount - 1
 
                 ' An error anywhere in the row loop jumps to finish. This skips SaveWorkspace, but
                 ' the cursor is still reset.

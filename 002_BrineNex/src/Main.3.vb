@@ -62,6 +62,8 @@ Partial Public Class Main
         If (LogEEPROM_Flg = 2) Then
             ReadTimer.Stop()
             UpdateDatabaseMain(Address)
+            ' The poll moves to the next controller only once both pages of this one are stored.
+            If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "SendCommand" Then SendCommand.FeedBackExecuteDatabase()
         End If
 
     End Sub

@@ -226,7 +226,6 @@ Partial Public Class Main
                         DataBaseBuffer(i + Temp) = SerialBuffer(i + 6)
                     Next
                     DatabaseFrm.ReadDataBase()
-                    If ActiveMdiChild.Name = "SendCommand" Then SendCommand.FeedBackExecuteDatabase()
                 End If
             End If
             ' Codes 40 and 42 are rewritten to 2 in the shared buffer, so later readers of
