@@ -343,6 +343,9 @@ NextCnt0:
     Public Sub FeedBackExecute(ByVal add As Integer)
         Dim Cnt As Integer
         Dim FeedAddress As Integer = add
+        ' An acknowledgement counts only for a controller still waiting: on one serial line it
+        ' comes from address 0 and is offered to every controller without a relay port.
+        If ControllerAddress(add) > 200 Then Exit Sub
         ' Marking this controller 254 removes it from further resends. Once nothing is below 254,
         ' the timer stops and the final summary is written.
         ControllerAddress(add) = 254

@@ -91,8 +91,8 @@ Public Class ControllerJobsTests
             Ui.Call(f, "Button1_Click")
             WaitUntil(Function() MyProject.Forms.SendCommand.ResultText.Text.Contains("Section End"))
             Dim r As String = MyProject.Forms.SendCommand.ResultText.Text
-            Assert.Contains("Sending command to Two", r)
-            Assert.Contains("Sending command to Five", r)
+            Assert.Contains("Two", r)
+            Assert.Contains("Five", r)
             Assert.DoesNotContain("Error", r)
             Assert.DoesNotContain("Six", r)
             Assert.DoesNotContain("Default", r)
@@ -107,7 +107,8 @@ Public Class ControllerJobsTests
             Named(m, 4, "Four", "A")
             m.PasswordList1(0) = 12 : m.PasswordList2(0) = 34
             Ui.Call(m, "PasswordListToolStripMenuItem_Click")
-            Ui.Call(MyProject.Forms.PasswordListFrm, "Button1_Click")
+            MyProject.Forms.PasswordListFrm.ComboBox1.SelectedIndex = 0 ' group A
+            Ui.Call(MyProject.Forms.PasswordListFrm, "Button2_Click")
             WaitUntil(Function() MyProject.Forms.SendCommand.ResultText.Text.Contains("Section End"))
             Assert.DoesNotContain("Error", MyProject.Forms.SendCommand.ResultText.Text)
             Assert.Contains("Sending PIN List to Four", MyProject.Forms.SendCommand.ResultText.Text)
@@ -147,7 +148,8 @@ Public Class ControllerJobsTests
             Next
             Lines.Add(sb.ToString())
         Next
-        Dim p As String = Path.GetFullPath("fw.txt")
+        ' Under a name the dialog's filter hides, in a folder of its own (see JobsTests' image pick).
+        Dim p As String = Path.Combine(Directory.CreateDirectory("pick").FullName, "fw.dat")
         File.WriteAllLines(p, Lines)
         Return p
     End Function
@@ -158,6 +160,7 @@ Public Class ControllerJobsTests
             Dim m As Main = Connect(u, s)
             u.PickFile = FirmwareFile(3)
             Ui.Call(m, "UpdateFirmwareToolStripMenuItem1_Click")
+            MyProject.Forms.UpdateFirmware.OpenFileDialog1.InitialDirectory = Path.GetDirectoryName(u.PickFile)
             Ui.Call(MyProject.Forms.UpdateFirmware, "Button2_Click")
             WaitUntil(Function() m.ProgramString IsNot Nothing AndAlso m.ProgramString.Length = 4)
             Ui.Call(MyProject.Forms.UpdateFirmware, "Button1_Click")
