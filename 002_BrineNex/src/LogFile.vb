@@ -16,6 +16,7 @@ Public Class LogFile
     ''' the main form.
     ''' </summary>
     Private Sub LogFile_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        My.Forms.Main.FormNumber = 6
         My.Forms.Main.OpenToolStripMenuItem.Enabled = False
         My.Forms.Main.SaveToolStripMenuItem.Enabled = False
         My.Forms.Main.OpenToolStripButton.Enabled = False
