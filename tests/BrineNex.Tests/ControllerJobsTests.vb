@@ -171,4 +171,110 @@ Public Class ControllerJobsTests
         End Using
     End Sub
 
+    Private Shared Sub SetField(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        Dim f = target.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        f.SetValue(target, Convert.ChangeType(value, f.FieldType))
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseRecords_OnlyValidOnesNewerThanTheLastStoredAreAdded_OnceEach()
+        Using u As New Ui(MyProject.Forms)
+            Dim m As Main = u.Start()
+            ' Controller order: newest first. The last stored day is 15/06/25.
+            Dim Dates(,) As Integer = {{2, 1, 26}, {1, 1, 26}, {31, 12, 25}, {40, 12, 25}, {1, 13, 25}, {15, 6, 25}, {16, 5, 25}}
+            For r = 0 To 6
+                For k = 0 To 2 : m.DataBaseBuffer(48 * r + k) = Dates(r, k) : Next
+                For k = 3 To 47 : m.DataBaseBuffer(48 * r + k) = r : Next
+            Next
+            m.LastDataDatabase(7) = "15/06/2025" : m.DataBase(7) = ""
+            Ui.Call(m, "UpdateDatabaseMain", 7)
+            Dim Added As String = "?31/12/2025" & String.Concat(Enumerable.Repeat(" 102", 45)) & "?01/01/2026" & String.Concat(Enumerable.Repeat(" 101", 45)) & "?02/01/2026" & String.Concat(Enumerable.Repeat(" 100", 45))
+            Assert.Equal(Added, m.DataBase(7))
+            Assert.Equal("02/01/2026", m.LastDataDatabase(7))
+            Ui.Call(m, "UpdateDatabaseMain", 7)
+            Assert.Equal(Added, File.ReadAllText(Ui.Root & "DB\Address 7.xml"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LogFile_NewestRecordsFirstThenTheOlderPartWhenWrapped()
+        Using u As New Ui(MyProject.Forms)
+            Dim m As Main = u.Start()
+            Ui.Call(m, "LogFileToolStripMenuItem_Click") ' the read question is answered No
+            Dim f = MyProject.Forms.LogFile, b = f.LogFileBuffer
+            ' Records [day, month, hour, minute, verb, sub]; the pointer (bytes 0, 1) names record 4.
+            Dim Rec = Sub(i As Integer, verb As Byte, hour As Byte) Array.Copy(New Byte() {1, 2, hour, 5, verb, 1}, 0, b, i * 6, 6)
+            Rec(2, 1, 2) : Rec(3, 2, 2) : Rec(4, 13, 2) : Rec(5, 4, 2) : Rec(998, 3, 2) : Rec(999, 14, 14)
+            b(0) = 0 : b(1) = 4 : b(2) = 1
+            f.LoadtoFrame()
+            Dim Rows = Function() Enumerable.Range(0, 7).Select(Function(k) CStr(f.DataGridView.Rows(k).Cells(1).Value)).ToArray()
+            Assert.Equal({"Power Off", "Program  1 Finished", "Program  1 Started", "Power On", "Paused Programs", "Unpaused Programs", ""}, Rows())
+            Assert.Equal("02:05PM", f.DataGridView.Rows(3).Cells(2).Value)
+            Assert.Equal(" February 1", f.DataGridView.Rows(3).Cells(3).Value)
+            b(2) = 0
+            f.LoadtoFrame()
+            Assert.Equal({"Power Off", "Program  1 Finished", "Program  1 Started", "", "", "", ""}, Rows())
+        End Using
+    End Sub
+
+    ' A bootloader stage-3 reply (protocol.md section 7.7) with the given page sum, as the stand-in frames it.
+    Private Shared Function Stage3(ByVal sum As Integer) As Byte()
+        Dim Q As New List(Of Integer) From {63, 48, 63, 0, 8, 27, 3}
+        Q.AddRange((sum.ToString("X4") & "02").Select(Function(c) AscW(c)))
+        Dim T As Integer = Q.Sum()
+        Dim W As List(Of Byte) = Q.Select(Function(v) CByte(v + 20)).ToList()
+        W.AddRange({CByte(T \ 200 + 20), CByte(T Mod 200 + 20), 254, 254})
+        Return W.ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Firmware_FieldsParsedPageSummedAndResentOnAMismatch()
+        Using u As New Ui(MyProject.Forms)
+            Dim m As Main = u.Start()
+            Ui.Call(m, "UpdateFirmwareToolStripMenuItem1_Click")
+            ' Page 2: header field 101 (byte 2), fields 142, 999 (out of range: 255), 100, then the
+            ' line ends (missing fields: 255).
+            m.ProgramString = {Nothing, "S0101", "S0101 142 999 100", "S0101"}
+            m.MasterProcess = True
+            For Each v In {"BlockMax", "HeaderCounter", "lastPage"} : SetField(m, v, 3) : Next
+            SetField(m, "ResendFlg", 1)
+            Dim Sum As Integer = (2 + 42 + 255 + 0 + 1021 * 255) And &HFFFF
+            Dim Sent = Function() Ui.Fetch(m, "TxSumcheck2") * 256 + Ui.Fetch(m, "TxSumcheck1")
+            Ui.Call(m, "HeaderSubroutine")
+            WaitUntil(Function() Not m.Block_Timer.Enabled)
+            Assert.Equal(Sum, Sent())
+            Dim f As Byte() = Stage3(Sum - 1)
+            Ui.Call(m, "FrameReceived", f, f.Length - 1)
+            Assert.Equal(1, CInt(Ui.Fetch(m, "SumCheckError")))
+            WaitUntil(Function() Not m.Block_Timer.Enabled And CInt(Ui.Fetch(m, "ResendFlg")) = 0)
+            Assert.Equal(2, CInt(Ui.Fetch(m, "HeaderCounter"))) ' the same page again
+            Assert.Equal(Sum, Sent())
+            f = Stage3(Sum)
+            Ui.Call(m, "FrameReceived", f, f.Length - 1)
+            WaitUntil(Function() Not m.Block_Timer.Enabled And CInt(Ui.Fetch(m, "ResendFlg")) = 0)
+            Assert.Equal(1, CInt(Ui.Fetch(m, "HeaderCounter")))
+            Assert.Equal(2, CInt(Ui.Fetch(m, "lastPage")))
+            m.MasterProcess = False
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SendCommand_GroupTakesNamedMembersOnly_UnansweredRetriedThenError()
+        Using u As New Ui(MyProject.Forms)
+            Dim m As Main = u.Start()
+            Named(m, 6, "", "A") : m.GroupB(6) = "A"
+            Named(m, 8, "Eight", "A")
+            Dim f = MyProject.Forms.SendCommand
+            f.MdiParent = m : f.Show()
+            f.SendCommandList(New Byte(7) {}, 7, 2)
+            Assert.Equal("There is no controller assigned with this group", f.Text)
+            Assert.False(f.SendCommandTimer.Enabled)
+            f.SendCommandTimer.Interval = 50
+            f.SendCommandList(New Byte(7) {}, 7, 1)
+            WaitUntil(Function() f.ResultText.Text.Contains("Section End"))
+            Assert.Contains("Sending command to Eight Error!", f.ResultText.Text)
+            Assert.Equal(3, Split(f.ResultText.Text, vbLf).Length) ' "Please wait", the one controller, the end
+        End Using
+    End Sub
+
 End Class
