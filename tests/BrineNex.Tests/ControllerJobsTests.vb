@@ -80,7 +80,7 @@ Public Class ControllerJobsTests
     End Sub
 
     <Fact>
-    Public Sub QuickCommand_ToGroupSentWithRetriesAndEachControllerAcknowledged()
+    Public Sub QuickCommand_ToGroupSentToEachMemberAndAcknowledged()
         Using u As New Ui(MyProject.Forms), s As New StandIn()
             Dim m As Main = Connect(u, s)
             Named(m, 2, "Two", "A") : Named(m, 5, "Five", "A") : Named(m, 6, "Six", "")
