@@ -574,6 +574,7 @@ Partial Public Class Main
         TxBuffer(7) = 25
         TxBuffer(8) = 0
         TxBuffer(9) = 8
+        TxBuffer(3) = AddressScan
         TxBuffer(4) = 12
         TxBuffer(5) = Password1
         TxBuffer(6) = Password2

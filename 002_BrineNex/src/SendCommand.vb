@@ -286,8 +286,7 @@ NextCnt0:
     Private Sub CommandSet(ByVal sendAddress As Integer)
         Dim txData(18) As Byte
 
-        ' RequestAddress is set only by the database poll, so a command sent first carries 0 here.
-        txData(3) = CByte(RequestAddress)
+        txData(3) = CByte(sendAddress)
         txData(4) = 18
         txData(5) = Main.Password1
         txData(6) = Main.Password2
@@ -312,6 +311,7 @@ NextCnt0:
     Private Sub PinListSet(ByVal sendAddress As Integer)
         Dim txData(106) As Byte
         Dim cnt As Integer
+        txData(3) = CByte(sendAddress)
         txData(4) = 106
         txData(5) = Main.Password1
         txData(6) = Main.Password2
