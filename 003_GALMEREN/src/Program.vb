@@ -55,25 +55,29 @@ Public Class Program
     End Sub
 
     ''' <summary>
-    ''' calander edits the header of program CalPrg in ProgramBuffer; the form shows the result.
+    ''' calander edits the header of program CalPrg in ProgramBuffer. It is shown modeless: it
+    ''' disposes itself on closing, which under Mono would leave a modal loop running. When it is
+    ''' gone the form shows the result.
     ''' </summary>
     Private Sub HeaderBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeaderBtn.Click
         Dim Editor As New calander
-        Editor.ShowDialog()
-        Editor.Dispose()
-        LoadProgramHeader()
-        LoadWater()
+        AddHandler Editor.Disposed, AddressOf Editor_Disposed
+        Editor.Show()
     End Sub
 
     ''' <summary>
     ''' HydroTimeUpdate edits the hydrosector start times and spreads a total over stations for
-    ''' every program; it needs VolumetricFlg up to date.
+    ''' every program; it needs VolumetricFlg up to date. Modeless for the same reason as calander.
     ''' </summary>
     Private Sub HydroBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HydroBtn.Click
         Dim Editor As New HydroTimeUpdate
         LoadProgramHeader()
-        Editor.ShowDialog()
-        Editor.Dispose()
+        AddHandler Editor.Disposed, AddressOf Editor_Disposed
+        Editor.Show()
+    End Sub
+
+    Private Sub Editor_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+        If IsDisposed Then Exit Sub
         LoadProgramHeader()
         LoadWater()
     End Sub
