@@ -422,8 +422,8 @@ Partial Public Class Main
                 ReadWriteFlg = 1
                 LogEEPROM_Flg = 0
                 StopButton.Visible = True
-                ' Program reads cover pages 3 to 23. These must be set before ReadStartup, which
-                ' copies them into the progress bar.
+                ' Program reads ask for pages 4 to 22: the timer adds 1 before each request and stops
+                ' at 23. These must be set before ReadStartup, which copies them into the progress bar.
                 EEPROM_Page = 3
                 EEPROM_Max = 23
                 ReceveData = 1
