@@ -28,13 +28,12 @@ Public Class ProgramListTests
         Ui.Pump(50)
     End Sub
 
-    ''' <summary>Program 2 gets a station time in the grid, a calendar day and start and a hydrosector start.</summary>
+    ''' <summary>Program 2 gets a calendar day, a hydrosector start, an hour spread over stations 7 and 8, and a station time in the grid.</summary>
     Private Shared Function EditProgram2(ByVal m As Main) As Program
+        m.WiringListBuffers(1) = 7 : m.WiringListBuffers(2) = 8
         Ui.Call(m, "ProgramListToolStripMenuItem_Click")
         Dim p As Program = MyProject.Forms.Program
         p.ProgramBox.SelectedIndex = 1
-        p.WaterGrid.Rows(4).Cells(2).Value = "42"
-        Ui.Call(p, "WaterGrid_CellEndEdit", p.WaterGrid, New DataGridViewCellEventArgs(2, 4))
         WithDialog(p, "HeaderBtn_Click", "calander", Sub(c)
                                              Ui.Fetch(c, "CheckBox3").Checked = True
                                              Ui.Fetch(c, "CheckBox1").Checked = True
@@ -46,8 +45,14 @@ Public Class ProgramListTests
                                             Ui.Fetch(h, "htxt1").Text = "3"
                                             Ui.Fetch(h, "mtxt1").Text = "15"
                                             Ui.Fetch(h, "aml1").Text = "PM"
+                                            Ui.Fetch(h, "ComboBox4").SelectedIndex = 6
+                                            Ui.Fetch(h, "ComboBox3").SelectedIndex = 7
+                                            Ui.Fetch(h, "HrTxt2").Text = "1"
+                                            Ui.Call(h, "Button2_Click")
                                             Ui.Call(h, "Button1_Click")
                                         End Sub)
+        p.WaterGrid.Rows(4).Cells(2).Value = "42"
+        Ui.Call(p, "WaterGrid_CellEndEdit", p.WaterGrid, New DataGridViewCellEventArgs(2, 4))
         Return p
     End Function
 
@@ -60,6 +65,8 @@ Public Class ProgramListTests
         Assert.Equal("Enabled", p.HeaderGrid.Rows(1).Cells(14).Value)
         Assert.Contains("15:15:00", p.HydroLabel.Text)
         Assert.Equal(42, p.WaterGrid.Rows(4).Cells(2).Value)
+        Assert.Equal({0, 30, 0}, {m.ProgramBuffer(216 + 288 + 18), m.ProgramBuffer(216 + 288 + 19), m.ProgramBuffer(216 + 288 + 20)})
+        Assert.Equal(30, p.WaterGrid.Rows(7).Cells(2).Value)
     End Sub
 
     <Fact>
