@@ -7,7 +7,11 @@ dotnet build all.slnx -nologo -v q || exit 1
 runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe
 passed=0; failed=0
 for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
-  out=$(LD_PRELOAD=$PWD/stubs/ptyline/libptyline.so timeout 1200 xvfb-run -a mono "$runner" "$dll" -parallel none -verbose 2>&1)
+  for try in 1 2 3; do  # xvfb-run -a now and then fails to start its X server: start it again
+    out=$(LD_PRELOAD=$PWD/stubs/ptyline/libptyline.so timeout 1200 xvfb-run -a mono "$runner" "$dll" -parallel none -verbose 2>&1)
+    echo "$out" | grep -q "Xvfb failed to start" || break
+    sleep 2
+  done
   echo "$out"
   line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
   t=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/'); f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); e=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')

@@ -1,12 +1,10 @@
-' The program list of BrineNex: the Program form and its calendar and hydro-time dialogs edit
+' The program list of both programs (this file is linked into GALMEREN.Tests): the Program form and its calendar and hydro-time dialogs edit
 ' ProgramBuffer; a write to the controller stand-in and a read back bring the same values. A read
 ' covers ProgramBuffer 0..4095 only (pages 4..22), a write 0..5823, so the values tested lie below
 ' 4096.
 Imports System.Reflection
 Imports Xunit
-Imports BrineNex.My
 
-<Collection("BrineNex")>
 Public Class ProgramListTests
 
     Private Shared Sub SetField(ByVal m As Object, ByVal name As String, ByVal v As Object)
@@ -103,7 +101,8 @@ Public Class ProgramListTests
             WaitFor(u, "Writing Program List Success")
             Ui.Pump(500)
             Assert.Equal(sent + 26, s.Logged("cmd 21 len 244 "))
-            Assert.Equal(3, s.Logged("cmd 104/7 len 21 "))
+            ' BrineNex follows a program write with the 100 % command three times; GALMEREN never had it.
+            Assert.Equal(If(GetType(Main).Namespace = "BrineNex", 3, 0), s.Logged("cmd 104/7 len 21 "))
             Array.Clear(m.ProgramBuffer, 0, m.ProgramBuffer.Length)
             p.LoadProgramHeader()
             Ui.Call(p, "ReadBtn_Click")
