@@ -14,7 +14,7 @@ Public Class InputFrm
             InputLabel.Location = New Point(12 + ((i - 1) \ 17) * 170, 14 + ((i - 1) Mod 17) * 26)
             InputLabel.Size = New Size(70, 20)
             InputBox(i) = New NumericUpDown()
-            InputBox(i).Maximum = 255
+            InputBox(i).Maximum = 232
             InputBox(i).Location = New Point(85 + ((i - 1) \ 17) * 170, 12 + ((i - 1) Mod 17) * 26)
             InputBox(i).Size = New Size(70, 20)
             Me.Controls.Add(InputLabel)

@@ -497,6 +497,7 @@ Public Class LogFile
                         FmLl = "D:D"
                         HeadStr = "Date"
                 End Select
+                .Range(startterm).Select() : .ActiveCell.FormulaR1C1 = HeadStr
 
             Next
 

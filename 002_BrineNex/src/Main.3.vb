@@ -133,7 +133,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub ControllerCombo_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ControllerCombo.MouseClick
+    Private Sub ControllerCombo_MouseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControllerCombo.MouseClick, ControllerCombo.DropDown
         Dim Counter As Integer
 
         ControllerCombo.Items.Clear()
@@ -206,6 +206,8 @@ Partial Public Class Main
     End Sub
 
     Private Sub ControllerScanToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
+        If ToolStripMenuItem2.Checked = False Then PictureClick()
+        PictureFrm.InitialiseScan()
     End Sub
 
     Private Sub UpdateDatabaseMain(ByVal DatabaseAddress As Integer)

@@ -92,6 +92,7 @@ Partial Public Class Main
         Next
 
         LoadControllers()
+        ControllerCombo_MouseClick(ControllerCombo, EventArgs.Empty)
         LoadCntrPosition()
         LoadControllerNotes()
         LoadETlog()

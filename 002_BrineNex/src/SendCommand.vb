@@ -349,6 +349,7 @@ NextCnt0:
         ' Marking this controller 254 removes it from further resends. Once nothing is below 254,
         ' the timer stops and the final summary is written.
         ControllerAddress(add) = 254
+        StringResult(FeedAddress) = "Command sent to " & Main.Controller(FeedAddress) & "."
 
         add = 0
         For Cnt = 0 To 200
@@ -358,7 +359,6 @@ NextCnt0:
             SendCommandTimer.Stop()         ' stop send command timer
             StopSendCommand()
         Else
-            StringResult(FeedAddress) = "Command sent to " & Main.Controller(FeedAddress) & "."
             WriteMessage()
         End If
         '

@@ -107,6 +107,12 @@ Public Class WTfrm
         TxBuffer(15) = 13
         SetPAckGo()
     End Sub
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        TxBuffer(14) = &H32
+        TxBuffer(15) = 13
+        SetPAckGo()
+    End Sub
     Public Sub UpdateResult(ByVal data() As Byte)
         Dim tekst As String
         ' Bytes above 127 decode as '?', and the reply replaces the wait text.

@@ -86,6 +86,7 @@ Public Class comsettings
     End Sub
 
     Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        On Error Resume Next
         Call Main.CheckDRABETROPortUSB()
         ' An empty USBid means the controller was not found on USB.
         If Main.USBid = "" Then

@@ -275,7 +275,7 @@ Line1:
         AddController.MdiParent = Me
         AddController.Show()
     End Sub
-    Private Sub ControllerCombo_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ControllerCombo.MouseClick
+    Private Sub ControllerCombo_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ControllerCombo.MouseClick, ControllerCombo.DropDown
         ControllerCombo.Items.Clear()
 
         For C As Integer = 0 To 200

@@ -36,6 +36,7 @@ Partial Public Class Main
         Next
 
         LoadControllers()
+        ControllerCombo_MouseClick(ControllerCombo, EventArgs.Empty)
         LoadCntrPosition()
         LoadControllerNotes()
         LoadETlog()

@@ -40,6 +40,7 @@ Public Class ControllerJobsTests
             Assert.Equal("Log on Operator M", g.Rows(0).Cells(1).Value)
             Assert.Equal("", g.Rows(1).Cells(1).Value)
             Ui.Call(m, "ExportMenu_Click")
+            Assert.StartsWith("SNo.,Events,Time,Date", File.ReadAllText("Workbook1.csv"))
             Assert.Contains("Log on Operator M", File.ReadAllText("Workbook1.csv"))
         End Using
     End Sub
@@ -91,8 +92,8 @@ Public Class ControllerJobsTests
             Ui.Call(f, "Button1_Click")
             WaitUntil(Function() MyProject.Forms.SendCommand.ResultText.Text.Contains("Section End"))
             Dim r As String = MyProject.Forms.SendCommand.ResultText.Text
-            Assert.Contains("Two", r)
-            Assert.Contains("Five", r)
+            Assert.Contains("Command sent to Two.", r)
+            Assert.Contains("Command sent to Five.", r)
             Assert.DoesNotContain("Error", r)
             Assert.DoesNotContain("Six", r)
             Assert.DoesNotContain("Default", r)
@@ -111,7 +112,7 @@ Public Class ControllerJobsTests
             Ui.Call(MyProject.Forms.PasswordListFrm, "Button2_Click")
             WaitUntil(Function() MyProject.Forms.SendCommand.ResultText.Text.Contains("Section End"))
             Assert.DoesNotContain("Error", MyProject.Forms.SendCommand.ResultText.Text)
-            Assert.Contains("Sending PIN List to Four", MyProject.Forms.SendCommand.ResultText.Text)
+            Assert.Contains("Command sent to Four.", MyProject.Forms.SendCommand.ResultText.Text)
             Assert.Equal(1, s.Logged("cmd 28 len"))
         End Using
     End Sub
@@ -135,6 +136,10 @@ Public Class ControllerJobsTests
                 Assert.StartsWith("Scanned", g.Rows(r).Cells(3).Value)
                 Assert.StartsWith(" 0 0 0", g.Rows(r).Cells(4).Value)
             Next
+            MyProject.Forms.PictureFrm.Close()
+            m.ToolStripButton12.PerformClick()
+            WaitUntil(Function() s.Logged("cmd 25 ") = 4)
+            Assert.True(MyProject.Forms.PictureFrm.Visible)
         End Using
     End Sub
 

@@ -33,7 +33,7 @@ Public Class JobsTests
             Dim m As Main = u.Start()
             m.WiringListBuffers(1) = 9
             Dim combo As ComboBox = Ui.Fetch(m, "ControllerCombo")
-            Ui.Call(m, "ControllerCombo_MouseClick", combo, Nothing)
+            combo.DroppedDown = True
             Assert.Equal({"Alpha", "Echo"}, combo.Items.Cast(Of String))
             combo.SelectedIndex = 1
             Assert.Equal(5, m.Address)
@@ -60,6 +60,9 @@ Public Class JobsTests
             Assert.Equal("Beta", f.DataGridView2.Rows(0).Cells(1).Value)
             f.Button1.PerformClick()
             Assert.Equal("Beta;123456;0123456789ABCDEF;A;;;;", File.ReadAllLines(Root & "controller.txt")(1))
+            Dim combo As ComboBox = Ui.Fetch(m, "ControllerCombo")
+            combo.DroppedDown = True
+            Assert.Equal({"Default", "Beta"}, combo.Items.Cast(Of String))
             m = u.Restart()
             Assert.Equal({"Beta", "123456", "0123456789ABCDEF", "A", "a"}, {m.Controller(1), m.DevicePassword(1), m.DeviceID(1), m.GroupA(1), m.GroupB(1)})
         End Using
@@ -174,6 +177,8 @@ Public Class JobsTests
                 Dim m As Main = u.Start()
                 Ui.Call(m, "OptionsToolStripMenuItem_Click")
                 Dim c = MyProject.Forms.comsettings
+                c.Button1.PerformClick()
+                Assert.Equal("DRABETRO50 not Connected", u.Messages.Last())
                 Assert.Equal(IO.Ports.SerialPort.GetPortNames(), c.cbbCOMPorts.Items.Cast(Of String))
                 c.cbbCOMPorts.Text = a
                 c.btnConnect.PerformClick()

@@ -88,6 +88,7 @@ Public Class ListJobsTests
             For i = 1 To 34
                 boxes(i).Value = i + 100
             Next
+            boxes(34).Value = boxes(34).Maximum ' the highest value a frame byte carries
             u.Answer = DialogResult.No
             Ui.Call(f, "WriteBtn_Click")
             Ui.Pump(1500)
@@ -101,7 +102,7 @@ Public Class ListJobsTests
             Ui.Call(f, "ReadBtn_Click")
             WaitFor(u, "Reading Input List Success")
             Assert.Equal(101D, boxes(1).Value)
-            Assert.Equal(134D, boxes(34).Value)
+            Assert.Equal(232D, boxes(34).Value)
         End Using
     End Sub
 
@@ -153,7 +154,7 @@ Public Class ListJobsTests
             Dim m As Main = Connect(u, s)
             Ui.Call(m, "ToolStripMenuItem1_Click")
             Dim combo As ComboBox = Ui.Fetch(m, "ControllerCombo")
-            Ui.Call(m, "ControllerCombo_MouseClick", combo, Nothing)
+            combo.DroppedDown = True
             m.WiringListBuffers(5) = 42
             m.WriteWiringlistClick()
             WaitFor(u, "Writing Wiring List Success")

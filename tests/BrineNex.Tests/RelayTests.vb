@@ -94,8 +94,8 @@ Public Class RelayTests
             Ui.Call(m, "WeatherTerminalToolStripMenuItem_Click")
             Dim f = MyProject.Forms.WTfrm
             f.WeatherCombo.SelectedIndex = 0
-            Until(Function() f.TextBox1.Text.Contains("RAIN="), Sub() Ui.Call(f, "Button1_Click"))
-            Assert.Contains("MENU 1", f.TextBox1.Text)
+            Until(Function() f.TextBox1.Text.Contains("RAIN="), Sub() f.Button9.PerformClick()) ' Set Clock
+            Assert.Contains("MENU 2", f.TextBox1.Text)
             Assert.Equal(Relay.WeatherPort, m.WeatherPort(0))
         End Using
     End Sub

@@ -62,7 +62,7 @@ Public Class RulesTests
             File.WriteAllText(Root & "controller.txt", String.Concat(Enumerable.Repeat(vbCrLf, 200)) & "Last;;;;;;;" & vbCrLf)
             Dim m As Main = u.Start()
             Dim combo As ComboBox = Ui.Fetch(m, "ControllerCombo")
-            Ui.Call(m, "ControllerCombo_MouseClick", combo, Nothing)
+            combo.DroppedDown = True
             combo.SelectedIndex = 0
             Assert.Equal(200, m.Address)
             m.WiringListBuffers(3) = 77

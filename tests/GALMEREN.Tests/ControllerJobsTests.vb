@@ -46,6 +46,7 @@ Public Class ControllerJobsTests
             Assert.Equal("Log on Operator M", g.Rows(0).Cells(1).Value)
             Assert.Equal("", g.Rows(1).Cells(1).Value)
             Ui.Call(m, "ExportMenu_Click")
+            Assert.StartsWith("SNo.,Events,Time,Date", File.ReadAllText("Workbook1.csv"))
             Assert.Contains("Log on Operator M", File.ReadAllText("Workbook1.csv"))
         End Using
     End Sub

@@ -33,7 +33,7 @@ Public Class JobsTests
             m.ProgramBuffer(5999) = 7
             m.WiringListBuffers(96) = 9
             Dim combo As ComboBox = Ui.Fetch(m, "ControllerCombo")
-            Ui.Call(m, "ControllerCombo_MouseClick", combo, Nothing)
+            combo.DroppedDown = True
             Assert.Equal({"Alpha", "Beta"}, combo.Items.Cast(Of String))
             combo.SelectedIndex = 1
             Assert.Equal(1, m.Address)
@@ -62,6 +62,9 @@ Public Class JobsTests
             Assert.Equal("Beta", f.DataGridView2.Rows(0).Cells(1).Value)
             f.Button1.PerformClick()
             Assert.Equal("Beta;123456;0123456789ABCDEF;;;;A;", File.ReadAllLines(Root & "controller.txt")(1))
+            Dim combo As ComboBox = Ui.Fetch(m, "ControllerCombo")
+            combo.DroppedDown = True
+            Assert.Equal({"Default", "Beta"}, combo.Items.Cast(Of String))
             m = u.Restart()
             Assert.Equal({"Beta", "123456", "0123456789ABCDEF", "a", "A"}, {m.Controller(1), m.DevicePassword(1), m.DeviceID(1), m.GroupA(1), m.GroupD(1)})
         End Using
