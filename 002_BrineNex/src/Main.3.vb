@@ -206,8 +206,6 @@ Partial Public Class Main
     End Sub
 
     Private Sub ControllerScanToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
-        If ToolStripMenuItem2.Checked = False Then PictureClick()
-        PictureFrm.InitialiseScan()
     End Sub
 
     Private Sub UpdateDatabaseMain(ByVal DatabaseAddress As Integer)

@@ -136,10 +136,6 @@ Public Class ControllerJobsTests
                 Assert.StartsWith("Scanned", g.Rows(r).Cells(3).Value)
                 Assert.StartsWith(" 0 0 0", g.Rows(r).Cells(4).Value)
             Next
-            MyProject.Forms.PictureFrm.Close()
-            m.ToolStripButton12.PerformClick()
-            WaitUntil(Function() s.Logged("cmd 25 ") = 4)
-            Assert.True(MyProject.Forms.PictureFrm.Visible)
         End Using
     End Sub
 
