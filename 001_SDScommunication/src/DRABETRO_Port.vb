@@ -101,13 +101,12 @@ L0:
     End Function
     Function CheckDRABETROPort() As String
         Dim device As ManagementObject
-        Dim Searcher As New ManagementObjectSearcher("Select * from Win32_SerialPort")
+        Using Searcher As New ManagementObjectSearcher("Select * from Win32_SerialPort")
 
         Dim dev As String
         Dim com As String
         Dim port As String
-        Dim Collection As ManagementObjectCollection
-        Collection = Searcher.Get
+        Using Collection As ManagementObjectCollection = Searcher.Get
         For Each device In Collection
             dev = device.Properties("DeviceID").value
             com = device.Properties("Name").value
@@ -120,6 +119,8 @@ L0:
                 dev = ""
             End If
         Next
+        End Using
+        End Using
         Return ""
     End Function
     Function DirectWrite(ByVal ControlerAddress As Byte(), ByVal Lenght As Integer) As Boolean
@@ -127,6 +128,9 @@ L0:
 
         If serialPort.IsOpen = True Then
             serialPort.Write(ControlerAddress, 0, Lenght)
+            DirectWrite = True
+        Else
+            DirectWrite = False
         End If
     End Function
 

@@ -79,7 +79,7 @@ Public Class DRABETRO_PORT_Tests
     <Fact>
     Public Sub DirectWriteAndDirectRead_PassText()
         Port.OpenPorts(LineA, 9600)
-        Port.DirectWrite(Encoding.ASCII.GetBytes("HELLO"), 5)
+        Assert.True(Port.DirectWrite(Encoding.ASCII.GetBytes("HELLO"), 5))
         Assert.Equal("HELLO", Encoding.ASCII.GetString(ReadOther(5)))
         Other.Write("WORLD")
         WaitForBytes(5)
