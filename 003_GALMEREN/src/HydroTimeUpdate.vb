@@ -109,7 +109,7 @@ Public Class HydroTimeUpdate
         textboxCurrent.Select()
     End Sub
     ''' <summary>
-    ''' Any checkbox change refreshes all four rows. Re-checking a row resets its hour to "12".
+    ''' Any checkbox change refreshes all four rows. Re-checking a row resets that row's hour to "12".
     ''' </summary>
     Private Sub StartCheckChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim i As Integer
@@ -117,7 +117,7 @@ Public Class HydroTimeUpdate
             If StartTimeCheck(i).Checked = False Then
                 StartHour(i).Enabled = False : StartMinute(i).Enabled = False : StartSecond(i).Enabled = False : HydroLabel(i).Visible = True
             Else
-                HydroLabel(i).Visible = False : StartHour(i).Enabled = True : StartHour(i).Text = "12"
+                HydroLabel(i).Visible = False : StartHour(i).Enabled = True : If StartTimeCheck(i) Is sender Then StartHour(i).Text = "12"
                 StartMinute(i).Enabled = True : StartSecond(i).Enabled = True : AmPm(i).Visible = True
             End If
         Next

@@ -274,15 +274,15 @@ Public Class calander
 
         'Master Pump  0 to 98 / 99 OFF
         UnitAddress = PrgNo + 115
-        ' The lists hold 00 to 98, so the index equals the pump number. 99 and above leave the box
-        ' showing whatever it already had.
-        If (Main.ProgramBuffer(UnitAddress) < 99) Then
+        ' The lists hold 00 to 98 and OFF, so the index equals the stored value. Above 99 the box
+        ' keeps whatever it already had.
+        If (Main.ProgramBuffer(UnitAddress) < 100) Then
             MasterPumpBox.SelectedIndex = Main.ProgramBuffer(UnitAddress)
         End If
 
         'Add Pump   0 to 98 / 99 OFF        
         UnitAddress = PrgNo + 124
-        If (Main.ProgramBuffer(UnitAddress) < 99) Then
+        If (Main.ProgramBuffer(UnitAddress) < 100) Then
             ApumpBox.SelectedIndex = Main.ProgramBuffer(UnitAddress)
         End If
 
@@ -561,6 +561,7 @@ L0:
             ' Checking a start resets its hour to 12. Unchecking only shows NONE and leaves the
             ' fields enabled.
             StartHour(0).Text = "12"
+            StartHour(0).Enabled = True : StartMinute(0).Enabled = True : StartSecond(0).Enabled = True
         Else
             HydroLabel(0).Visible = False
             StartHour(0).Enabled = True
@@ -578,6 +579,7 @@ L0:
             HydroLabel(1).Text = "HYDROSECTOR"
             HydroLabel(1).Visible = True
             StartHour(1).Text = "12"
+            StartHour(1).Enabled = True : StartMinute(1).Enabled = True : StartSecond(1).Enabled = True
         Else
             HydroLabel(1).Visible = False
             StartHour(1).Enabled = True
@@ -594,6 +596,7 @@ L0:
             HydroLabel(2).Text = "HYDROSECTOR"
             HydroLabel(2).Visible = True
             StartHour(2).Text = "12"
+            StartHour(2).Enabled = True : StartMinute(2).Enabled = True : StartSecond(2).Enabled = True
         Else
             HydroLabel(2).Visible = False
             StartHour(2).Enabled = True
@@ -610,6 +613,7 @@ L0:
             HydroLabel(3).Text = "HYDROSECTOR"
             HydroLabel(3).Visible = True
             StartHour(3).Text = "12"
+            StartHour(3).Enabled = True : StartMinute(3).Enabled = True : StartSecond(3).Enabled = True
         Else
             HydroLabel(3).Visible = False
             StartHour(3).Enabled = True

@@ -139,6 +139,32 @@ Public Class JobsTests
         End Using
     End Sub
 
+    ' Program 1: master pump OFF (99), hydrosector on with its first start off (25), hydrosector
+    ' starts 1 and 2 on at 3 PM and 8 AM.
+    <Fact>
+    Public Sub ProgramDialogs_PumpOffAndLoadedHoursKept_TickedStartEditable()
+        Using u As New Ui(MyProject.Forms)
+            Dim m As Main = u.Start()
+            m.ProgramBuffer(115) = 99 : m.ProgramBuffer(196) = 1 : m.ProgramBuffer(0) = 25
+            m.ProgramBuffer(204) = 15 : m.ProgramBuffer(205) = 8 : m.ProgramBuffer(206) = 26 : m.ProgramBuffer(207) = 26
+            Ui.Call(m, "ProgramListToolStripMenuItem_Click")
+            Dim p = MyProject.Forms.Program
+            Ui.Call(p, "HeaderBtn_Click")
+            Dim c = Application.OpenForms.OfType(Of calander)().Single()
+            Assert.Equal("OFF", c.MasterPumpBox.Text)
+            Ui.Call(c.CheckBox15, "OnClick", EventArgs.Empty)
+            Assert.True(c.CheckBox15.Checked And c.htxt1.Enabled And c.mtxt1.Enabled And c.stxt1.Enabled)
+            Ui.Call(c, "Button1_Click")
+            Assert.Equal({99, 0}, {m.ProgramBuffer(115), m.ProgramBuffer(0)})
+            Ui.Call(p, "HydroBtn_Click")
+            Dim h = Application.OpenForms.OfType(Of HydroTimeUpdate)().Single()
+            Assert.Equal({"03", "08"}, {h.htxt1.Text, h.htxt2.Text})
+            h.CheckBox3.Checked = True
+            Ui.Call(h, "Button1_Click")
+            Assert.Equal({15, 8, 0}, {m.ProgramBuffer(204), m.ProgramBuffer(205), m.ProgramBuffer(206)})
+        End Using
+    End Sub
+
     <Fact>
     Public Sub WiringList_EditMarksDuplicatesAndSaves()
         Using u As New Ui(MyProject.Forms)
