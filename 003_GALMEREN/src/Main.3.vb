@@ -225,8 +225,8 @@ Error1:
             ' the wraps. For example, bytes 150 then 100 give sumchk1 = 50 and sumchk2 = 1.
             For i = 0 To Total Step 1
                 tempI = TxBu(i)
-                ' Values above 249 are counted and sent as zero.
-                If tempI > 249 Then
+                ' Values above 235 do not fit a byte with the offset: they are counted and sent as zero.
+                If tempI > 235 Then
                     tempI = 0
                 End If
                 sumchk1 = sumchk1 + tempI
@@ -273,7 +273,10 @@ Error1:
             ' The payload starts at TxBu(7) and lands one index later, which leaves bytes 6 and 7
             ' free for the checksum.
             For i = 7 To Total
-                TxBfst(i + 1) = TxBu(i) + tempB
+                ' As in the serial frame, values above 235 go out as zero.
+                tempI = TxBu(i)
+                If tempI > 235 Then tempI = 0
+                TxBfst(i + 1) = tempI + tempB
             Next
             Total = Total + 2
             ' After Total += 2 this sums payload bytes 8 to the old Total + 1, with the offset of

@@ -27,6 +27,12 @@ Public Class WifiConfig
         Dim DevicePassword_Str() As Byte = System.Text.Encoding.UTF8.GetBytes(TextBox_Password.Text)
 
 
+        ' Each field has a fixed slot; a longer one would run into the next field, so nothing is sent.
+        If SSID_Str.Length > 32 Or Passkey_Str.Length > 32 Or ServerIP_Str.Length > 26 Or DeviceID_Str.Length > 16 Then
+            MsgBox("SSID and passkey take up to 32 bytes, server 26 and device ID 16")
+            Exit Sub
+        End If
+
         Dim Index As Integer
 
         Index = 9

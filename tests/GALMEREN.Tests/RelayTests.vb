@@ -37,6 +37,15 @@ Public Class RelayTests
             m.ReadWiringlistClick()
             WaitFor(u, "Reading Wiring List Success")
             Assert.Equal(17, CInt(m.WiringListBuffers(96)))
+            ' The controller config through the relay: the SSID's Korean letter starts with byte 237.
+            Ui.Call(m, "ServerConfigToolStripMenuItem_Click")
+            MyProject.Forms.WifiConfig.TextBox_SSID.Text = "Farm 한"
+            Ui.Call(MyProject.Forms.WifiConfig, "Button_Write_Click")
+            Dim t As Date = Now.AddSeconds(10)
+            While r.Logged("cmd 30 ") = 0 And Now < t
+                Ui.Pump(50)
+            End While
+            Assert.Equal(1, r.Logged("cmd 30 "))
         End Using
     End Sub
 
@@ -61,6 +70,12 @@ Public Class RelayTests
                 Ui.Pump(50)
             End While
             Assert.Equal(8, CInt(Ui.Fetch(m, "SerialBuffer")(4))) ' the acknowledgement of 30 was read
+            ' A 40-character passkey does not fit its 32 bytes: refused, nothing sent.
+            f.TextBox_WifiPasskey.Text = New String("k"c, 40)
+            Ui.Call(f, "Button_Write_Click")
+            Ui.Pump(1000)
+            Assert.StartsWith("SSID and passkey take up to 32 bytes", u.Messages.Last())
+            Assert.Equal(1, s.Logged("cmd 30 "))
         End Using
     End Sub
 
