@@ -445,11 +445,9 @@ Error1:
         Try
             clientSocket.EndConnect(ar)
             ServerConnectFlg = True
-            Label_ServerIndication.BackColor = Color.Green
             clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
         Catch ex As Exception
             ServerConnectFlg = False
-            Label_ServerIndication.BackColor = Color.Red
         End Try
     End Sub
     Private Sub OnRecieve(ByVal ar As IAsyncResult)
@@ -460,7 +458,6 @@ Error1:
             ServerDataAvailableFlg = True
         Catch ex As Exception
             ServerConnectFlg = False
-            Label_ServerIndication.BackColor = Color.Red
         End Try
     End Sub
     Dim DviceTempId, password As String

@@ -9,7 +9,8 @@ Partial Public Class Main
     Dim ReceivedAddress As Integer
     ' Length of a weather text reply, set by the shared parser.
     Dim WeatherInputLenght As Integer
-    ' Set by OnRecieve on the socket thread; the chunk is handled here on the UI thread.
+    ' Set by OnRecieve on the socket thread; the chunk is handled here on the UI thread, and so is
+    ' the server lamp that OnConnect and OnRecieve leave to ServerConnectFlg.
     Dim ServerDataAvailableFlg As Boolean
     Dim ServerDataLen As Integer
 
@@ -20,6 +21,7 @@ Partial Public Class Main
     Private Sub UpdateSerialDataTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateSerialDataTimer.Tick
         Dim rxData() As Byte
         Try
+            Label_ServerIndication.BackColor = If(ServerConnectFlg, Color.Green, Color.Red)
             If ServerDataAvailableFlg = True Then
                 ServerDataAvailableFlg = False
                 If ServerDataLen = 0 Then

@@ -29,6 +29,7 @@ Public Class RelayTests
             m.ReadWiringlistClick()
             WaitFor(u, "Reading Wiring List Success")
             Assert.Equal(Relay.ControllerPort, m.RemotePortId(0))
+            Assert.Equal(Color.Green, m.Label_ServerIndication.BackColor)
             For v = 1 To 96 : m.WiringListBuffers(v) = (v Mod 20) + 1 : Next
             m.WriteWiringlistClick()
             WaitFor(u, "Writing Wiring List Success")
