@@ -301,14 +301,13 @@ h:
 
         If i = 32 Then 'key remove
 
-            selectBitch = DataGridView2.CurrentCell.Value.ToString
+            ' The row's first column holds the controller's index (empty on a blank row).
+            selectBitch = DataGridView2.CurrentRow.Cells(0).Value.ToString
 
-            ' 300 is a not-found marker; any index of 201 or more skips the removal. If two
-            ' controllers share a name, the loop keeps the last match, so the highest index is
-            ' removed.
+            ' 300 is a not-found marker; any index of 201 or more skips the removal.
             KeySelectRemove = 300
             For i = 0 To 200 'search for Bitch
-                If selectBitch = Main.Controller(i) Then
+                If selectBitch = i.ToString Then
                     KeySelectRemove = i
                 End If
             Next

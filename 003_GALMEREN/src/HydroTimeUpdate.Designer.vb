@@ -803,7 +803,7 @@ Partial Class HydroTimeUpdate
         Me.SeTxt5.Name = "SeTxt5"
         Me.SeTxt5.Size = New System.Drawing.Size(23, 15)
         Me.SeTxt5.TabIndex = 401
-        Me.SeTxt5.Text = "000"
+        Me.SeTxt5.Text = "00"
         Me.SeTxt5.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'SeTxt4

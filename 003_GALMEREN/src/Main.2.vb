@@ -316,8 +316,9 @@ Line1:
     End Sub
 
     Private Sub ControllerCombo_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ControllerCombo.TextUpdate
-        ' Typed text is replaced at once, so the combo only accepts names chosen from the list.
-        ControllerCombo.Text = Controller(0)
+        ' Typed text is replaced at once by the active controller's name, so the combo only accepts
+        ' names chosen from the list.
+        ControllerCombo.Text = Controller(Address)
     End Sub
 
     Private Sub UpdateFirmwareToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateFirmwareToolStripMenuItem1.Click

@@ -189,7 +189,7 @@ Public Class SendCommand
                 ResultText.SelectionStart = 0
                 ResultText.Text = ResultText.Text & " Failed ! "
                 FaultFlag = ControllerAdCnt
-                ResultText.Select(ResultText.TextLength - 4, 4)
+                ResultText.Select(ResultText.TextLength - 10, 10)
                 ResultText.SelectionColor = Color.Red
             End If
 
@@ -291,7 +291,7 @@ Public Class SendCommand
                 ResultText.SelectionStart = 0
                 ResultText.Text = ResultText.Text & " Failed ! "
                 FaultFlag = 1
-                ResultText.Select(ResultText.TextLength - 8, 8)
+                ResultText.Select(ResultText.TextLength - 10, 10)
                 ResultText.SelectionColor = Color.Red
             End If
 
