@@ -10,10 +10,12 @@ Public Class WifiConfig
 
         Dim i As Integer
 
-        ' Bytes 0 to 122 start as spaces, so a field shorter than its slot is space-padded.
+        ' Bytes 0 to 122 start as spaces, so a field shorter than its slot is space-padded; byte 3
+        ' is the active controller's address, as in the other requests.
         For i = 0 To 122
             senddata(i) = &H20
         Next
+        senddata(3) = Main.Address
 
         senddata(7) = &H1E
         senddata(8) = &H0
