@@ -10,10 +10,12 @@ Public Class WifiConfig
 
         Dim i As Integer
 
-        ' Bytes 0 to 122 start as spaces, so a field shorter than its slot is space-padded.
+        ' Bytes 0 to 122 start as spaces, so a field shorter than its slot is space-padded; byte 3
+        ' is the active controller's address, as in the other requests.
         For i = 0 To 122
             senddata(i) = &H20
         Next
+        senddata(3) = Main.Address
 
         senddata(7) = &H1E
         senddata(8) = &H0
@@ -26,6 +28,12 @@ Public Class WifiConfig
         Dim DeviceID_Str() As Byte = System.Text.Encoding.UTF8.GetBytes(TextBox_DeviceID.Text)
         Dim DevicePassword_Str() As Byte = System.Text.Encoding.UTF8.GetBytes(TextBox_Password.Text)
 
+
+        ' Each field has a fixed slot; a longer one would run into the next field, so nothing is sent.
+        If SSID_Str.Length > 32 Or Passkey_Str.Length > 32 Or ServerIP_Str.Length > 26 Or DeviceID_Str.Length > 16 Then
+            MsgBox("SSID and passkey take up to 32 bytes, server 26 and device ID 16")
+            Exit Sub
+        End If
 
         Dim Index As Integer
 
