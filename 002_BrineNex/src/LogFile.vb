@@ -81,7 +81,7 @@ Public Class LogFile
         Rem-- find the top of buffer
         LogVerb = 0
         ' Bytes 0 and 1 give the record index of the log pointer, with byte 0 as the high part.
-        logpntr = (LogFileBuffer(0) * 255) + LogFileBuffer(1)
+        logpntr = (LogFileBuffer(0) * 256) + LogFileBuffer(1)
 
         lgstart = 0
         ' A non-zero byte 2 means the buffer holds older records past the pointer. Reading then
@@ -128,7 +128,7 @@ Public Class LogFile
                 Next
                 'now check or take remaining part of buffer 
                 If LogFileBuffer(2) > 0 Then           ' is buffer loaded with more data
-                    logpntr = (LogFileBuffer(0) * 256) + LogFileBuffer(1)
+                    If LogFileBuffer(1) > 0 Then logpntr = (LogFileBuffer(0) * 256) + LogFileBuffer(1)
                     logpntr = logpntr + 1
                     ' The second pass reads from the last record down to just above the pointer.
                     ' This picks up the older part of the buffer.
@@ -140,7 +140,7 @@ Public Class LogFile
                     Next
                 End If
             Else
-                For i = logpntr To lgstart
+                For i = logpntr To lgstart Step -1
                     z = i * 6
                     LogVerb = LogFileBuffer(z) : LogSub = LogFileBuffer(z + 1) : Day = LogFileBuffer(z + 2) : Month = LogFileBuffer(z + 3) : Hour = LogFileBuffer(z + 4) : Minute = LogFileBuffer(z + 5)
                     If Hour > 59 And Hour < 70 Then Hour = 1
@@ -216,7 +216,7 @@ Public Class LogFile
                         newLogPointer = 455
                     Else
                         If Month > K + 1 Then
-                            Y = 255
+                            Y = 510
                         Else
                             K = Month
                             newLogPointer = Y
@@ -228,7 +228,7 @@ Public Class LogFile
 
         If LogFileBuffer(0) = 2 Then
             Rem-- High Number Scann
-            For Z = 965 To 255
+            For Z = 710 To 765
                 bufloc = Z * 6
                 LogVerb = LogFileBuffer(bufloc) : Month = LogFileBuffer(bufloc + 1)
                 If LogVerb = 0 Or LogVerb > 31 Then Z = Z + 256
@@ -236,10 +236,10 @@ Public Class LogFile
                 If Month >= K And Month < 13 And LogVerb < 32 And LogVerb > 0 Then
                     If K = 0 Then
                         K = Month
-                        newLogPointer = 965
+                        newLogPointer = 710
                     Else
                         If Month > K + 1 Then
-                            Z = 255
+                            Z = 765
                         Else
                             K = Month
                             newLogPointer = Z

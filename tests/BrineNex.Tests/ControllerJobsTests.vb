@@ -215,6 +215,23 @@ Public Class ControllerJobsTests
             b(2) = 0
             f.LoadtoFrame()
             Assert.Equal({"Power Off", "Program  1 Finished", "Program  1 Started", "", "", "", ""}, Rows())
+            ' Pointer 1/4 is record 260. Pointers with a low byte 0 are found by the month run in the
+            ' records below the next high-byte step; a month jump ends that run.
+            Array.Clear(b, 0, b.Length) : Rec(259, 1, 2) : Rec(260, 13, 2) : b(0) = 1 : b(1) = 4
+            f.LoadtoFrame()
+            Assert.Equal("Power Off", Rows()(0))
+            Array.Clear(b, 0, b.Length) : b(0) = 1
+            For i = 256 To 300 : Rec(i, 1, 2) : Next
+            For i = 455 To 460 : Rec(i, 13, 2) : Next
+            b(460 * 6 + 1) = 4
+            f.LoadtoFrame()
+            Assert.Equal({"Power Off", "Power Off", "Power Off", "Power Off", "Power Off", "Program  1 Started"}, Rows().Take(6))
+            Array.Clear(b, 0, b.Length) : Rec(710, 1, 2) : Rec(711, 13, 2) : b(0) = 2
+            f.LoadtoFrame()
+            Assert.Equal("Power Off", Rows()(0))
+            b(2) = 1 ' wrapped: the older part follows once, from record 999 down to 712
+            f.LoadtoFrame()
+            Assert.Equal({"Power Off", "Program  1 Started", ""}, Rows().Take(3))
         End Using
     End Sub
 
