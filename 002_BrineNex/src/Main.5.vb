@@ -397,29 +397,28 @@ Partial Public Class Main
         ' This runs from 0 to 200, one short of the 0 to TotalController range used by the group
         ' loops.
         For tmp = 0 To 200
-            ' Rounding goes through the "00.00" text, so the values must have exactly two integer
-            ' digits. For example, 3.456 becomes "03.46", giving RF_1 = 3 and RF_2 = 46. A value
-            ' of 100 or more, or a negative one, shifts the characters that Substring reads.
+            ' Rounding goes through the "00.00" text: the whole part is what stands before the
+            ' last three characters. For example, 3.456 becomes "03.46", giving RF_1 = 3 and
+            ' RF_2 = 46, and 123.4 gives 123 and 40.
             sending_val = ControllerETBalance(tmp).ToString("00.00")
             ControllerETSendBuffer(tmp) = Double.Parse(sending_val)
             sending_val = ControllerRainfallBalance(tmp).ToString("00.00")
             ControllerRainfallSendBuffer(tmp) = Double.Parse(sending_val)
             sending_val = ControllerRainfallSendBuffer(tmp).ToString("00.00")
 
-            RF_2 = Convert.ToInt32(sending_val.Substring(3, 2))
-            RF_1 = Convert.ToInt32(sending_val.Substring(0, 2))
+            RF_2 = Convert.ToInt32(sending_val.Substring(sending_val.Length - 2, 2))
+            RF_1 = Convert.ToInt32(sending_val.Substring(0, sending_val.Length - 3))
 
 
             sending_val = ControllerETSendBuffer(tmp).ToString("00.00")
 
-            ET_2 = Convert.ToInt32((sending_val.Substring(3, 2)))
-            ET_1 = Convert.ToInt32(sending_val.Substring(0, 2))
+            ET_2 = Convert.ToInt32((sending_val.Substring(sending_val.Length - 2, 2)))
+            ET_1 = Convert.ToInt32(sending_val.Substring(0, sending_val.Length - 3))
             ' Only controllers whose rounded balance is non-zero get a frame. The balances are not
             ' cleared here, so every call resends the running totals.
             If RF_2 > 0 Or RF_1 > 0 Or ET_2 > 0 Or ET_1 > 0 Then
-                ' Every frame carries the selected Address in byte 3. The loop index tmp goes only
-                ' to MakeSumCheckAndsend.
-                TxBuffer(3) = Convert.ToByte(Address)
+                ' Each frame carries its controller's index tmp in byte 3.
+                TxBuffer(3) = Convert.ToByte(tmp)
                 TxBuffer(4) = &H12
                 TxBuffer(5) = 0
                 TxBuffer(6) = 0

@@ -199,6 +199,12 @@ Public Class RelayTests
             Assert.Equal("Success", m.ControllerEtresult(0))
             Ui.Call(m, "SendWeatherETandRainFall")
             Assert.Equal("Success", m.ControllerEtresult(0))
+            ' Each controller's frame is addressed to it, also with a balance of 100 or more.
+            m.ControllerETBalance(7) = 150.5 : m.ControllerRainfallBalance(7) = 2
+            Ui.Call(m, "SendWeatherETandRainFall")
+            Dim tx() As Byte = Ui.Fetch(m, "TxBuffer")
+            Assert.Equal({7, 29, 2, 0, 150, 50}, {tx(3), tx(7), tx(9), tx(10), tx(11), tx(12)}.Select(Function(v) CInt(v)))
+            Assert.Equal("None", m.ControllerEtresult(7))
         End Using
     End Sub
 
