@@ -563,7 +563,9 @@ portError:
             port = 10001
             Dim remoteEndPoint As New IPEndPoint(serverAddress, port)
             clientSocket = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
-            clientSocket.BeginConnect(remoteEndPoint, New AsyncCallback(AddressOf OnConnect), Nothing)
+            ' The send that follows a call from MakeSumCheckAndsend needs the connection open, so
+            ' this waits for it up to 2 s, the resend interval of the list reads.
+            clientSocket.BeginConnect(remoteEndPoint, New AsyncCallback(AddressOf OnConnect), Nothing).AsyncWaitHandle.WaitOne(2000)
         Catch e As Exception
             Dim g As Integer
 
