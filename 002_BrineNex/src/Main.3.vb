@@ -97,7 +97,9 @@ Partial Public Class Main
 
     Private Sub ExportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportMenu.Click
 
-        ' The export depends on the Name of the active child form.
+        ' The export depends on the Name of the active child form; with none open there is nothing
+        ' to export.
+        If ActiveMdiChild Is Nothing Then Exit Sub
         If (ActiveMdiChild.Name = "DatabaseFrm") Then
             DatabaseFrm.ExportExcel()
         End If

@@ -71,7 +71,7 @@ Partial Public Class Main
                 ReceveData = 1
                 Rx_FeedBack = 1
             End If
-            If ActiveMdiChild.Name = "SendCommand" Then
+            If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "SendCommand" Then
                 For CommandFeedBack = 0 To 200
                     If ReceivedAddress = RemotePortId.Item(CommandFeedBack) Then
                         SendCommand.FeedBackExecute(CommandFeedBack)

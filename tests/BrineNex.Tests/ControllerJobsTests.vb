@@ -232,6 +232,9 @@ Public Class ControllerJobsTests
             b(2) = 1 ' wrapped: the older part follows once, from record 999 down to 712
             f.LoadtoFrame()
             Assert.Equal({"Power Off", "Program  1 Started", ""}, Rows().Take(3))
+            f.Close() : Ui.Pump(100)
+            m.ExportMenu.PerformClick() ' still enabled, with no window open: nothing to export
+            Assert.False(File.Exists("Workbook1.csv"))
         End Using
     End Sub
 
