@@ -72,7 +72,8 @@ Public Class JobsTests
     Public Sub SystemSettings_SavedAndLoadedNextStart()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            Ui.Call(m, "SettingsToolStripMenuItem_Click")
+            Ui.Call(m, "ProcessCmdKey", Message.Create(m.Handle, &H100, IntPtr.Zero, IntPtr.Zero), Keys.Control Or Keys.Alt Or Keys.S) ' its own shortcut, not Save's
+            Assert.True(m.SettingsToolStripMenuItem.Checked)
             Dim f = MyProject.Forms.SystemSettingForm
             f.GroupTextBoxA.Text = "North"
             f.RadioButton3.Checked = True
