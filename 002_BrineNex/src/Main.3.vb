@@ -175,9 +175,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub ControllerCombo_TextUpdate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControllerCombo.TextUpdate
-        ' Any typed text is replaced by slot 0's name, so the selection can only change through
-        ' the list.
-        ControllerCombo.Text = Controller(0)
+        ' Any typed text is replaced by the active controller's name, so the selection can only
+        ' change through the list.
+        ControllerCombo.Text = Controller(Address)
     End Sub
 
     Private Sub UpdateFirmwareToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateFirmwareToolStripMenuItem1.Click

@@ -192,8 +192,9 @@ Partial Public Class Main
             For i = 0 To Total
 
                 segment = TxBu(i)
-                ' Bytes above 249 count as 0 in the sum and go out as 20.
-                If segment > 249 Then
+                ' Bytes above 235 do not fit a byte with the offset: they count as 0 in the sum and
+                ' go out as 20.
+                If segment > 235 Then
                     segment = 0
                 End If
                 TxSumcheck1 = TxSumcheck1 + segment
@@ -243,7 +244,10 @@ Partial Public Class Main
             ' the checksum at 6 and 7.
             For i = 7 To Total
 
-                TempTxBu(i + 1) = TxBu(i) + SumChk
+                ' As in the serial frame, bytes above 235 go out as 20.
+                segment = TxBu(i)
+                If segment > 235 Then segment = 0
+                TempTxBu(i + 1) = segment + SumChk
 
             Next
             ' From here Total indexes the 254 terminator, and Total+1 bytes are sent.
@@ -423,7 +427,9 @@ portError:
 
     End Sub
     Private Sub Sec_Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Sec_Timer.Tick
-
+        ' The server lamp follows ServerConnectFlg here, on the UI thread, since OnConnect and
+        ' OnRecieve run on socket threads.
+        Label_ServerIndications.BackColor = If(ServerConnectFlg, Color.Green, Color.Red)
 
         If StartUpTimer < 60 Then
             StartUpTimer = StartUpTimer + 1
@@ -579,11 +585,9 @@ portError:
         Try
             clientSocket.EndConnect(ar)
             ServerConnectFlg = True
-            Label_ServerIndications.BackColor = Color.Green
             clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
         Catch ex As Exception
             ServerConnectFlg = False
-            Label_ServerIndications.BackColor = Color.Red
 
         End Try
 
@@ -600,7 +604,6 @@ portError:
             ServerDataAvailableFlg = True
         Catch ex As Exception
             ServerConnectFlg = False
-            Label_ServerIndications.BackColor = Color.Red
 
         End Try
     End Sub
@@ -949,8 +952,9 @@ errortrap:
             SerialPort1.Write(ControlerAddress, 0, Lenght)
             ComTimerExpire = 500
             CommTimer.Start()
+            Return True
         End If
-        Return Nothing
+        Return False
     End Function
 
 

@@ -84,6 +84,10 @@ Public Class RelayTests
             Assert.Equal({"FieldNet", "secret99", "127.0.0.1", Relay.ControllerID},
                          {r.State("controller.txt", "ssid").Trim(), r.State("controller.txt", "passkey").Trim(), r.State("controller.txt", "server").Trim(), r.State("controller.txt", "wifiid")})
             Assert.Equal(1, r.Logged("-> FD 16 1E 16 ")) ' the controller's acknowledgement to the program
+            Assert.Equal(Color.Green, m.Label_ServerIndications.BackColor)
+            ' The SSID's Korean letter starts with byte 237, which goes out as zero.
+            f.TextBox_SSID.Text = "Farm 한"
+            Until(Function() r.State("controller.txt", "ssid").StartsWith("Farm"), Sub() Ui.Call(f, "Button_Write_Click"))
         End Using
     End Sub
 
