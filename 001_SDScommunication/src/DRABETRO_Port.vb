@@ -56,10 +56,10 @@ L0:
         Return True
 
     End Function
-    Function PortWrite(ByVal Message As Byte(), ByVal Lenght As Integer, ByVal ControllerAddress As Integer) As Boolean
+    Function PortWrite(ByVal Message As Byte(), ByVal Length As Integer, ByVal ControllerAddress As Integer) As Boolean
 
         If serialPort.IsOpen = True Then
-            serialPort.Write(Message, 0, Lenght)
+            serialPort.Write(Message, 0, Length)
             PortWrite = True
         Else
             PortWrite = False
@@ -123,11 +123,11 @@ L0:
         End Using
         Return ""
     End Function
-    Function DirectWrite(ByVal ControlerAddress As Byte(), ByVal Lenght As Integer) As Boolean
+    Function DirectWrite(ByVal Message As Byte(), ByVal Length As Integer) As Boolean
 
 
         If serialPort.IsOpen = True Then
-            serialPort.Write(ControlerAddress, 0, Lenght)
+            serialPort.Write(Message, 0, Length)
             DirectWrite = True
         Else
             DirectWrite = False
