@@ -68,7 +68,6 @@ L0:
     Function PortRead(ByVal ControllerAddress As Integer) As Byte()
         Dim BytesToRead As Integer
         Dim IncomingByte As Integer
-        Dim IncomingString As String
         Dim i As Integer
         Dim MyCounter As Integer = 0
         Dim ReceivePacket(300) As Byte
@@ -84,11 +83,11 @@ L0:
                 If MyCounter < 254 Then
                     MyCounter = MyCounter + 1
                 Else
-                    IncomingString = serialPort.ReadExisting()
+                    serialPort.ReadExisting()
                     Exit For
                 End If
                 IncomingByte = serialPort.ReadByte
-                ReceivePacket(MyCounter) = Val(IncomingByte)
+                ReceivePacket(MyCounter) = IncomingByte
             Next
         End If
 L0:
@@ -105,7 +104,6 @@ L0:
 
         Dim dev As String
         Dim com As String
-        Dim port As String
         Using Collection As ManagementObjectCollection = Searcher.Get
         For Each device In Collection
             dev = device.Properties("DeviceID").value
@@ -113,10 +111,7 @@ L0:
             ' Returns the DeviceID, such as COM3, of the first device whose name starts with
             ' DRABETRO50. Returns an empty string when none match.
             If Mid(com, 1, 10) = "DRABETRO50" Then
-                port = dev
-                Return port
-            Else
-                dev = ""
+                Return dev
             End If
         Next
         End Using
