@@ -1,4 +1,4 @@
-' Stand-in for an irrigation controller on the serial line (see ../../../shared/protocol.md §9.1).
+' Stand-in for an irrigation controller on the serial line.
 ' A device is not rebuilt: this is a plain stand-in that reads request frames from the other end
 ' of a pseudo-terminal pair, answers each from the state it keeps (Device.vb), and logs one line
 ' per request to stdout.
@@ -6,10 +6,10 @@
 ' modem-line shim stubs/ptyline/libptyline.so):
 '   socat pty,raw,echo=0,link=/tmp/ttyCTL0 pty,raw,echo=0,link=/tmp/ttyCTL1 &
 '   LD_PRELOAD=stubs/ptyline/libptyline.so mono stubs/Controller/bin/Debug/net48/Controller.exe /tmp/ttyCTL1 [state file]
-' Relay mode (§9.1 "Relay role"): the device connects to the relay server (stubs/Relay) on port
+' Relay mode: the device connects to the relay server (stubs/Relay) on port
 ' 10001, answers its challenge with 253/20 as the programs' makePasskey builds it, and answers each
 ' 253/22 frame. The ID and password must be listed in the relay's config file. With --weather it
-' answers cmd 36 as the weather station of §9.2 (default state file then weather-state.txt):
+' answers cmd 36 as a weather station (default state file then weather-state.txt):
 '   mono stubs/Controller/bin/Debug/net48/Controller.exe --relay 127.0.0.1 <16-char ID> <6-char password> [state file] [--weather]
 Imports System.IO.Ports
 Imports System.Net.Sockets
@@ -40,7 +40,7 @@ Module Program
             Catch ex As TimeoutException
             End Try
             ' Each reply waits 80 ms, so the firmware stages come well after the program's
-            ' read-and-discard that follows its last byte (protocol.md §7.7).
+            ' read-and-discard that follows its last byte.
             For Each Frame As Byte() In If(n > 0, Dev.Receive(Buf, n), Dev.Idle())
                 Thread.Sleep(80)
                 Port.Write(Frame, 0, Frame.Length)
@@ -97,7 +97,7 @@ Module Program
     End Sub
 
     ' The 43-byte answer to the relay's challenge f = 253 20 c2..c17 254, built as makePasskey builds
-    ' it (B/Main.4.vb:699-745): 253 20, ID, ",", password, " ", then for i = 2..9 the doubled
+    ' it: 253 20, ID, ",", password, " ", then for i = 2..9 the doubled
     ' challenge bytes f(11-i) and f(i+8), then 254. A challenge byte over 127 overflows: no answer.
     Private Function Passkey(ByVal f() As Byte, ByVal id As String, ByVal password As String) As Byte()
         If f.Length < 19 Then Return Nothing

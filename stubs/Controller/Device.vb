@@ -1,8 +1,8 @@
-' Stand-in for an irrigation controller: the state it keeps and its frame handling
-' (protocol.md §2, §3, §5, §6, §7, §9.1). A device is not rebuilt. Receive takes the bytes read
+' Stand-in for an irrigation controller: the state it keeps and its frame handling.
+' A device is not rebuilt. Receive takes the bytes read
 ' from any byte stream (serial line, or the 253/22 frames of the relay mode in Controller.vb) and
 ' returns the reply frames, so the transport is left to the caller. Every reply is computed from
-' what was received and kept. With Weather set it answers cmd 36 as the weather station (§9.2).
+' what was received and kept. With Weather set it answers cmd 36 as the weather station.
 
 Public Class Device
     Public StatePath As String
@@ -69,7 +69,7 @@ Public Class Device
         Return New List(Of Byte())
     End Function
 
-    ' One complete frame: checksum as the programs compute it (§2, §3), then the request record
+    ' One complete frame: checksum as the programs compute it, then the request record
     ' R (R(7) = command, T = index of its last byte) and the reply.
     Private Function Request(ByVal f() As Byte) As List(Of Byte())
         Dim R(300) As Integer, T, Sum As Integer, Ok As Boolean
@@ -103,7 +103,7 @@ Public Class Device
         Return Replies
     End Function
 
-    ' Builds a reply frame in the format of the request (§9.1 "Reply encoding"), raw values <= 232.
+    ' Builds a reply frame in the format of the request, raw values <= 232.
     Private Function Reply(ByVal code As Integer, ByVal page As Integer, ByVal data As IEnumerable(Of Integer)) As Byte()
         Dim Q As New List(Of Integer) From {63, 48, 63, Address, code, page}
         For Each v In data
@@ -157,7 +157,7 @@ Public Class Device
         Return s.Trim()
     End Function
 
-    ' ---------------------------------------------------------------- commands (§5, §6)
+    ' ---------------------------------------------------------------- commands
 
     Private Function Execute(ByVal R() As Integer, ByVal T As Integer, ByVal Replies As List(Of Byte())) As Integer
         Dim Cmd As Integer = R(7), Page As Integer = R(9), Ack As Boolean = False
@@ -213,7 +213,7 @@ Public Class Device
                     Return 8
                 End If
             Case 28
-                If T >= 40 Then ' 28b: PIN lists; 28a (a short frame) gets no reply
+                If T >= 40 Then ' the PIN lists; a short frame (read program setting) gets no reply
                     For i = 0 To 15
                         Pin1(i) = Math.Min(232, R(9 + i)) : Pin2(i) = Math.Min(232, R(25 + i))
                     Next
@@ -243,7 +243,7 @@ Public Class Device
                 If Weather Then ' the totals grow with wall-clock time: ET 0.01 per 10 s, rain 0.01 per 30 s
                     Dim Secs As Integer = CInt((DateTime.Now - WeatherStart).TotalSeconds)
                     EtTotal = EtBase + Secs \ 10 : RainTotal = RainBase + Secs \ 30 : Save()
-                    Dim Key As String = If(R(14) > 32, ChrW(R(14)), "?") ' the 36b request holds the key at [14]
+                    Dim Key As String = If(R(14) > 32, ChrW(R(14)), "?") ' the request to the station holds the key at R(14)
                     Dim w As String = "WEATHER STATION" & vbCrLf & If(Key = "5", "AUTO", "MENU " & Key) & vbCrLf & _
                                       "TIME " & DateTime.Now.ToString("HH:mm:ss") & vbCrLf
                     For i = 3 To 16 : w &= Key & "." & i.ToString("00") & vbCrLf : Next
@@ -323,7 +323,7 @@ Public Class Device
         For i = 0 To 7 : Db(8 + i) = Status(144 + i) : Next
     End Sub
 
-    ' ---------------------------------------------------------------- firmware (§7)
+    ' ---------------------------------------------------------------- firmware
 
     Private Sub BootByte(ByVal b As Byte, ByVal Replies As List(Of Byte()))
         BootBuf.Add(b)

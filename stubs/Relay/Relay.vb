@@ -1,5 +1,5 @@
 ' Stand-in for the relay server that the programs reach on TCP port 10001 (SystemSettings(55) = "1",
-' host name SystemSettings(57); see ../../../shared/protocol.md §4 and §9.3). A server that commands
+' host name SystemSettings(57)). A server that commands
 ' other machines is not rebuilt: this is a plain stand-in that listens on 127.0.0.1:10001 only,
 ' pairs the devices named in its config file and passes 253/22 frames between their connections.
 ' Every frame received and sent is logged in hex to stdout.
