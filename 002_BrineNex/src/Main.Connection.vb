@@ -173,7 +173,7 @@ Partial Public Class Main
         Dim SumChk As Byte = 20
         Dim segment, i As Integer
         Dim TxSumcheck1, TxSumcheck2 As Integer
-        Dim ControlerAddress As Integer
+        Dim ControllerAddress As Integer
 
         ' Each send restarts the 60-tick idle countdown that closes the relay connection.
         ServerDisconnectTimer = 60
@@ -211,7 +211,7 @@ Partial Public Class Main
             TempTxBu(Total + 3) = 254
             TempTxBu(Total + 4) = 254
             ' Controller address is the payload's byte 3 without the offset.
-            ControlerAddress = TempTxBu(3) - SumChk
+            ControllerAddress = TempTxBu(3) - SumChk
         End If
 
         ' Relay frame: 253 and 22, the destination port as hundreds and remainder, two source-port
@@ -219,20 +219,20 @@ Partial Public Class Main
         If SystemSettings(55) = "1" Then
             TempTxBu(0) = 253
             TempTxBu(1) = 22
-            ControlerAddress = RemotePortId(AddressCmd)
+            ControllerAddress = RemotePortId(AddressCmd)
             ' Port 1234 is sent as 12 and 34, which become bytes 32 and 54.
-            segment = ControlerAddress \ 100
+            segment = ControllerAddress \ 100
 
             If segment > 100 Then
                 segment = 0
             End If
             TempTxBu(2) = Convert.ToByte(segment + SumChk)
             segment = segment * 100
-            ControlerAddress = ControlerAddress - segment
-            If ControlerAddress > 100 Then
-                ControlerAddress = 0
+            ControllerAddress = ControllerAddress - segment
+            If ControllerAddress > 100 Then
+                ControllerAddress = 0
             End If
-            TempTxBu(3) = Convert.ToByte(ControlerAddress + SumChk)
+            TempTxBu(3) = Convert.ToByte(ControllerAddress + SumChk)
             TempTxBu(4) = sorcePort(0)
             TempTxBu(5) = sorcePort(1)
 
@@ -293,10 +293,10 @@ Partial Public Class Main
 
 
                 Else
-                    If PortErrorRecovery(ControlerAddress) = 0 Then
+                    If PortErrorRecovery(ControllerAddress) = 0 Then
                         On Error GoTo portError
-                        If PortWrite(TempTxBu, Total + 1, ControlerAddress) Then
-                            PortActiveTimer(ControlerAddress) = 10
+                        If PortWrite(TempTxBu, Total + 1, ControllerAddress) Then
+                            PortActiveTimer(ControllerAddress) = 10
 
                         End If
 
@@ -308,15 +308,15 @@ Partial Public Class Main
             End If
         Else
 
-            If PortErrorRecovery(ControlerAddress) = 0 Then
+            If PortErrorRecovery(ControllerAddress) = 0 Then
                 On Error GoTo portError
-                If PortWrite(TempTxBu, Total + 5, ControlerAddress) Then
-                    PortActiveTimer(ControlerAddress) = 10
+                If PortWrite(TempTxBu, Total + 5, ControllerAddress) Then
+                    PortActiveTimer(ControllerAddress) = 10
                     Exit Sub
                 End If
 
 
-                If Len(DeviceID(ControlerAddress)) > 5 Then
+                If Len(DeviceID(ControllerAddress)) > 5 Then
                     Exit Sub
 
                 End If
@@ -338,25 +338,25 @@ portError:
 
         Dim segment As Integer
         Dim TxSumcheck1, TxSumcheck2 As Integer
-        Dim ControlerAddress As Integer
+        Dim ControllerAddress As Integer
 
         ServerDisconnectTimer = 60
 
         TempTxBu(0) = 253
         TempTxBu(1) = 22
-        ControlerAddress = WeatherPort(WeAddress)
-        segment = ControlerAddress \ 100
+        ControllerAddress = WeatherPort(WeAddress)
+        segment = ControllerAddress \ 100
 
         If segment > 100 Then
             segment = 0
         End If
         TempTxBu(2) = CByte(segment + SumChk)
         segment = segment * 100
-        ControlerAddress = ControlerAddress - segment
-        If ControlerAddress > 100 Then
-            ControlerAddress = 0
+        ControllerAddress = ControllerAddress - segment
+        If ControllerAddress > 100 Then
+            ControllerAddress = 0
         End If
-        TempTxBu(3) = CByte(ControlerAddress + SumChk)
+        TempTxBu(3) = CByte(ControllerAddress + SumChk)
         TempTxBu(4) = sorcePort(0)
         TempTxBu(5) = sorcePort(1)
 
@@ -612,10 +612,10 @@ portError:
     ''' A 253 restarts the buffer. On the first 254, the count is reduced to the index of the 254,
     ''' so the terminator is not counted.
     ''' </summary>
-    Private Sub ProcessServerData(ByVal data() As Byte, ByVal DataLenght As Integer)
+    Private Sub ProcessServerData(ByVal data() As Byte, ByVal DataLength As Integer)
         Dim KeyBuffer As Byte
         If FirmwareUpdateFlg = False Then
-            For i As Integer = 0 To DataLenght - 1
+            For i As Integer = 0 To DataLength - 1
                 KeyBuffer = data(i)
                 RxBuffer(RxBufferCnt) = KeyBuffer
                 If KeyBuffer = 253 Then
@@ -684,12 +684,12 @@ portError:
     End Sub
 
     ''' <summary>
-    ''' Sends only the first Lenght bytes, and only while connected. The timer restart keeps polling
+    ''' Sends only the first Length bytes, and only while connected. The timer restart keeps polling
     ''' for the reply.
     ''' </summary>
-    Private Sub SendDataSdserver(ByVal Message() As Byte, ByVal Lenght As Integer)
-        Dim byteData As Byte() = New Byte(Lenght - 1) {}
-        For i As Integer = 0 To (Lenght - 1)
+    Private Sub SendDataSdserver(ByVal Message() As Byte, ByVal Length As Integer)
+        Dim byteData As Byte() = New Byte(Length - 1) {}
+        For i As Integer = 0 To (Length - 1)
             byteData(i) = Message(i)
         Next
         Dim k As Integer
@@ -947,9 +947,9 @@ errortrap:
 
     End Function
 
-    Public Function DirectWrite(ByVal ControlerAddress() As Byte, ByVal Lenght As Integer) As Boolean
+    Public Function DirectWrite(ByVal Message() As Byte, ByVal Length As Integer) As Boolean
         If SerialPort1.IsOpen Then
-            SerialPort1.Write(ControlerAddress, 0, Lenght)
+            SerialPort1.Write(Message, 0, Length)
             ComTimerExpire = 500
             CommTimer.Start()
             Return True

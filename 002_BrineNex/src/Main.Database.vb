@@ -427,7 +427,7 @@ Endline:
     End Sub
 
     Private Sub LastDateinDatabase()
-        Dim lenght As Integer
+        Dim length As Integer
         Dim Counter As Integer
         Dim TempString As String
 
@@ -439,13 +439,13 @@ Endline:
 
             If TempString = Nothing Then TempString = " "
 
-            lenght = Len(TempString)
-            If lenght > 189 Then
+            length = Len(TempString)
+            If length > 189 Then
                 ' Each record added by UpdateDatabaseMain is "?" plus a 10-character date plus 45
                 ' values of 4 characters, so the last record's date starts 190 characters from the
-                ' end (10 + 45 × 4 = 190), hence lenght - 189. Needing more than 189 characters
+                ' end (10 + 45 × 4 = 190), hence length - 189. Needing more than 189 characters
                 ' keeps that start at 1 or above.
-                LastDataDatabase(Counter) = Mid(TempString, lenght - 189, 10)
+                LastDataDatabase(Counter) = Mid(TempString, length - 189, 10)
             End If
         Next
 

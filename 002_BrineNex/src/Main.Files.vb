@@ -183,7 +183,7 @@ L0:
         Dim TempD As String
         Dim TempC As String
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FieldText As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
         Dim cntr As Integer
@@ -195,7 +195,7 @@ L0:
         ' the arrays are still empty and cntr stays 1.
         For i As Integer = 0 To 200
 
-            windowsPassword = ""
+            FieldText = ""
             Data = 0
             Controller(i) = ""
             DevicePassword(i) = ""
@@ -217,7 +217,7 @@ L0:
 
             TempString = sr.ReadLine()
 
-            windowsPassword = ""
+            FieldText = ""
             Data = 0
             Controller(i) = ""
             DevicePassword(i) = ""
@@ -237,47 +237,47 @@ L0:
                     If Data = 0 Then
                         ' Any name longer than 2 characters stops the "Default" entry from being
                         ' created.
-                        If Len(windowsPassword) > 2 Then cntr = 0
-                        Controller(i) = windowsPassword
-                        windowsPassword = ""
+                        If Len(FieldText) > 2 Then cntr = 0
+                        Controller(i) = FieldText
+                        FieldText = ""
 
                     End If
 
                     If Data = 1 Then
-                        DevicePassword(i) = windowsPassword
-                        windowsPassword = ""
+                        DevicePassword(i) = FieldText
+                        FieldText = ""
 
                     End If
 
                     If Data = 2 Then
-                        DeviceID(i) = windowsPassword
-                        windowsPassword = ""
+                        DeviceID(i) = FieldText
+                        FieldText = ""
                     End If
 
                     If Data = 3 Then
-                        GroupA(i) = windowsPassword
-                        windowsPassword = ""
+                        GroupA(i) = FieldText
+                        FieldText = ""
                     End If
 
                     If Data = 4 Then
-                        GroupB(i) = windowsPassword
-                        windowsPassword = ""
+                        GroupB(i) = FieldText
+                        FieldText = ""
                     End If
 
                     If Data = 5 Then
-                        GroupC(i) = windowsPassword
-                        windowsPassword = ""
+                        GroupC(i) = FieldText
+                        FieldText = ""
                     End If
 
                     If Data = 6 Then
-                        GroupD(i) = windowsPassword
-                        windowsPassword = ""
+                        GroupD(i) = FieldText
+                        FieldText = ""
                     End If
 
                     Data = Data + 1
 
                 Else
-                    windowsPassword = windowsPassword & TempD
+                    FieldText = FieldText & TempD
                 End If
 
 
@@ -338,11 +338,11 @@ L2:
     Private Sub SaveControllers()
 
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
 
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\controller.txt"
+        FileName = "c:\SDScontroller\controller.txt"
         TempString = ""
         For i As Integer = 0 To 200
             ' One line per controller, with seven fields each ended by ";". This is the layout
@@ -351,7 +351,7 @@ L2:
             TempString += vbCrLf
         Next
 
-        sr = New StreamWriter(windowsPassword, False)
+        sr = New StreamWriter(FileName, False)
         sr.Write(TempString)
 
         sr.Close()
@@ -360,10 +360,10 @@ L2:
     Private Sub SaveSystemSettings()
 
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\ControllerSettings.ini"
+        FileName = "c:\SDScontroller\ControllerSettings.ini"
         TempString = ""
         For i As Integer = 0 To 99
 
@@ -372,7 +372,7 @@ L2:
         Next
 
 
-        sr = New StreamWriter(windowsPassword, False)
+        sr = New StreamWriter(FileName, False)
         sr.Write(TempString)
 
         sr.Close()
@@ -382,14 +382,14 @@ L2:
     Private Sub SaveCntrPosition()
 
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\Controllerpositions.ini"
+        FileName = "c:\SDScontroller\Controllerpositions.ini"
 
-        If File.Exists(windowsPassword) Then
+        If File.Exists(FileName) Then
 
-            File.Delete(windowsPassword)
+            File.Delete(FileName)
 
         End If
         TempString = ""
@@ -407,7 +407,7 @@ L2:
         Next
 
 
-        sr = New StreamWriter(windowsPassword, False)
+        sr = New StreamWriter(FileName, False)
         sr.Write(TempString)
 
         sr.Close()
@@ -415,18 +415,18 @@ L2:
     Private Sub SaveEtlog()
 
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\etLog.ini"
+        FileName = "c:\SDScontroller\etLog.ini"
 
-        If File.Exists(windowsPassword) Then
+        If File.Exists(FileName) Then
 
-            File.Delete(windowsPassword)
+            File.Delete(FileName)
 
         End If
 
-        sr = New StreamWriter(windowsPassword, False)
+        sr = New StreamWriter(FileName, False)
         sr.Write(Etlogstr)
 
         sr.Close()
@@ -434,12 +434,12 @@ L2:
     Private Sub LoadSystemsettings()
 
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\ControllerSettings.ini"
+        FileName = "c:\SDScontroller\ControllerSettings.ini"
         On Error GoTo L0
-        sr = New StreamReader(windowsPassword, False)
+        sr = New StreamReader(FileName, False)
 
 
         ' Missing lines come back from ReadLine as Nothing. A missing file leaves SystemSettings
@@ -458,12 +458,12 @@ L0:
     Private Sub LoadCntrPosition()
 
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\Controllerpositions.ini"
+        FileName = "c:\SDScontroller\Controllerpositions.ini"
         On Error GoTo L0
-        sr = New StreamReader(windowsPassword, False)
+        sr = New StreamReader(FileName, False)
 
 
         For i As Integer = 0 To 200
@@ -486,12 +486,12 @@ L0:
     Private Sub LoadETlog()
 
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\etLog.ini"
+        FileName = "c:\SDScontroller\etLog.ini"
         On Error GoTo L0
-        sr = New StreamReader(windowsPassword, False)
+        sr = New StreamReader(FileName, False)
         Etlogstr = sr.ReadToEnd()
 
 
@@ -572,15 +572,15 @@ L0:
     Public Sub LoadWiringList()
 
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim Data As Integer
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\LastData\WiringList" & Str(Address) & ".swl"
+        FileName = "c:\SDScontroller\LastData\WiringList" & Str(Address) & ".swl"
         ' A controller without a file gets an empty list, not the last controller's.
         Array.Clear(WiringListBuffers, 0, WiringListBuffers.Length)
         On Error GoTo L0
-        sr = New StreamReader(windowsPassword, False)
+        sr = New StreamReader(FileName, False)
         TempString = sr.ReadToEnd()
 
         ' Each entry is saved as Str(value + 100), which is a leading space plus exactly three
@@ -612,10 +612,10 @@ L0:
 
 
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim success As Integer
         Dim SaveFileDialog1 As New SaveFileDialog()
-        windowsPassword = "c:\SDScontroller\LastData\WiringList" & Str(Address) & ".swl"
+        FileName = "c:\SDScontroller\LastData\WiringList" & Str(Address) & ".swl"
 
         TempString = ""
         For i As Integer = 1 To 96
@@ -626,7 +626,7 @@ L0:
             TempString = TempString & SerialData
         Next
         Try
-            sr = New StreamWriter(windowsPassword, False)
+            sr = New StreamWriter(FileName, False)
             sr.Write(TempString)
             sr.Close()
 
@@ -639,17 +639,17 @@ L0:
     Private Sub LoadControllerNotes()
 
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
 
         For i As Integer = 0 To 200
 
-            windowsPassword = "c:\SDScontroller\ControllerNotes\CN" & Str(i) & ".txt"
+            FileName = "c:\SDScontroller\ControllerNotes\CN" & Str(i) & ".txt"
             ' The first missing note file leaves the loop. Notes for later controllers are not
             ' read, and MakeCheckDirectory runs instead.
             On Error GoTo L0
-            sr = New StreamReader(windowsPassword, False)
+            sr = New StreamReader(FileName, False)
 
 
             TempString = sr.ReadToEnd()
@@ -665,15 +665,15 @@ L0:
     Private Sub SaveControllerNotes()
 
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim SaveFileDialog1 As New SaveFileDialog()
 
         For i As Integer = 0 To 200
 
-            windowsPassword = "c:\SDScontroller\ControllerNotes\CN" & Str(i) & ".txt"
+            FileName = "c:\SDScontroller\ControllerNotes\CN" & Str(i) & ".txt"
             TempString = ControllerNotes(i)
 
-            sr = New StreamWriter(windowsPassword, False)
+            sr = New StreamWriter(FileName, False)
             sr.Write(TempString)
 
             sr.Close()
@@ -684,10 +684,10 @@ L0:
     Private Sub SaveControllerPaaswordList()
 
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
 
         Dim SaveFileDialog1 As New SaveFileDialog()
-        windowsPassword = "c:\SDScontroller\Password\password.txt"
+        FileName = "c:\SDScontroller\Password\password.txt"
 
 
         TempString = ""
@@ -701,12 +701,12 @@ L0:
             TempString = TempString & SerialData
 
         Next
-        sr = New StreamWriter(windowsPassword, False)
+        sr = New StreamWriter(FileName, False)
         sr.Write(TempString)
 
         sr.Close()
 
-        windowsPassword = "c:\SDScontroller\Password\operator.txt"
+        FileName = "c:\SDScontroller\Password\operator.txt"
 
 
         TempString = ""
@@ -719,7 +719,7 @@ L0:
             TempString = TempString & PasswordOperator(i) & ";"
 
         Next
-        sr = New StreamWriter(windowsPassword, False)
+        sr = New StreamWriter(FileName, False)
         sr.Write(TempString)
 
         sr.Close()
@@ -729,13 +729,13 @@ L0:
     Private Sub LoadControllerPaaswordList()
 
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim Data As Integer
 
         Dim SaveFileDialog1 As New SaveFileDialog()
         On Error GoTo L0
-        windowsPassword = "c:\SDScontroller\Password\password.txt"
-        sr = New StreamReader(windowsPassword, False)
+        FileName = "c:\SDScontroller\Password\password.txt"
+        sr = New StreamReader(FileName, False)
         TempString = sr.ReadToEnd()
         sr.Close()
         Temp = 0
@@ -755,8 +755,8 @@ L0:
             Temp += 1
         Next
 
-        windowsPassword = "c:\SDScontroller\Password\operator.txt"
-        sr = New StreamReader(windowsPassword, False)
+        FileName = "c:\SDScontroller\Password\operator.txt"
+        sr = New StreamReader(FileName, False)
         TempString = sr.ReadToEnd()
         sr.Close()
 
@@ -789,13 +789,13 @@ L0:
     Public Sub LoadProgramList()
 
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim Data As Integer
         Dim SaveFileDialog1 As New SaveFileDialog()
 
-        windowsPassword = "c:\SDScontroller\LastData\ProgramList" & Str(Address) & ".spl"
+        FileName = "c:\SDScontroller\LastData\ProgramList" & Str(Address) & ".spl"
         On Error GoTo L0
-        sr = New StreamReader(windowsPassword, False)
+        sr = New StreamReader(FileName, False)
 
         TempString = sr.ReadToEnd()
 
@@ -825,10 +825,10 @@ L0:
     Public Sub SaveProgramList()
 
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim success As Integer
         Dim SaveFileDialog1 As New SaveFileDialog()
-        windowsPassword = "c:\SDScontroller\LastData\ProgramList" & Str(Address) & ".spl"
+        FileName = "c:\SDScontroller\LastData\ProgramList" & Str(Address) & ".spl"
 
         TempString = ""
         For i As Integer = 0 To 5999
@@ -839,7 +839,7 @@ L0:
             TempString = TempString & SerialData
         Next
         Try
-            sr = New StreamWriter(windowsPassword, False)
+            sr = New StreamWriter(FileName, False)
             sr.Write(TempString)
             sr.Close()
 
@@ -853,13 +853,13 @@ L0:
 
 
         Dim sr As System.IO.StreamReader
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim Data As Integer
         Dim SaveFileDialog1 As New SaveFileDialog()
-        windowsPassword = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
+        FileName = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
         Array.Clear(InputSettingBuffer, 0, InputSettingBuffer.Length)
         On Error GoTo L0
-        sr = New StreamReader(windowsPassword, False)
+        sr = New StreamReader(FileName, False)
         TempString = sr.ReadToEnd()
         Temp = 0
 
@@ -881,10 +881,10 @@ L0:
     End Sub
     Public Sub SaveInputList()
         Dim sr As System.IO.StreamWriter
-        Dim windowsPassword As String
+        Dim FileName As String
         Dim success As Integer
         Dim SaveFileDialog1 As New SaveFileDialog()
-        windowsPassword = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
+        FileName = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
 
         TempString = ""
         For i As Integer = 0 To 43
@@ -895,7 +895,7 @@ L0:
             TempString = TempString & SerialData
         Next
         Try
-            sr = New StreamWriter(windowsPassword, False)
+            sr = New StreamWriter(FileName, False)
             sr.Write(TempString)
             sr.Close()
 

@@ -23,9 +23,9 @@ Partial Public Class Main
     ''' Returns False without writing when the port is closed. Each write reloads ComTimerExpire to
     ''' 500.
     ''' </summary>
-    Public Function PortWrite(Message() As Byte, ByVal Lenght As Integer, ByVal ControllerAddress As Integer) As Boolean
+    Public Function PortWrite(Message() As Byte, ByVal Length As Integer, ByVal ControllerAddress As Integer) As Boolean
         If (SerialPort1.IsOpen) Then
-            SerialPort1.Write(Message, 0, Lenght)
+            SerialPort1.Write(Message, 0, Length)
             ComTimerExpire = 500
             CommTimer.Start()
             Return True
