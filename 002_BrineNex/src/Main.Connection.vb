@@ -871,12 +871,12 @@ portError:
     End Sub
 
     Sub OpenPorts()
-        Dim PortThread As New Thread(New ThreadStart(AddressOf StartOpnSerialPort))
+        Dim PortThread As New Thread(New ThreadStart(AddressOf StartOpenSerialPort))
         PortThread.Start()
 
     End Sub
 
-    Private Sub StartOpnSerialPort()
+    Private Sub StartOpenSerialPort()
         If SerialPort1.IsOpen() Then
             SerialPort1.Close()
         End If

@@ -89,7 +89,6 @@ Partial Public Class Main
     End Sub
 
     Private Sub Main_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Dim Hight As Integer = Me.Height
         ' This keeps the status labels 90 pixels above the bottom edge of the form.
         Label_ControllerUpdate.Location = New Point(20, Size.Height - 90)
         Label_DataBaseUpdate.Location = New Point(320, Size.Height - 90)

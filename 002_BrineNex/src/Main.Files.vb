@@ -516,7 +516,7 @@ L0:
         LoadWiringList()
         LoadProgramList()
         LoadInputList()
-        LoadControllerPaaswordList()
+        LoadControllerPasswordList()
 
         ' Refreshes open windows for the newly selected Address. Any exception ends the refresh
         ' without a message, so later windows can keep their old titles.
@@ -681,7 +681,7 @@ L0:
 
     End Sub
 
-    Private Sub SaveControllerPaaswordList()
+    Private Sub SaveControllerPasswordList()
 
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
@@ -726,7 +726,7 @@ L0:
 
     End Sub
 
-    Private Sub LoadControllerPaaswordList()
+    Private Sub LoadControllerPasswordList()
 
         Dim sr As System.IO.StreamReader
         Dim FileName As String

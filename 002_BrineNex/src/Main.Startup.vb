@@ -31,7 +31,7 @@ Partial Public Class Main
     Dim SerialdataLen As Integer
     Dim sorcePort(1) As Byte
     Dim DviceTempId As String
-    Dim RxConter As Integer
+    Dim RxCounter As Integer
     Public ControllerRead_Hour, ControllerRead_Minute, ControllerRead_Sec As Integer
     Public DtaBaseRead_Hour, DtaBaseRead_Minute, DtaBaseRead_Sec As Integer
     Dim WeatherUpdateMinute As Integer
@@ -132,7 +132,7 @@ Partial Public Class Main
         SaveCntrPosition()
         SaveControllerNotes()
         SaveEtlog()
-        SaveControllerPaaswordList()
+        SaveControllerPasswordList()
         SaveALLList()
         SaveDatabase()
     End Sub

@@ -347,7 +347,7 @@ Partial Public Class Main
     ''' already filled is skipped. Slots start at 3000, not 0.
     ''' </summary>
     Private Sub requestWeatherData()
-        Dim BFoundFlage As Boolean
+        Dim BFoundFlag As Boolean
         Dim TempWeatherPort(4) As Integer
         For i = 0 To 3
             TempWeatherPort(i) = 3000
@@ -357,11 +357,11 @@ Partial Public Class Main
         RequestremoteWeatherAddress()
         For i = 0 To 3
             If WeatherStatusFlg(i) = True Then
-                BFoundFlage = False
+                BFoundFlag = False
                 For j = 0 To 3
-                    If TempWeatherPort(j) = WeatherPort(i) Then BFoundFlage = True
+                    If TempWeatherPort(j) = WeatherPort(i) Then BFoundFlag = True
                 Next
-                If BFoundFlage = False Then
+                If BFoundFlag = False Then
                     TempWeatherPort(i) = WeatherPort(i)
                     SetPAckGo(i)
                 End If

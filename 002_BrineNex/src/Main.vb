@@ -301,7 +301,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        RxConter = 0
+        RxCounter = 0
     End Sub
 
     Private Sub ReadFromControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click

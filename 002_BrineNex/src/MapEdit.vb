@@ -122,9 +122,9 @@ SETIT:
     Private Sub SetMapFocus()
         controllerName = Main.Controller(Address)
         If Not Main.MapPointerLat(Address) = "" And Not Main.MapPointerLng(Address) = "" Then
-            Dim lattitude As Double = Convert.ToDouble(Main.MapPointerLat(Address))
-            Dim longtitude As Double = Convert.ToDouble(Main.MapPointerLng(Address))
-            Dim latLongPosition As PointLatLng = New PointLatLng(lattitude, longtitude)
+            Dim latitude As Double = Convert.ToDouble(Main.MapPointerLat(Address))
+            Dim longitude As Double = Convert.ToDouble(Main.MapPointerLng(Address))
+            Dim latLongPosition As PointLatLng = New PointLatLng(latitude, longitude)
             Dim mapMarker As GMarkerGoogle = New GMarkerGoogle(latLongPosition, GMarkerGoogleType.red_pushpin)
             overlayOne.Clear()
             overlayOne.Markers.Add(mapMarker)

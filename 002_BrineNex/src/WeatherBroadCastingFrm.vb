@@ -1,10 +1,10 @@
 Public NotInheritable Class WeatherBroadCastingFrm
     Dim Timeformat As String = "dd MMM yyyy HH:mm"
-    Private Sub WeatherBradCastingFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WeatherBroadCastingFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Grids are sized before they are filled because rows are written by index. Formatting
         ' again afterwards would cut the controller grid back to 30 rows.
         FormatDatagridWeather()
-        FormateDataGridController()
+        FormatDataGridController()
         UpdateControllerWeatherStatus()
         UpdateWeatherGrid()
     End Sub
@@ -19,13 +19,13 @@ Public NotInheritable Class WeatherBroadCastingFrm
         DataGridView_Weather.Columns(5).Width = 100
         DataGridView_Weather.Columns(6).Width = 150
         Dim TotWidth As Integer
-        For coloumn As Integer = 0 To 6
-            TotWidth = TotWidth + DataGridView_Weather.Columns(coloumn).Width
+        For column As Integer = 0 To 6
+            TotWidth = TotWidth + DataGridView_Weather.Columns(column).Width
         Next
         ' The columns sum to 925, so the grid is 928 wide.
         DataGridView_Weather.Width = TotWidth + 3
     End Sub
-    Private Sub FormateDataGridController()
+    Private Sub FormatDataGridController()
         ControllerDataView.RowCount = 30
         ControllerDataView.ColumnCount = 5
         ControllerDataView.Columns(0).Width = 325
