@@ -59,7 +59,7 @@ Partial Public Class Main
 
             ' Fields are stored plus 100, so "142" sends 42. Results below 0 or above 255 are sent
             ' as 255.
-            DataF = Convert.ToInt32(Val(segment) - 100)
+            DataF = segment - 100
 
             If DataF < 0 Then
                 DataF = 255
@@ -113,7 +113,7 @@ Partial Public Class Main
                     UpdateFirmware.Label2.Text = Str(HeaderCounter)
                     segment = Convert.ToInt32(Mid(ProgramString(HeaderCounter), 3, 3))
                     ' The header byte uses an offset of 99, not 100 as the block bytes do.
-                    DataF = Convert.ToInt32(Val(segment) - 99)
+                    DataF = segment - 99
 
                     If DataF < 0 Then
                         DataF = 255

@@ -69,7 +69,7 @@ Partial Public Class Main
         segment = Convert.ToInt32(Mid(ProgramString(1), 3, 3))
 
 
-        BlockMax = Convert.ToInt32(Val(segment) - 98)
+        BlockMax = segment - 98
         HeaderCounter = BlockMax
         lastPage = BlockMax
 

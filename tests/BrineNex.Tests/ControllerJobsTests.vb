@@ -238,7 +238,7 @@ Public Class ControllerJobsTests
         End Using
     End Sub
 
-    ' A bootloader stage-3 reply (protocol.md section 7.7) with the given page sum, as the stand-in frames it.
+    ' A bootloader stage-3 reply with the given page sum, as the stand-in frames it.
     Private Shared Function Stage3(ByVal sum As Integer) As Byte()
         Dim Q As New List(Of Integer) From {63, 48, 63, 0, 8, 27, 3}
         Q.AddRange((sum.ToString("X4") & "02").Select(Function(c) AscW(c)))

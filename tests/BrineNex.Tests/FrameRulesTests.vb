@@ -1,5 +1,5 @@
 ' The frame rules the controller jobs rest on, through the receive parser both programs share
-' (serialPort1_OnComm): bytes built by hand as protocol.md §2 and §3 lay them out.
+' (serialPort1_OnComm): serial and relay frames built by hand, byte for byte.
 Imports System.Reflection
 Imports Xunit
 Imports BrineNex.My
@@ -27,7 +27,7 @@ Public Class FrameRulesTests
     Public Sub SdsFrame_SumWithCarryChecked_OffsetRemoved_SplitReadJoined()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            ' §2 example: raw 63 48 63 5 12 0 0 15 0 8, sum 214 = carry 1, low 14; a stray byte before it.
+            ' Serial frame: raw 63 48 63 5 12 0 0 15 0 8, sum 214 = carry 1, low 14; a stray byte before it.
             Feed(m, 7, 83, 68, 83, 25, 32, 20, 20, 35, 20, 28, 21, 34, 254, 254)
             Dim sb() As Byte = Ui.Fetch(m, "SerialBuffer")
             Assert.Equal(New Byte() {63, 48, 63, 5, 12, 0, 0, 15, 0, 8, 0}, sb.Take(11))
@@ -47,7 +47,7 @@ Public Class FrameRulesTests
     Public Sub Frame253_SenderPortRead_OnlySelectedControllerFilled_RelayFlagsCleared()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            ' §3 example: port 1234, payload 15 0 8 (sum 23) as a wiring reply; its first entry is 8.
+            ' Relay frame: port 1234, payload 15 0 8 (sum 23) as a wiring reply; its first entry is 8.
             Dim f() As Byte = {253, 22, 32, 54, 30, 41, 43, 20, 35, 20, 28, 254}
             Feed(m, f.Take(5).ToArray())
             Feed(m, f.Skip(5).ToArray())
