@@ -322,7 +322,6 @@ Partial Public Class Main
         Dim Counter As Integer
         Dim path As String
         Dim Writer As StreamWriter
-        Dim DBDialog As New SaveFileDialog
 
         For Counter = 0 To 200
 
@@ -351,7 +350,6 @@ Partial Public Class Main
         Dim Counter As Integer
         Dim path As String
         Dim Reader As StreamReader
-        Dim DBSave As New SaveFileDialog
 
         For Counter = 0 To 200
 
@@ -377,7 +375,6 @@ Endline:
         Dim Counter As Integer
         Dim path As String
         Dim Writer As StreamWriter
-        Dim DBDialog As New SaveFileDialog
 
         For Counter = 0 To 200
 
@@ -401,7 +398,6 @@ Endline:
         Dim Counter As Integer
         Dim path As String
         Dim Reader As StreamReader
-        Dim DBSave As New SaveFileDialog
 
         For Counter = 0 To 200
 
@@ -554,7 +550,6 @@ Endline:
         Dim Counter As Integer
         Dim path As String
         Dim Writer As StreamWriter
-        Dim DBDialog As SaveFileDialog
 
         ' A missing root folder is taken as the first run and sets the default read hours.
         If Not System.IO.Directory.Exists("c:\SDScontroller") Then
@@ -583,7 +578,6 @@ Endline:
 
         If Not System.IO.Directory.Exists("c:\SDScontroller\DB") Then
             System.IO.Directory.CreateDirectory("c:\SDScontroller\DB")
-            DBDialog = New SaveFileDialog
             ' Writing all 201 files when the folder is created lets OpenDatabase find every file
             ' later.
             For Counter = 0 To 200

@@ -184,7 +184,6 @@ L0:
         Dim TempC As String
         Dim sr As System.IO.StreamReader
         Dim FieldText As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         Dim cntr As Integer
         cntr = 1
@@ -340,7 +339,6 @@ L2:
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
 
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\controller.txt"
         TempString = ""
@@ -361,7 +359,6 @@ L2:
 
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\ControllerSettings.ini"
         TempString = ""
@@ -383,7 +380,6 @@ L2:
 
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\Controllerpositions.ini"
 
@@ -416,7 +412,6 @@ L2:
 
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\etLog.ini"
 
@@ -435,7 +430,6 @@ L2:
 
         Dim sr As System.IO.StreamReader
         Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\ControllerSettings.ini"
         On Error GoTo L0
@@ -459,7 +453,6 @@ L0:
 
         Dim sr As System.IO.StreamReader
         Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\Controllerpositions.ini"
         On Error GoTo L0
@@ -487,7 +480,6 @@ L0:
 
         Dim sr As System.IO.StreamReader
         Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\etLog.ini"
         On Error GoTo L0
@@ -574,7 +566,6 @@ L0:
         Dim sr As System.IO.StreamReader
         Dim FileName As String
         Dim Data As Integer
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\LastData\WiringList" & Str(Address) & ".swl"
         ' A controller without a file gets an empty list, not the last controller's.
@@ -614,7 +605,6 @@ L0:
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
         Dim success As Integer
-        Dim SaveFileDialog1 As New SaveFileDialog()
         FileName = "c:\SDScontroller\LastData\WiringList" & Str(Address) & ".swl"
 
         TempString = ""
@@ -640,7 +630,6 @@ L0:
 
         Dim sr As System.IO.StreamReader
         Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
 
         For i As Integer = 0 To 200
@@ -666,7 +655,6 @@ L0:
 
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         For i As Integer = 0 To 200
 
@@ -686,7 +674,6 @@ L0:
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
 
-        Dim SaveFileDialog1 As New SaveFileDialog()
         FileName = "c:\SDScontroller\Password\password.txt"
 
 
@@ -732,7 +719,6 @@ L0:
         Dim FileName As String
         Dim Data As Integer
 
-        Dim SaveFileDialog1 As New SaveFileDialog()
         On Error GoTo L0
         FileName = "c:\SDScontroller\Password\password.txt"
         sr = New StreamReader(FileName, False)
@@ -791,7 +777,6 @@ L0:
         Dim sr As System.IO.StreamReader
         Dim FileName As String
         Dim Data As Integer
-        Dim SaveFileDialog1 As New SaveFileDialog()
 
         FileName = "c:\SDScontroller\LastData\ProgramList" & Str(Address) & ".spl"
         On Error GoTo L0
@@ -827,7 +812,6 @@ L0:
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
         Dim success As Integer
-        Dim SaveFileDialog1 As New SaveFileDialog()
         FileName = "c:\SDScontroller\LastData\ProgramList" & Str(Address) & ".spl"
 
         TempString = ""
@@ -855,7 +839,6 @@ L0:
         Dim sr As System.IO.StreamReader
         Dim FileName As String
         Dim Data As Integer
-        Dim SaveFileDialog1 As New SaveFileDialog()
         FileName = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
         Array.Clear(InputSettingBuffer, 0, InputSettingBuffer.Length)
         On Error GoTo L0
@@ -883,7 +866,6 @@ L0:
         Dim sr As System.IO.StreamWriter
         Dim FileName As String
         Dim success As Integer
-        Dim SaveFileDialog1 As New SaveFileDialog()
         FileName = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
 
         TempString = ""
