@@ -89,7 +89,6 @@ Partial Public Class Main
     End Sub
 
     Private Sub Main_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Dim Hight As Integer = Me.Height
         ' This keeps the status labels 90 pixels above the bottom edge of the form.
         Label_ControllerUpdate.Location = New Point(20, Size.Height - 90)
         Label_DataBaseUpdate.Location = New Point(320, Size.Height - 90)
@@ -323,7 +322,6 @@ Partial Public Class Main
         Dim Counter As Integer
         Dim path As String
         Dim Writer As StreamWriter
-        Dim DBDialog As New SaveFileDialog
 
         For Counter = 0 To 200
 
@@ -352,7 +350,6 @@ Partial Public Class Main
         Dim Counter As Integer
         Dim path As String
         Dim Reader As StreamReader
-        Dim DBSave As New SaveFileDialog
 
         For Counter = 0 To 200
 
@@ -378,7 +375,6 @@ Endline:
         Dim Counter As Integer
         Dim path As String
         Dim Writer As StreamWriter
-        Dim DBDialog As New SaveFileDialog
 
         For Counter = 0 To 200
 
@@ -402,7 +398,6 @@ Endline:
         Dim Counter As Integer
         Dim path As String
         Dim Reader As StreamReader
-        Dim DBSave As New SaveFileDialog
 
         For Counter = 0 To 200
 
@@ -427,7 +422,7 @@ Endline:
     End Sub
 
     Private Sub LastDateinDatabase()
-        Dim lenght As Integer
+        Dim length As Integer
         Dim Counter As Integer
         Dim TempString As String
 
@@ -439,13 +434,13 @@ Endline:
 
             If TempString = Nothing Then TempString = " "
 
-            lenght = Len(TempString)
-            If lenght > 189 Then
+            length = Len(TempString)
+            If length > 189 Then
                 ' Each record added by UpdateDatabaseMain is "?" plus a 10-character date plus 45
                 ' values of 4 characters, so the last record's date starts 190 characters from the
-                ' end (10 + 45 × 4 = 190), hence lenght - 189. Needing more than 189 characters
+                ' end (10 + 45 × 4 = 190), hence length - 189. Needing more than 189 characters
                 ' keeps that start at 1 or above.
-                LastDataDatabase(Counter) = Mid(TempString, lenght - 189, 10)
+                LastDataDatabase(Counter) = Mid(TempString, length - 189, 10)
             End If
         Next
 
@@ -555,7 +550,6 @@ Endline:
         Dim Counter As Integer
         Dim path As String
         Dim Writer As StreamWriter
-        Dim DBDialog As SaveFileDialog
 
         ' A missing root folder is taken as the first run and sets the default read hours.
         If Not System.IO.Directory.Exists("c:\SDScontroller") Then
@@ -584,7 +578,6 @@ Endline:
 
         If Not System.IO.Directory.Exists("c:\SDScontroller\DB") Then
             System.IO.Directory.CreateDirectory("c:\SDScontroller\DB")
-            DBDialog = New SaveFileDialog
             ' Writing all 201 files when the folder is created lets OpenDatabase find every file
             ' later.
             For Counter = 0 To 200
