@@ -4,7 +4,7 @@ Public Class AddController
     ''' Grid values are copied into the Main buffers before Main.SaveAll writes them out, so this
     ''' order must stay. Closing with the window's X also passes through here.
     ''' </summary>
-    Private Sub AddController_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AddController_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         SaveController()
 
         Main.SaveAll()
@@ -343,7 +343,7 @@ h:
     ''' <summary>
     ''' Each click rebuilds the group list and resets the selection to the first group.
     ''' </summary>
-    Private Sub ComboBox1_MouseClick1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseClick
+    Private Sub ComboBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseClick
 
         Dim row As Integer
         ComboBox1.Items.Clear()
@@ -357,12 +357,12 @@ h:
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         LoadControllerToGroup()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Closing raises FormClosed, which saves again and then persists.
+        ' Closing raises FormClosing, which saves again and then persists.
         SaveController()
 
         Me.Close()

@@ -95,7 +95,7 @@ Line1:
 
     End Sub
 
-    Private Sub ErrorReportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
+    Private Sub ToolStripButton10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         If ConnectController.Checked = False Then
             ConnectController.Checked = True
         End If

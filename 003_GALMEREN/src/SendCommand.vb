@@ -152,7 +152,7 @@ Public Class SendCommand
         Me.Close()
     End Sub
 
-    Private Sub SendTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendCommandTimer.Tick
+    Private Sub SendCommandTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendCommandTimer.Tick
         SendCnt = SendCnt + 1
         Me.Focus()
         Me.CenterToScreen()
