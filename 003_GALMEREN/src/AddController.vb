@@ -292,7 +292,7 @@ h:
     Private Sub DataGridView2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DataGridView2.KeyPress
         On Error GoTo h
 
-        Dim selectBitch As String
+        Dim selectedIndex As String
         Dim i As Integer
         Dim KeySelectRemove As Integer
 
@@ -302,12 +302,12 @@ h:
         If i = 32 Then 'key remove
 
             ' The row's first column holds the controller's index (empty on a blank row).
-            selectBitch = DataGridView2.CurrentRow.Cells(0).Value.ToString
+            selectedIndex = DataGridView2.CurrentRow.Cells(0).Value.ToString
 
             ' 300 is a not-found marker; any index of 201 or more skips the removal.
             KeySelectRemove = 300
-            For i = 0 To 200 'search for Bitch
-                If selectBitch = i.ToString Then
+            For i = 0 To 200 'search for the index
+                If selectedIndex = i.ToString Then
                     KeySelectRemove = i
                 End If
             Next

@@ -5,7 +5,7 @@ Public Class HydroTimeUpdate
     ''' </summary>
     Private StartHour(4) As TextBox : Private StartMinute(6) As TextBox : Private StartSecond(6) As TextBox
     Private StartTimeCheck(4) As CheckBox : Private HydroLabel(4) As Label : Private AmPm(4) As Label : Private FormatText As String : Private temp As Integer
-    Private ActvateFlg As Byte
+    Private ActivateFlg As Byte
     Private FromCombo(8) As ComboBox : Private ToCombo(8) As ComboBox : Private Hour(8) As TextBox : Private Minute(8) As TextBox : Private Second(8) As TextBox
 
     ''' <summary>
@@ -64,7 +64,7 @@ Public Class HydroTimeUpdate
         Dim textboxCurrent As Control : textboxCurrent = CType(sender, Control)
         ' The Leave handlers do nothing until the form has been activated, so the values set
         ' during Load are not validated.
-        If ActvateFlg = 1 Then
+        If ActivateFlg = 1 Then
             If (Val(textboxCurrent.Text) > 12 Or Val(textboxCurrent.Text) = 0) Then
                 MsgBox("Hour value between 0 to 13")
                 textboxCurrent.Focus()
@@ -78,7 +78,7 @@ Public Class HydroTimeUpdate
     End Sub
     Private Sub LeaveTextboxMinute(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim textboxCurrent As Control : textboxCurrent = CType(sender, Control)
-        If ActvateFlg = 1 Then
+        If ActivateFlg = 1 Then
             If Val(textboxCurrent.Text) > 59 Then
                 MsgBox("Minute value should be less than 60")
                 textboxCurrent.Focus()
@@ -92,7 +92,7 @@ Public Class HydroTimeUpdate
     End Sub
     Private Sub LeaveTextboxSecond(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim textboxCurrent As Control : textboxCurrent = CType(sender, Control)
-        If ActvateFlg = 1 Then
+        If ActivateFlg = 1 Then
             If Val(textboxCurrent.Text) > 59 Then
                 MsgBox("Second value should be less than 60")
                 textboxCurrent.Focus()
@@ -229,7 +229,7 @@ Public Class HydroTimeUpdate
         Next
     End Sub
     Private Sub TimeUpdate_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ActvateFlg = 1
+        ActivateFlg = 1
     End Sub
 
     Private Sub TimeUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

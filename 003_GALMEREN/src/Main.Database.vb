@@ -533,18 +533,18 @@ Line1:
     End Sub
 
     Private Sub LastDateinDatabase()
-        Dim lenght As Integer
-        Dim today As String
+        Dim length As Integer
+        Dim dbRecord As String
         For i As Integer = 0 To 200
-            today = DataBase(i)
+            dbRecord = DataBase(i)
             ' Ten zeros give day, month and year of 0, so in UpdateDatabase every column with a
             ' valid date counts as newer than the stored history.
             LastDataDatabase(i) = "0000000000"
-            If today = Nothing Then today = " "
-            lenght = Len(today)
+            If dbRecord = Nothing Then dbRecord = " "
+            length = Len(dbRecord)
             ' A saved record is "?" plus a 10-character date plus 45 four-character values, 190
             ' characters in all, so the last record's date starts at length - 189.
-            If lenght > 189 Then LastDataDatabase(i) = Mid(today, lenght - 189, 10)
+            If length > 189 Then LastDataDatabase(i) = Mid(dbRecord, length - 189, 10)
 
         Next
 

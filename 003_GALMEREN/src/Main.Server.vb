@@ -462,10 +462,10 @@ Error1:
     End Sub
     Dim DviceTempId, password As String
     Private ServerDataPacketFlg As Boolean
-    Private Sub ProcessServerData(ByVal data As Byte(), ByVal DataLenght As Integer)
+    Private Sub ProcessServerData(ByVal data As Byte(), ByVal DataLength As Integer)
         Dim tempI, i As Integer
         Dim tempB As Byte
-        tempI = DataLenght - 1
+        tempI = DataLength - 1
         For i = 0 To tempI
             tempB = data(i)
             ' Each byte is stored before it is checked, so 0xFD lands at the old position and the
@@ -502,13 +502,13 @@ Error1:
 
         End Try
     End Sub
-    Private Sub SendDataSdserver(ByVal Message As Byte(), ByVal Lenght As Integer)
+    Private Sub SendDataSdserver(ByVal Message As Byte(), ByVal Length As Integer)
         Dim Buffer As Byte()
         Dim i As Integer
-        ReDim Buffer(Lenght - 1)
-        ' Only the first Lenght bytes are copied, because callers pass larger buffers. Nothing is
+        ReDim Buffer(Length - 1)
+        ' Only the first Length bytes are copied, because callers pass larger buffers. Nothing is
         ' sent when the socket is not connected, and send errors are dropped.
-        For i = 0 To Lenght - 1
+        For i = 0 To Length - 1
             Buffer(i) = Message(i)
         Next
         Try

@@ -476,7 +476,7 @@ Err1:
     End Sub
 
     Private Sub LoadControllers()
-        Dim SeperatedStringsUIDCAR As String
+        Dim FieldText As String
         Dim i As Integer
         Dim charStr As String
         Dim posCC As Integer
@@ -486,7 +486,7 @@ Err1:
         controllerFlG = 1
         filenames = "c:\SDScontroller\controller.txt"
         For i = 0 To 200
-            SeperatedStringsUIDCAR = ""
+            FieldText = ""
             posCC = 0
             Controller(i) = ""
             DevicePassword(i) = ""
@@ -511,7 +511,7 @@ Err1:
         For i = 0 To 200
 
             TempString = myStreamReader.ReadLine()
-            SeperatedStringsUIDCAR = ""
+            FieldText = ""
             posCC = 0
             Controller(i) = ""
             DevicePassword(i) = ""
@@ -529,38 +529,38 @@ Err1:
                     If posCC = 0 Then
                         ' Any controller name longer than two characters marks the file as already
                         ' set up, so the default entry below is not applied.
-                        If Len(SeperatedStringsUIDCAR) > 2 Then controllerFlG = 0
-                        Controller(i) = SeperatedStringsUIDCAR
-                        SeperatedStringsUIDCAR = ""
+                        If Len(FieldText) > 2 Then controllerFlG = 0
+                        Controller(i) = FieldText
+                        FieldText = ""
 
                     End If
                     If posCC = 1 Then
-                        DevicePassword(i) = SeperatedStringsUIDCAR
-                        SeperatedStringsUIDCAR = ""
+                        DevicePassword(i) = FieldText
+                        FieldText = ""
                     End If
                     If posCC = 2 Then
-                        DeviceID(i) = SeperatedStringsUIDCAR
-                        SeperatedStringsUIDCAR = ""
+                        DeviceID(i) = FieldText
+                        FieldText = ""
                     End If
                     If posCC = 3 Then
-                        GroupA(i) = SeperatedStringsUIDCAR
-                        SeperatedStringsUIDCAR = ""
+                        GroupA(i) = FieldText
+                        FieldText = ""
                     End If
                     If posCC = 4 Then
-                        GroupB(i) = SeperatedStringsUIDCAR
-                        SeperatedStringsUIDCAR = ""
+                        GroupB(i) = FieldText
+                        FieldText = ""
                     End If
                     If posCC = 5 Then
-                        GroupC(i) = SeperatedStringsUIDCAR
-                        SeperatedStringsUIDCAR = ""
+                        GroupC(i) = FieldText
+                        FieldText = ""
                     End If
                     If posCC = 6 Then
-                        GroupD(i) = SeperatedStringsUIDCAR
-                        SeperatedStringsUIDCAR = ""
+                        GroupD(i) = FieldText
+                        FieldText = ""
                     End If
                     posCC = posCC + 1
                 Else
-                    SeperatedStringsUIDCAR = SeperatedStringsUIDCAR & charStr
+                    FieldText = FieldText & charStr
                 End If
             Next
 

@@ -69,7 +69,7 @@ Public Class WifiConfig
 
     End Sub
 
-    Public Sub UpdateControlls()
+    Public Sub UpdateControls()
 
     End Sub
 

@@ -3,7 +3,7 @@ Public Class calander
     ''' Entries 0 to 6 are week 1 Sunday to Saturday and 7 to 13 are week 2, matching the header
     ''' label.
     ''' </summary>
-    Dim CheckBoxArry(14) As CheckBox
+    Dim CheckBoxArray(14) As CheckBox
     Dim StartHour(4) As TextBox
     Dim StartMinute(6) As TextBox
     Dim StartSecond(6) As TextBox
@@ -14,7 +14,7 @@ Public Class calander
     Dim HydroFlg As Integer
     Dim ModeFlg As Integer
     Dim PrgNo As Byte
-    Dim DecimalToBiny As String
+    Dim DecimalToBinary As String
     Dim FormatText As String
     Dim temp As Integer
 
@@ -42,20 +42,20 @@ Public Class calander
     End Sub
 
     Private Sub ControlArray()
-        CheckBoxArry(0) = CheckBox1
-        CheckBoxArry(1) = CheckBox2
-        CheckBoxArry(2) = CheckBox3
-        CheckBoxArry(3) = CheckBox4
-        CheckBoxArry(4) = CheckBox5
-        CheckBoxArry(5) = CheckBox6
-        CheckBoxArry(6) = CheckBox7
-        CheckBoxArry(7) = CheckBox8
-        CheckBoxArry(8) = CheckBox9
-        CheckBoxArry(9) = CheckBox10
-        CheckBoxArry(10) = CheckBox11
-        CheckBoxArry(11) = CheckBox12
-        CheckBoxArry(12) = CheckBox13
-        CheckBoxArry(13) = CheckBox14
+        CheckBoxArray(0) = CheckBox1
+        CheckBoxArray(1) = CheckBox2
+        CheckBoxArray(2) = CheckBox3
+        CheckBoxArray(3) = CheckBox4
+        CheckBoxArray(4) = CheckBox5
+        CheckBoxArray(5) = CheckBox6
+        CheckBoxArray(6) = CheckBox7
+        CheckBoxArray(7) = CheckBox8
+        CheckBoxArray(8) = CheckBox9
+        CheckBoxArray(9) = CheckBox10
+        CheckBoxArray(10) = CheckBox11
+        CheckBoxArray(11) = CheckBox12
+        CheckBoxArray(12) = CheckBox13
+        CheckBoxArray(13) = CheckBox14
 
         StartHour(0) = htxt1
         StartHour(1) = htxt2
@@ -249,12 +249,12 @@ Public Class calander
         ' For a stored 5, 133 gives "10000101", and boxes 0 and 2 get ticked. The clamp above
         ' keeps the sum at eight digits.
         temp = Main.ProgramBuffer(UnitAddress) + 128
-        DecimalToBiny = Convert.ToString(temp, 2)
+        DecimalToBinary = Convert.ToString(temp, 2)
         For Counter3 = 0 To 6
-            If Mid(DecimalToBiny, Counter3 + 2, 1) = "1" Then
-                CheckBoxArry(6 - Counter3).Checked = True
+            If Mid(DecimalToBinary, Counter3 + 2, 1) = "1" Then
+                CheckBoxArray(6 - Counter3).Checked = True
             Else
-                CheckBoxArry(6 - Counter3).Checked = False
+                CheckBoxArray(6 - Counter3).Checked = False
             End If
         Next
 
@@ -263,12 +263,12 @@ Public Class calander
             Main.ProgramBuffer(UnitAddress) = 127
         End If
         temp = Main.ProgramBuffer(UnitAddress) + 128
-        DecimalToBiny = Convert.ToString(temp, 2)
+        DecimalToBinary = Convert.ToString(temp, 2)
         For Counter3 = 0 To 6
-            If Mid(DecimalToBiny, Counter3 + 2, 1) = "1" Then
-                CheckBoxArry(13 - Counter3).Checked = True
+            If Mid(DecimalToBinary, Counter3 + 2, 1) = "1" Then
+                CheckBoxArray(13 - Counter3).Checked = True
             Else
-                CheckBoxArry(13 - Counter3).Checked = False
+                CheckBoxArray(13 - Counter3).Checked = False
             End If
         Next
 
@@ -418,24 +418,24 @@ Public Class calander
         ' stores 5.
         UnitAddress = PrgNo + 97
         temp = 0
-        If CheckBoxArry(0).Checked = True Then temp = temp + 1
-        If CheckBoxArry(1).Checked = True Then temp = temp + 2
-        If CheckBoxArry(2).Checked = True Then temp = temp + 4
-        If CheckBoxArry(3).Checked = True Then temp = temp + 8
-        If CheckBoxArry(4).Checked = True Then temp = temp + 16
-        If CheckBoxArry(5).Checked = True Then temp = temp + 32
-        If CheckBoxArry(6).Checked = True Then temp = temp + 64
+        If CheckBoxArray(0).Checked = True Then temp = temp + 1
+        If CheckBoxArray(1).Checked = True Then temp = temp + 2
+        If CheckBoxArray(2).Checked = True Then temp = temp + 4
+        If CheckBoxArray(3).Checked = True Then temp = temp + 8
+        If CheckBoxArray(4).Checked = True Then temp = temp + 16
+        If CheckBoxArray(5).Checked = True Then temp = temp + 32
+        If CheckBoxArray(6).Checked = True Then temp = temp + 64
         Main.ProgramBuffer(UnitAddress) = temp
 
         UnitAddress = PrgNo + 106
         temp = 0
-        If CheckBoxArry(7).Checked = True Then temp = temp + 1
-        If CheckBoxArry(8).Checked = True Then temp = temp + 2
-        If CheckBoxArry(9).Checked = True Then temp = temp + 4
-        If CheckBoxArry(10).Checked = True Then temp = temp + 8
-        If CheckBoxArry(11).Checked = True Then temp = temp + 16
-        If CheckBoxArry(12).Checked = True Then temp = temp + 32
-        If CheckBoxArry(13).Checked = True Then temp = temp + 64
+        If CheckBoxArray(7).Checked = True Then temp = temp + 1
+        If CheckBoxArray(8).Checked = True Then temp = temp + 2
+        If CheckBoxArray(9).Checked = True Then temp = temp + 4
+        If CheckBoxArray(10).Checked = True Then temp = temp + 8
+        If CheckBoxArray(11).Checked = True Then temp = temp + 16
+        If CheckBoxArray(12).Checked = True Then temp = temp + 32
+        If CheckBoxArray(13).Checked = True Then temp = temp + 64
         Main.ProgramBuffer(UnitAddress) = temp
 
         UnitAddress = PrgNo + 115
