@@ -297,7 +297,7 @@ h:
         Dim KeySelectRemove As Integer
 
         ' Asc gives the key's character code, and 32 is the space key.
-        i = Convert.ToInt32(Val(Asc(e.KeyChar))) 'to incase keychar is space =32
+        i = Asc(e.KeyChar) 'to incase keychar is space =32
 
         If i = 32 Then 'key remove
 

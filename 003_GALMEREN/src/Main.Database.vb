@@ -6,8 +6,6 @@ Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
     Public Sub LoadInputList()
-        Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog
         Dim FILE_NAME As String
 
         FILE_NAME = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
@@ -37,8 +35,6 @@ Line1:
 
     End Sub
     Public Sub SaveInputList()
-        Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog
         Dim FILE_NAME As String
 
         FILE_NAME = "c:\SDScontroller\LastData\InputList" & Str(Address) & ".sil"
@@ -245,7 +241,6 @@ Line1:
         ProgressBar1.Width = Me.Width
         StopButton.Left = Me.Width - 29
 
-        Dim h As Integer = Me.Height
         ' The status labels are kept 90 pixels above the bottom edge of the form.
         Label_ControllerUpdate.Location = New System.Drawing.Point(20, Me.Size.Height - 90)
         Label_DataBaseUpdate.Location = New System.Drawing.Point(320, Me.Size.Height - 90)
@@ -346,8 +341,6 @@ Line1:
     End Sub
 
     Private Sub DayTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DayTimer.Tick
-        Dim sData As String
-        Dim AddressDev As Byte
         ' Each tick reopens the serial port if it has closed and reconnects to the server if the
         ' link is down.
         If DRABETRO_PORT.CheckPortOpen() = True Then
@@ -376,24 +369,15 @@ ErrP:
         Dim d1 As Integer
         Dim D2 As Integer
         Dim d3 As Integer
-        Dim Ocolumn As Integer
         Dim Ncolumn As Integer
         Dim Oldest_D As Integer
         Dim Oldest_M As Integer
         Dim Oldest_Y As Integer
         Dim LatestDate As String
-        Dim DateString As String
-        Dim OldestDate As String
-        Dim OldestDateLast As String
-        Dim NumofDay As Integer
         Dim sc As Integer
         Dim BufNum As Integer
-        Dim adc As String
-        Dim Latest(7) As DateTime
-        Dim DBfile(316) As Integer
         Dim Erasecolumn(7) As Boolean
         Dim Erase_Mflg As Integer
-        Dim Vflg As Boolean
         Dim tempSTR() As String
         Dim dbstring As String
         Dim start As Integer
@@ -461,8 +445,6 @@ ErrP:
 
         End If
 
-        DateString = "?"
-
         If ControllerScanToolStripMenuItem.Checked = True Then
             DatabaseFrm.ReadDataBase()
 
@@ -471,8 +453,6 @@ ErrP:
     End Sub
 
     Private Sub SaveDatabase()
-        Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog
         Dim FILE_NAME As String
         For i As Integer = 0 To 200
             FILE_NAME = "c:\SDScontroller\DB\Address" & Str(i) & ".xml"
@@ -483,8 +463,6 @@ ErrP:
         Next
     End Sub
     Private Sub OpenDatabase()
-        Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog
         Dim FILE_NAME As String
 
         For i As Integer = 0 To 200
@@ -502,8 +480,6 @@ Line1:
     End Sub
 
     Public Sub SaveRefferance()
-        Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog
         Dim FILE_NAME As String
         For i As Integer = 0 To 200
             FILE_NAME = "c:\SDScontroller\DB\Refferance" & Str(i) & ".xml"
@@ -516,8 +492,6 @@ Line1:
     End Sub
 
     Private Sub OpenRefferance()
-        Dim FileName As String
-        Dim SaveFileDialog1 As New SaveFileDialog
         Dim FILE_NAME As String
 
         For i As Integer = 0 To 200
@@ -613,7 +587,6 @@ Line1:
 
     End Sub
     Private Sub MakeCheckDirectory()
-        Dim FileName As String
         Dim FILE_NAME As String
 
         If Not System.IO.Directory.Exists("c:\SDScontroller") Then
@@ -631,7 +604,6 @@ Line1:
         End If
         If Not System.IO.Directory.Exists("c:\SDScontroller\DB") Then
             System.IO.Directory.CreateDirectory("c:\SDScontroller\DB")
-            Dim SaveFileDialog1 As New SaveFileDialog
 
             ' Empty history files for all 201 addresses are created only when the DB folder itself
             ' had to be created.

@@ -120,7 +120,7 @@ Error1:
                 ' Past the end of the line, 355 maps to 255 and pads the block.
                 segment = (355)
             End If
-            DataF = Val(segment) - 100
+            DataF = segment - 100
             If (DataF < 0) Then
                 DataF = 255
             End If
@@ -171,7 +171,7 @@ Error1:
                     segment = Convert.ToInt32(Mid(ProgramString(HeaderCounter), 3, 3))
                     ' The header field is read at position 3 and offset by 99, one less than the
                     ' data bytes.
-                    DataF = Val(segment) - 99
+                    DataF = segment - 99
                     If (DataF < 0) Then
                         DataF = 255
                     End If
@@ -400,15 +400,10 @@ Error1:
                     SendCommand.MdiParent = Me
                     SendCommand.Show()
                     Call SendCommand.UpdateDataBaseAll()
-                    DtaBaseRead_Hour = 24
-                    Dim curDateTime As New DateTime
-                    curDateTime = DateTime.Now
-                    Dim chour As Integer = curDateTime.Hour
                     ' The next database run is 25 minus the current hour, with minutes and seconds
                     ' at zero. Started at 14:20, this gives 11:00:00 and the run comes around
                     ' 01:20.
-                    chour = 25 - chour
-                    DtaBaseRead_Hour = chour
+                    DtaBaseRead_Hour = 25 - Now.Hour
                 End If
             End If
         End If

@@ -381,7 +381,7 @@ Partial Public Class Main
         ' For example, "120" gives BlockMax = 22. Text that is not a number fails the implicit
         ' conversion to Integer here.
         segment = Mid(ProgramString(1), 3, 3)
-        BlockMax = Val(segment) - 98
+        BlockMax = segment - 98
         HeaderCounter = BlockMax
         lastPage = BlockMax
         FWstatus = 0
@@ -480,7 +480,6 @@ Err1:
         Dim i As Integer
         Dim charStr As String
         Dim posCC As Integer
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim controllerFlG As Integer
         Dim filenames As String
         controllerFlG = 1
@@ -596,7 +595,6 @@ NoFile:
 
     End Sub
     Private Sub SaveControllers()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         filenames = "c:\SDScontroller\controller.txt"
         TempString = ""
@@ -613,7 +611,6 @@ NoFile:
     End Sub
 
     Private Sub SaveSystemSettings()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         filenames = "c:\SDScontroller\ControllerSettings.ini"
         TempString = ""
@@ -628,7 +625,6 @@ NoFile:
     End Sub
 
     Private Sub SaveCntrPosition()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         filenames = "c:\SDScontroller\Controllerpositions.ini"
         If File.Exists("c:\SDScontroller\Controllerpositions.ini") Then
@@ -653,7 +649,6 @@ NoFile:
     End Sub
 
     Private Sub SaveEtlog()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         filenames = "c:\SDScontroller\etLog.ini"
         If File.Exists("c:\SDScontroller\etLog.ini") Then
@@ -666,7 +661,6 @@ NoFile:
 
     Private Sub LoadSystemsettings()
 
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         filenames = "c:\SDScontroller\ControllerSettings.ini"
         On Error GoTo Err
@@ -684,7 +678,6 @@ Err:
 
 
     Private Sub LoadCntrPosition()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         filenames = "c:\SDScontroller\Controllerpositions.ini"
         On Error GoTo ErrL
@@ -705,7 +698,6 @@ ErrL:
     End Sub
 
     Private Sub LoadETlog()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         filenames = "c:\SDScontroller\etLog.ini"
         On Error GoTo ErrL
@@ -741,7 +733,6 @@ ErrL:
     End Sub
     Public Sub LoadWiringList()
 
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
 
         ' Str adds a leading space, so address 5 gives "WiringList 5.swl". A missing file leaves
@@ -770,7 +761,6 @@ ErrLB:
     End Sub
 
     Sub SaveWiringList()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
 
 
@@ -798,7 +788,6 @@ ErrLB:
     End Sub
 
     Private Sub LoadControllerNotes()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         For x = 0 To 200
             ' Str puts a leading space before non-negative numbers, so slot 5 reads from "CN
@@ -819,7 +808,6 @@ errL:
     End Sub
 
     Private Sub SaveControllerNotes()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         For x = 0 To 200
             filenames = "c:\SDScontroller\ControllerNotes\CN" & Str(x) & ".txt"
@@ -832,7 +820,6 @@ errL:
 
     Sub LoadProgramList()
 
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
         filenames = "c:\SDScontroller\LastData\ProgramList" & Str(Address) & ".spl"
         On Error GoTo ErrLB
@@ -856,7 +843,6 @@ ErrLB:
     End Sub
 
     Sub SaveProgramList()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim filenames As String
 
 
