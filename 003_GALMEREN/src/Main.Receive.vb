@@ -31,7 +31,7 @@ Partial Public Class Main
                     clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
                 End If
             End If
-            ' Read once two bytes wait, as BrineNex's CommTimer does: a last index of 0 means a relay frame.
+            ' Read once two bytes wait: a last index of 0 means a relay frame.
             If DRABETRO_PORT.CheckPortOpen() AndAlso DRABETRO_PORT.serialPort.BytesToRead > 1 Then
                 rxData = DRABETRO_PORT.PortRead(Address)
                 serialPort1_OnComm(rxData.Skip(1).ToArray(), rxData(0) - 1)
@@ -42,9 +42,8 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Dispatches on the reply code in byte 4, as BrineNex's ExecuteDataReceived does for the codes
-    ''' this program asks for. Acknowledgements and scans are handled for any sender, the rest only
-    ''' for the selected controller.
+    ''' Dispatches on the reply code in byte 4 for the codes this program asks for. Acknowledgements
+    ''' and scans are handled for any sender, the rest only for the selected controller.
     ''' </summary>
     Private Sub ExecuteDataReceived()
         Dim CMDID As Integer
