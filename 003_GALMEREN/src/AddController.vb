@@ -4,7 +4,7 @@ Public Class AddController
     ''' Grid values are copied into the Main buffers before Main.SaveAll writes them out, so this
     ''' order must stay. Closing with the window's X also passes through here.
     ''' </summary>
-    Private Sub AddController_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AddController_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         SaveController()
 
         Main.SaveAll()
@@ -292,22 +292,22 @@ h:
     Private Sub DataGridView2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DataGridView2.KeyPress
         On Error GoTo h
 
-        Dim selectBitch As String
+        Dim selectedIndex As String
         Dim i As Integer
         Dim KeySelectRemove As Integer
 
         ' Asc gives the key's character code, and 32 is the space key.
-        i = Convert.ToInt32(Val(Asc(e.KeyChar))) 'to incase keychar is space =32
+        i = Asc(e.KeyChar) 'to incase keychar is space =32
 
         If i = 32 Then 'key remove
 
             ' The row's first column holds the controller's index (empty on a blank row).
-            selectBitch = DataGridView2.CurrentRow.Cells(0).Value.ToString
+            selectedIndex = DataGridView2.CurrentRow.Cells(0).Value.ToString
 
             ' 300 is a not-found marker; any index of 201 or more skips the removal.
             KeySelectRemove = 300
-            For i = 0 To 200 'search for Bitch
-                If selectBitch = i.ToString Then
+            For i = 0 To 200 'search for the index
+                If selectedIndex = i.ToString Then
                     KeySelectRemove = i
                 End If
             Next
@@ -343,7 +343,7 @@ h:
     ''' <summary>
     ''' Each click rebuilds the group list and resets the selection to the first group.
     ''' </summary>
-    Private Sub ComboBox1_MouseClick1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseClick
+    Private Sub ComboBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseClick
 
         Dim row As Integer
         ComboBox1.Items.Clear()
@@ -357,12 +357,12 @@ h:
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         LoadControllerToGroup()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Closing raises FormClosed, which saves again and then persists.
+        ' Closing raises FormClosing, which saves again and then persists.
         SaveController()
 
         Me.Close()

@@ -120,7 +120,7 @@ Error1:
                 ' Past the end of the line, 355 maps to 255 and pads the block.
                 segment = (355)
             End If
-            DataF = Val(segment) - 100
+            DataF = segment - 100
             If (DataF < 0) Then
                 DataF = 255
             End If
@@ -171,7 +171,7 @@ Error1:
                     segment = Convert.ToInt32(Mid(ProgramString(HeaderCounter), 3, 3))
                     ' The header field is read at position 3 and offset by 99, one less than the
                     ' data bytes.
-                    DataF = Val(segment) - 99
+                    DataF = segment - 99
                     If (DataF < 0) Then
                         DataF = 255
                     End If
@@ -400,15 +400,10 @@ Error1:
                     SendCommand.MdiParent = Me
                     SendCommand.Show()
                     Call SendCommand.UpdateDataBaseAll()
-                    DtaBaseRead_Hour = 24
-                    Dim curDateTime As New DateTime
-                    curDateTime = DateTime.Now
-                    Dim chour As Integer = curDateTime.Hour
                     ' The next database run is 25 minus the current hour, with minutes and seconds
                     ' at zero. Started at 14:20, this gives 11:00:00 and the run comes around
                     ' 01:20.
-                    chour = 25 - chour
-                    DtaBaseRead_Hour = chour
+                    DtaBaseRead_Hour = 25 - Now.Hour
                 End If
             End If
         End If
@@ -462,10 +457,10 @@ Error1:
     End Sub
     Dim DviceTempId, password As String
     Private ServerDataPacketFlg As Boolean
-    Private Sub ProcessServerData(ByVal data As Byte(), ByVal DataLenght As Integer)
+    Private Sub ProcessServerData(ByVal data As Byte(), ByVal DataLength As Integer)
         Dim tempI, i As Integer
         Dim tempB As Byte
-        tempI = DataLenght - 1
+        tempI = DataLength - 1
         For i = 0 To tempI
             tempB = data(i)
             ' Each byte is stored before it is checked, so 0xFD lands at the old position and the
@@ -502,13 +497,13 @@ Error1:
 
         End Try
     End Sub
-    Private Sub SendDataSdserver(ByVal Message As Byte(), ByVal Lenght As Integer)
+    Private Sub SendDataSdserver(ByVal Message As Byte(), ByVal Length As Integer)
         Dim Buffer As Byte()
         Dim i As Integer
-        ReDim Buffer(Lenght - 1)
-        ' Only the first Lenght bytes are copied, because callers pass larger buffers. Nothing is
+        ReDim Buffer(Length - 1)
+        ' Only the first Length bytes are copied, because callers pass larger buffers. Nothing is
         ' sent when the socket is not connected, and send errors are dropped.
-        For i = 0 To Lenght - 1
+        For i = 0 To Length - 1
             Buffer(i) = Message(i)
         Next
         Try
