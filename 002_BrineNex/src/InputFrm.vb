@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Input settings editor: one box for each of InputSettingBuffer(1) to (34). The boxes are
-''' made in Load, so UpdateInputSettingBoxs and UpdateBuffer run only once the form is shown.
+''' made in Load, so UpdateInputSettingBoxes and UpdateBuffer run only once the form is shown.
 ''' </summary>
 Public Class InputFrm
     Dim InputBox(34) As NumericUpDown
@@ -20,7 +20,7 @@ Public Class InputFrm
             Me.Controls.Add(InputLabel)
             Me.Controls.Add(InputBox(i))
         Next
-        UpdateInputSettingBoxs()
+        UpdateInputSettingBoxes()
     End Sub
 
     ''' <summary>
@@ -47,7 +47,7 @@ Public Class InputFrm
         Main.ToolStripButton8.ToolTipText = "None"
     End Sub
 
-    Public Sub UpdateInputSettingBoxs()
+    Public Sub UpdateInputSettingBoxes()
         For i As Integer = 1 To 34
             InputBox(i).Value = Main.InputSettingBuffer(i)
         Next

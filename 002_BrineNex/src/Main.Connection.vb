@@ -233,8 +233,8 @@ Partial Public Class Main
                 ControllerAddress = 0
             End If
             TempTxBu(3) = Convert.ToByte(ControllerAddress + SumChk)
-            TempTxBu(4) = sorcePort(0)
-            TempTxBu(5) = sorcePort(1)
+            TempTxBu(4) = sourcePort(0)
+            TempTxBu(5) = sourcePort(1)
 
 
             TxSumcheck1 = 0
@@ -289,7 +289,7 @@ Partial Public Class Main
 
 
                     End If
-                    ReqestRemotedevice(DeviceID(AddressCmd), DevicePassword(AddressCmd))
+                    RequestRemoteDevice(DeviceID(AddressCmd), DevicePassword(AddressCmd))
 
 
                 Else
@@ -357,8 +357,8 @@ portError:
             ControllerAddress = 0
         End If
         TempTxBu(3) = CByte(ControllerAddress + SumChk)
-        TempTxBu(4) = sorcePort(0)
-        TempTxBu(5) = sorcePort(1)
+        TempTxBu(4) = sourcePort(0)
+        TempTxBu(5) = sourcePort(1)
 
 
         TxSumcheck1 = 0
@@ -401,7 +401,7 @@ portError:
 
 
                 End If
-                ReqestRemotedevice(SystemSettings(63 + WeAddress), SystemSettings(67 + WeAddress))
+                RequestRemoteDevice(SystemSettings(63 + WeAddress), SystemSettings(67 + WeAddress))
 
 
             End If
@@ -428,7 +428,7 @@ portError:
     End Sub
     Private Sub Sec_Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Sec_Timer.Tick
         ' The server lamp follows ServerConnectFlg here, on the UI thread, since OnConnect and
-        ' OnRecieve run on socket threads.
+        ' OnReceive run on socket threads.
         Label_ServerIndications.BackColor = If(ServerConnectFlg, Color.Green, Color.Red)
 
         If StartUpTimer < 60 Then
@@ -488,19 +488,19 @@ portError:
 
         End If
 
-        If DtaBaseRead_Sec > 0 Then
-            DtaBaseRead_Sec = DtaBaseRead_Sec - 1
+        If DataBaseRead_Sec > 0 Then
+            DataBaseRead_Sec = DataBaseRead_Sec - 1
         Else
-            If DtaBaseRead_Minute > 0 Then
-                DtaBaseRead_Minute = DtaBaseRead_Minute - 1
-                DtaBaseRead_Sec = 59
+            If DataBaseRead_Minute > 0 Then
+                DataBaseRead_Minute = DataBaseRead_Minute - 1
+                DataBaseRead_Sec = 59
 
             Else
 
-                If DtaBaseRead_Hour > 0 Then
-                    DtaBaseRead_Hour = DtaBaseRead_Hour - 1
-                    DtaBaseRead_Minute = 59
-                    DtaBaseRead_Sec = 59
+                If DataBaseRead_Hour > 0 Then
+                    DataBaseRead_Hour = DataBaseRead_Hour - 1
+                    DataBaseRead_Minute = 59
+                    DataBaseRead_Sec = 59
                 Else
 
                     updateDatabase()
@@ -524,7 +524,7 @@ portError:
         End If
 
         Label_ControllerUpdate.Text = "Next controller updates after: " + Str(ControllerRead_Hour) + ":" + Str(ControllerRead_Minute) + ":" + Str(ControllerRead_Sec)
-        Label_DataBaseUpdate.Text = "Next database update after: " + Str(DtaBaseRead_Hour) + ":" + Str(DtaBaseRead_Minute) + ":" + Str(DtaBaseRead_Sec)
+        Label_DataBaseUpdate.Text = "Next database update after: " + Str(DataBaseRead_Hour) + ":" + Str(DataBaseRead_Minute) + ":" + Str(DataBaseRead_Sec)
 
     End Sub
 
@@ -534,15 +534,9 @@ portError:
         SendCommand.Show()
         SendCommand.UpdateDataBaseAll()
 
-        DtaBaseRead_Hour = 24
-        Dim timeHour As Integer
-        Dim time As Date = New Date()
-        time = DateTime.Now
-        timeHour = time.Hour
         ' The next update is 25 minus the current hour away. At 14:xx it waits 11 hours, ending
         ' near 01:xx.
-        timeHour = 25 - timeHour
-        DtaBaseRead_Hour = timeHour
+        DataBaseRead_Hour = 25 - Now.Hour
 
     End Sub
     Private Sub Button1_Click_3(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -585,7 +579,7 @@ portError:
         Try
             clientSocket.EndConnect(ar)
             ServerConnectFlg = True
-            clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
+            clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnReceive), clientSocket)
         Catch ex As Exception
             ServerConnectFlg = False
 
@@ -597,7 +591,7 @@ portError:
     ''' Runs off the UI thread. It only sets flags, and CommTimer re-arms the receive after
     ''' processing so byteData is not overwritten meanwhile.
     ''' </summary>
-    Private Sub OnRecieve(ByVal ar As IAsyncResult)
+    Private Sub OnReceive(ByVal ar As IAsyncResult)
         Dim recvSocket As Socket = CType(ar.AsyncState, Socket)
         Try
             ServerDataLen = recvSocket.EndReceive(ar)
@@ -643,7 +637,7 @@ portError:
             If ServerDataAvailableFlg = True Then
                 ServerDataAvailableFlg = False
                 ProcessServerData(byteData, ServerDataLen)
-                clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
+                clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnReceive), clientSocket)
             End If
 
             If SerialPort1.IsOpen Then
@@ -708,7 +702,7 @@ portError:
     Private Sub makePasskey()
 
 
-        DviceTempId = SystemSettings(56)
+        DeviceTempId = SystemSettings(56)
         password = SystemSettings(57)
 
         TxBuffer(0) = 253
@@ -718,7 +712,7 @@ portError:
 
             Dim a As Char
             For i As Integer = 1 To 16
-                a = Convert.ToChar(Mid(DviceTempId, i, 1))
+                a = Convert.ToChar(Mid(DeviceTempId, i, 1))
                 TxBuffer(i + 1) = Convert.ToByte(a)
 
             Next
@@ -758,7 +752,7 @@ portError:
     ''' own password (6), 254. Any ID or password shorter than its field makes Convert.ToChar throw
     ''' on an empty string, and then nothing is sent.
     ''' </summary>
-    Sub ReqestRemotedevice(ByVal RemoteDeviceID As String, ByVal RemoteDevicePassword As String)
+    Sub RequestRemoteDevice(ByVal RemoteDeviceID As String, ByVal RemoteDevicePassword As String)
         RemoteServerEn = False
         TxBuffer(0) = 253
         TxBuffer(1) = 25
@@ -839,8 +833,8 @@ portError:
         Next
 
         ' Source-port bytes are echoed as bytes 4 and 5 in later relay frames.
-        sorcePort(0) = RxBuffer(4)
-        sorcePort(1) = RxBuffer(5)
+        sourcePort(0) = RxBuffer(4)
+        sourcePort(1) = RxBuffer(5)
         RemoteServerEn = True
 
     End Sub
@@ -851,7 +845,7 @@ portError:
         WifiConfig.Text = "Controller Config. @ " + Controller(Address)
     End Sub
 
-    Private Sub WeatherStationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Menu_WifiConfig.Click
+    Private Sub Menu_WifiConfig_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Menu_WifiConfig.Click
         If Menu_WifiConfig.Checked = False Then
             Weather_Frm.MdiParent = Me
             Weather_Frm.Show()

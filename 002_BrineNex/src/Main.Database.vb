@@ -206,7 +206,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub ControllerScanToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
+    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
     End Sub
 
     Private Sub UpdateDatabaseMain(ByVal DatabaseAddress As Integer)
@@ -371,7 +371,7 @@ Endline:
 
     End Sub
 
-    Public Sub SaveRefferance()
+    Public Sub SaveReference()
         Dim Counter As Integer
         Dim path As String
         Dim Writer As StreamWriter
@@ -384,7 +384,7 @@ Endline:
             Writer = New StreamWriter(path, False)
 
             ' write a line of text to the file
-            Writer.Write(Refferance(Counter))
+            Writer.Write(Reference(Counter))
 
             ' close the stream
             Writer.Close()
@@ -393,7 +393,7 @@ Endline:
 
     End Sub
 
-    Private Sub OpenRefferance()
+    Private Sub OpenReference()
         On Error GoTo Endline
         Dim Counter As Integer
         Dim path As String
@@ -407,7 +407,7 @@ Endline:
             Reader = New StreamReader(path, False)
 
             ' read the text of the file
-            Refferance(Counter) = Reader.ReadToEnd
+            Reference(Counter) = Reader.ReadToEnd
 
             ' close the stream
             Reader.Close()
@@ -416,7 +416,7 @@ Endline:
 ' This runs both after a full load and after the first failing file. Saving then recreates any
 ' missing files from what is in memory.
 Endline:
-        SaveRefferance()
+        SaveReference()
         Exit Sub
 
     End Sub
@@ -452,8 +452,8 @@ Endline:
         Dim TempBoolean As Integer = 1
         On Error GoTo Endline
 
-        If ReceveData = 1 Then
-            ReceveData = 0
+        If ReceiveData = 1 Then
+            ReceiveData = 0
 
             If FeedBackNumber = 18 Then
                 WriteListTimer.Stop()
@@ -554,7 +554,7 @@ Endline:
         ' A missing root folder is taken as the first run and sets the default read hours.
         If Not System.IO.Directory.Exists("c:\SDScontroller") Then
             ControllerRead_Hour = 2
-            DtaBaseRead_Hour = 12
+            DataBaseRead_Hour = 12
             MsgBox("DRABETRO Software running on first time")
             System.IO.Directory.CreateDirectory("c:\SDScontroller")
         End If
@@ -633,12 +633,12 @@ Endline:
             End If
 
             ResendFlg = 0
-            ResentCnt = 10
+            ResendCnt = 10
 
         Else
 
-            If ResentCnt > 0 Then
-                ResentCnt = ResentCnt - 1
+            If ResendCnt > 0 Then
+                ResendCnt = ResendCnt - 1
             Else
                 If ResendFlg = 0 Then
 
@@ -651,7 +651,7 @@ Endline:
                     End If
                 End If
                 ResendFlg = 1
-                ResentCnt = 10
+                ResendCnt = 10
                 ' These two values send the next tick into the acknowledged branch, which also
                 ' clears ResendFlg and restarts the 10-tick count.
                 Rx_FeedBack = 1
@@ -759,14 +759,14 @@ Endline:
 
             ControllerCombo.Text = Controller(Address)
             Address = Convert.ToByte(AddressNew) ' set the new address
-            LaodAllList()   ' load all list of new address
+            LoadAllList()   ' load all list of new address
 
             ControllerCombo.Text = Controller(Address)
             ' A remote request is made only with a 6-character password, a 16-character ID and no
             ' remote port assigned yet.
             If DevicePassword(Address).Length = 6 And DeviceID(Address).Length = 16 Then
                 If RemotePortId(Address) = 0 Then
-                    ReqestRemotedevice(DeviceID(Address), DevicePassword(Address))
+                    RequestRemoteDevice(DeviceID(Address), DevicePassword(Address))
                 End If
             End If
         End If
@@ -780,8 +780,8 @@ Endline:
         ReadListTimer.Interval = 2000
         On Error GoTo Endline
 
-        If ReceveData = 1 Then
-            ReceveData = 0
+        If ReceiveData = 1 Then
+            ReceiveData = 0
 
             If FeedBackNumber = 18 Then
                 ReadListTimer.Stop()

@@ -21,9 +21,9 @@ Partial Public Class Main
     Dim SumCheckError As Byte
     Dim EEPROM_Max As Byte
     Dim LogEEPROM_Flg As Byte
-    Dim ResentCnt As Integer
+    Dim ResendCnt As Integer
     Public Address As Integer
-    Public ReceveData As Byte
+    Public ReceiveData As Byte
     Public ProgramString() As String
     Public Controller() As String
     Public DevicePassword() As String
@@ -141,7 +141,7 @@ L0:
     End Sub
 
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WiringListToolStripMenuItem.Click
+    Private Sub WiringListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WiringListToolStripMenuItem.Click
 
         ' Checked marks that the window has been shown. It is only set here, so a second click
         ' just focuses the window.
@@ -156,7 +156,7 @@ L0:
     End Sub
 
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles keyboardToolStripMenuItem.Click, ToolStripButton1.Click
+    Private Sub keyboardToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles keyboardToolStripMenuItem.Click, ToolStripButton1.Click
         KeyboardFrmEnable()
     End Sub
 
@@ -173,7 +173,7 @@ L0:
         End If
         ' Title and remote request are updated whether the window was just opened or only focused.
         Keyboard.Text = "Keypad @ " & Controller(Address)
-        ReqestRemotedevice(DeviceID(Address), DevicePassword(Address))
+        RequestRemoteDevice(DeviceID(Address), DevicePassword(Address))
 
     End Sub
 
@@ -501,7 +501,7 @@ L0:
 
     End Sub
 
-    Public Sub LaodAllList()
+    Public Sub LoadAllList()
 
         ' The wiring, program and input files are per Address. The PIN list is shared by all
         ' controllers.
@@ -858,7 +858,7 @@ L0:
         sr.Close()
 L0:
 
-        If InputFrm.Visible Then InputFrm.UpdateInputSettingBoxs()
+        If InputFrm.Visible Then InputFrm.UpdateInputSettingBoxes()
 
 
     End Sub
@@ -927,7 +927,7 @@ L0:
         CommandList.Text = "Command List @ " & Controller(Address)
     End Sub
 
-    Private Sub ToolStripButton11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ETsettings.Click
+    Private Sub ETsettings_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ETsettings.Click
 
         ETfunction.MdiParent = Me
         ETfunction.Show()
@@ -949,15 +949,15 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Drives paged memory reads by polling. When a reply has arrived (ReceveData = 1), the next
+    ''' Drives paged memory reads by polling. When a reply has arrived (ReceiveData = 1), the next
     ''' page is requested in the mode set by LogEEPROM_Flg (0, 1 or 2) until EEPROM_Max is reached.
     ''' With no reply, it waits 10 ticks and then retries. For example, if page 5 is requested and
-    ''' no reply comes, the page drops to 4 after the countdown. ReceveData is then forced to 1, so
+    ''' no reply comes, the page drops to 4 after the countdown. ReceiveData is then forced to 1, so
     ''' the next tick steps back to 5 and sends it again.
     ''' </summary>
     Private Sub ReadTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadTimer.Tick
 
-        If ReceveData = 1 Then
+        If ReceiveData = 1 Then
 
             EEPROM_Page = EEPROM_Page + 1
             If EEPROM_Page < EEPROM_Max Then
@@ -982,14 +982,14 @@ L0:
             ' A handled page, whether a real reply or a forced retry, always restarts the 10-tick
             ' countdown and clears both flags.
             ResendFlg = 0
-            ResentCnt = 10
-            ReceveData = 0
+            ResendCnt = 10
+            ReceiveData = 0
 
         Else
 
-            If ResentCnt > 0 Then
+            If ResendCnt > 0 Then
 
-                ResentCnt = ResentCnt - 1
+                ResendCnt = ResendCnt - 1
 
             Else
                 ' The page is stepped back only when ResendFlg is still 0. The increment on the
@@ -997,8 +997,8 @@ L0:
                 If ResendFlg = 0 Then EEPROM_Page = EEPROM_Page - 1
                 ResendFlg = 1
 
-                ResentCnt = 10
-                ReceveData = 1
+                ResendCnt = 10
+                ReceiveData = 1
 
             End If
         End If

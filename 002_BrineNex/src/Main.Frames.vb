@@ -69,7 +69,7 @@ Partial Public Class Main
             If T < 5 Or Low <> Sum Mod 200 Or Carry <> (Sum \ 200) Mod 200 Then Exit Sub
             ReceivedAddress = 0
             If X(1) = 22 Then ReceivedAddress = (X(2) - 20) * 100 + X(3) - 20
-            WeatherInputLenght = T - 5
+            WeatherInputLength = T - 5
             ' Bootloader replies while the firmware upload runs: code 8 for 27, stage at 6.
             If MasterProcess And SerialBuffer(4) = 8 And SerialBuffer(5) = 27 Then
                 If SerialBuffer(6) = 1 Then FWstatus = 1

@@ -15,7 +15,7 @@ Partial Public Class Main
     Public ProgramStatusBuffer(240) As Byte
     Dim SerialBuffer(1023) As Byte
     Dim ReceivedAddress As Integer
-    Dim WeatherInputLenght As Integer
+    Dim WeatherInputLength As Integer
     ' Relay port of each controller, 0 while it has none.
     Public RemotePortId As New List(Of Integer)(New Integer(TotalController) {})
     Dim RemoteServerEn As Boolean
@@ -29,11 +29,11 @@ Partial Public Class Main
     Dim ServerDisconnectTimer As Integer
     Dim StartUpTimer As Integer
     Dim SerialdataLen As Integer
-    Dim sorcePort(1) As Byte
-    Dim DviceTempId As String
+    Dim sourcePort(1) As Byte
+    Dim DeviceTempId As String
     Dim RxCounter As Integer
     Public ControllerRead_Hour, ControllerRead_Minute, ControllerRead_Sec As Integer
-    Public DtaBaseRead_Hour, DtaBaseRead_Minute, DtaBaseRead_Sec As Integer
+    Public DataBaseRead_Hour, DataBaseRead_Minute, DataBaseRead_Sec As Integer
     Dim WeatherUpdateMinute As Integer
     Dim WeatherUpdateSec As Integer
     Dim FWcounter As Integer
@@ -46,7 +46,7 @@ Partial Public Class Main
     Public USBid As String
     ' Water meter database of each controller, and 2 pages of 7 records x 48 bytes as read.
     Public DataBase(TotalController) As String
-    Public Refferance(TotalController) As String
+    Public Reference(TotalController) As String
     Public LastDataDatabase(TotalController) As String
     Public DataBaseBuffer(335) As Byte
     ' Set by each child form on Activated: 3 WiringList, 4 Program, 5 InputFrm, 6 LogFile, 9 DatabaseFrm.
@@ -96,13 +96,13 @@ Partial Public Class Main
         LoadCntrPosition()
         LoadControllerNotes()
         LoadETlog()
-        LaodAllList()
+        LoadAllList()
         OpenDatabase()
-        OpenRefferance()
+        OpenReference()
         LastDateinDatabase()
 
         LoadScanInterval()
-        DtaBaseRead_Hour = 25 - Now.Hour
+        DataBaseRead_Hour = 25 - Now.Hour
         WeatherUpdateMinute = 4
         WeatherUpdateSec = 59
 

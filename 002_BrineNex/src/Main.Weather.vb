@@ -66,7 +66,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         ' Checked marks the window as open. A second click does nothing here, unlike the other
         ' menus, which refocus the window.
         If ToolStripMenuItem1.Checked = False Then
@@ -78,15 +78,15 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub ToolStripMenuItem2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         PictureClick()
     End Sub
 
-    Private Sub ReadFromControllerToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadFromControllerToolStripMenuItem.Click
+    Private Sub ReadFromControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadFromControllerToolStripMenuItem.Click
         ReadButtonClick()
     End Sub
 
-    Private Sub WriteToControllerToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteToControllerToolStripMenuItem.Click
+    Private Sub WriteToControllerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteToControllerToolStripMenuItem.Click
         writeToControllerClick()
     End Sub
 
@@ -118,13 +118,13 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' The 20 ms timer drives the read sequence from step 1 in state 3. ReceveData is cleared so
+    ''' The 20 ms timer drives the read sequence from step 1 in state 3. ReceiveData is cleared so
     ''' the read starts fresh.
     ''' </summary>
     Private Sub ReadStatus()
         ReadListTimer.Interval = 20
         ReadListTimer.Start()
-        ReceveData = 0
+        ReceiveData = 0
         WrRdCounter = 1
         WriteListStatus = 3
     End Sub
@@ -374,7 +374,7 @@ Partial Public Class Main
         For i = 0 To 3
 
             If SystemSettings(63 + i).Length = 16 And WeatherPort(i) = 0 Then
-                ReqestRemotedevice(SystemSettings(63 + i), SystemSettings(67 + i))
+                RequestRemoteDevice(SystemSettings(63 + i), SystemSettings(67 + i))
             End If
         Next
     End Sub

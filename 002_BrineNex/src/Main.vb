@@ -17,14 +17,14 @@ Partial Public Class Main
     Private Sub ExecuteDataReceived()
         Dim CMDID As Integer
         If SerialBuffer(4) = &H24 Then '$
-            Dim WeatherBuffer(WeatherInputLenght + 1) As Byte
-            For j = 0 To WeatherInputLenght
+            Dim WeatherBuffer(WeatherInputLength + 1) As Byte
+            For j = 0 To WeatherInputLength
                 WeatherBuffer(j) = SerialBuffer(j + 6)
             Next
             ' Texts of 10 bytes or fewer are not parsed but are still passed to
             ' WTfrm.UpdateResult.
-            If WeatherInputLenght > 10 Then
-                Dim WeatherInput As String = Encoding.UTF8.GetString(WeatherBuffer, 0, WeatherInputLenght)
+            If WeatherInputLength > 10 Then
+                Dim WeatherInput As String = Encoding.UTF8.GetString(WeatherBuffer, 0, WeatherInputLength)
                 Dim NewLine() As String = WeatherInput.Split(New String() {Environment.NewLine}, StringSplitOptions.None)
                 ' A short text, a line without '=', or a non-numeric value throws here and is
                 ' swallowed, so that reply updates no weather slot.
@@ -68,7 +68,7 @@ Partial Public Class Main
             End If
             ' Only an acknowledgement from the selected controller sets the receive flags.
             If ReceivedAddress = RemotePortId.Item(Address) Then
-                ReceveData = 1
+                ReceiveData = 1
                 Rx_FeedBack = 1
             End If
             If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = "SendCommand" Then
@@ -128,7 +128,7 @@ Partial Public Class Main
                     WiringListToolStripMenuItem.Checked = True
                 End If
                 WiringList.UpdateWiringListBox()
-                ReceveData = 1
+                ReceiveData = 1
                 ' 18 is the command byte WriteWiringList sends.
                 FeedBackNumber = 18
             End If
@@ -143,11 +143,11 @@ Partial Public Class Main
                     InputFrm.Show()
                     InputListToolStripMenuItem.Checked = True
                 End If
-                InputFrm.UpdateInputSettingBoxs()
+                InputFrm.UpdateInputSettingBoxes()
                 ReadFlg = 2
                 InputFrm.ReadBtn.Enabled = True
                 InputFrm.WriteBtn.Enabled = True
-                ReceveData = 1
+                ReceiveData = 1
                 FeedBackNumber = 23
             End If
             If SerialBuffer(4) = 34 Then ' Program Status
@@ -166,7 +166,7 @@ Partial Public Class Main
                 End If
                 StatusFrm.UpdateControls()
                 ReadFlg = 2
-                ReceveData = 1
+                ReceiveData = 1
             End If
             ' List 1 comes from bytes 6 to 21 and list 2 from bytes 23 to 38; byte 22 is not read.
             If SerialBuffer(4) = 35 Then ' Password List
@@ -178,7 +178,7 @@ Partial Public Class Main
                 Next
                 PasswordListFrm.UpdateControls()
                 ReadFlg = 2
-                ReceveData = 1
+                ReceiveData = 1
                 FeedBackNumber = 35
             End If
             If SerialBuffer(4) = 20 Then  ' Program
@@ -187,7 +187,7 @@ Partial Public Class Main
                 ' stored, so a late or repeated reply for another page changes nothing.
                 If (Temp > 1) And (Temp < 27) Then
                     If Temp = EEPROM_Page Then
-                        ReceveData = 1
+                        ReceiveData = 1
                         Temp = Temp - 4
                         ' Program page p lands at index (p-4)*224-160 onward, since Temp is raised
                         ' before each store; page 4 keeps only its bytes 160 to 223, at 0 to 63;
@@ -205,7 +205,7 @@ Partial Public Class Main
                 Temp = SerialBuffer(5)
                 If Temp < 28 Then
                     If Temp = EEPROM_Page Then
-                        ReceveData = 1
+                        ReceiveData = 1
                         ' Log page p fills p*224 to p*224+223; page 27, the highest accepted, ends
                         ' at 6271.
                         Temp = Temp * 224
@@ -218,7 +218,7 @@ Partial Public Class Main
             If SerialBuffer(4) = 26 Then   ' DataBase
                 Temp = SerialBuffer(5)
                 If Temp = EEPROM_Page Then
-                    ReceveData = 1
+                    ReceiveData = 1
                     ' Page 0 fills database slots 0 to 167 and page 1 fills 168 to 335; any other
                     ' page number is used directly as the start offset.
                     If Temp = 1 Then Temp = 168
@@ -304,7 +304,7 @@ Partial Public Class Main
         RxCounter = 0
     End Sub
 
-    Private Sub ReadFromControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
+    Private Sub ToolStripButton7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
         ReadButtonClick()
     End Sub
     Private Sub ReadButtonClick()
@@ -338,7 +338,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub WriteToControllerToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
+    Private Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
         writeToControllerClick()
     End Sub
     Private Sub writeToControllerClick()
@@ -367,7 +367,7 @@ Partial Public Class Main
                 ' at 23. These must be set before ReadStartup, which copies them into the progress bar.
                 EEPROM_Page = 3
                 EEPROM_Max = 23
-                ReceveData = 1
+                ReceiveData = 1
                 ReadTimer.Enabled = True
                 Program.ReadBtn.Enabled = False
                 Program.WriteBtn.Enabled = False
@@ -401,7 +401,7 @@ Partial Public Class Main
             ' handlers.
             ReadListTimer.Interval = 20
             ReadListTimer.Start()
-            ReceveData = 0
+            ReceiveData = 0
             WriteListStatus = 2
             WrRdCounter = 1
         End If
@@ -422,7 +422,7 @@ Partial Public Class Main
                 StopButton.Visible = True
                 EEPROM_Page = -1
                 EEPROM_Max = 27
-                ReceveData = 1
+                ReceiveData = 1
                 ReadTimer.Enabled = True
                 ProgressBar1.Maximum = EEPROM_Max
                 ProgressBar1.Minimum = 0
@@ -443,7 +443,7 @@ Partial Public Class Main
             WiringList.WriteBtn.Enabled = False
             ReadListTimer.Interval = 20
             ReadListTimer.Start()
-            ReceveData = 0
+            ReceiveData = 0
             WrRdCounter = 1
             WriteListStatus = 1
         End If
@@ -456,7 +456,7 @@ Partial Public Class Main
             PasswordListFrm.WriteBtn.Enabled = False
             ReadListTimer.Interval = 20
             ReadListTimer.Start()
-            ReceveData = 0
+            ReceiveData = 0
             WrRdCounter = 1
             WriteListStatus = 4
             ReadPasswordList()
@@ -470,7 +470,7 @@ Partial Public Class Main
             WiringList.Update()
             WriteListStatus = 1
             WrRdCounter = 0
-            ReceveData = 0
+            ReceiveData = 0
             WriteListTimer.Start()
             WiringList.ReadBtn.Enabled = False
             WiringList.WriteBtn.Enabled = False
@@ -483,7 +483,7 @@ Partial Public Class Main
             ReadWriteFlg = 1
             WriteListStatus = 4
             WrRdCounter = 0
-            ReceveData = 0
+            ReceiveData = 0
             WriteListTimer.Start()
             PasswordListFrm.ReadBtn.Enabled = False
             PasswordListFrm.WriteBtn.Enabled = False
@@ -533,7 +533,7 @@ Partial Public Class Main
             InputFrm.UpdateBuffer()
             WriteListStatus = 2
             WrRdCounter = 0
-            ReceveData = 0
+            ReceiveData = 0
             WriteListTimer.Start()
             InputFrm.ReadBtn.Enabled = False
             InputFrm.WriteBtn.Enabled = False
@@ -591,7 +591,7 @@ Partial Public Class Main
         TxBuffer(9) = Convert.ToByte(EEPROM_Page)
         MakingTxBuffer()
     End Sub
-    Public Sub DataBasCall(ByVal AddressScan As Byte)
+    Public Sub DataBaseCall(ByVal AddressScan As Byte)
 
         If Not WriteTimer.Enabled And Not ReadTimer.Enabled Then
             If keyboardToolStripMenuItem.Checked Then
@@ -604,7 +604,7 @@ Partial Public Class Main
             LogEEPROM_Flg = 2
             EEPROM_Page = -1
             EEPROM_Max = 2
-            ReceveData = 1
+            ReceiveData = 1
             ReadTimer.Enabled = True
             ProgressBar1.Maximum = EEPROM_Max
             ProgressBar1.Minimum = 0

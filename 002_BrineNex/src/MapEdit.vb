@@ -17,7 +17,7 @@ Public Class MapEdit
         DRABETROMapp.Dispose()
     End Sub
     Private Sub MapEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        InitiliseMAP()
+        InitialiseMAP()
         Me.DataGridView1.Columns(0).Width = 170
         ' There are 200 fixed rows, and those past the listed controllers stay blank.
         Me.DataGridView1.RowCount = 200
@@ -47,7 +47,7 @@ Public Class MapEdit
         End If
 SETIT:
     End Sub
-    Private Sub InitiliseMAP()
+    Private Sub InitialiseMAP()
         If MapType = 0 Then
             DRABETROMapp.MapProvider = GMapProviders.GoogleMap
         Else
@@ -76,7 +76,7 @@ SETIT:
     End Sub
     Private Sub MapButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         MapType = 0
-        InitiliseMAP()
+        InitialiseMAP()
     End Sub
     Private Sub DRABETROMapp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DRABETROMapp.Load
 
@@ -99,7 +99,7 @@ SETIT:
     Private Sub DRABETROMapp_OnMapDrag() Handles DRABETROMapp.OnMapDrag
         Dim MapPosition As PointLatLng = New PointLatLng()
         MapPosition = DRABETROMapp.Position
-        ' The centre and zoom are kept so a later InitiliseMAP call restores the same view.
+        ' The centre and zoom are kept so a later InitialiseMAP call restores the same view.
         MapCenterLat = MapPosition.Lat
         MapCenterLun = MapPosition.Lng
     End Sub
@@ -129,7 +129,7 @@ SETIT:
             overlayOne.Clear()
             overlayOne.Markers.Add(mapMarker)
             DRABETROMapp.Overlays.Add(overlayOne)
-            ' This name must match the Id set on overlayOne in InitiliseMAP.
+            ' This name must match the Id set on overlayOne in InitialiseMAP.
             DRABETROMapp.ZoomAndCenterMarkers("OverlayOne")
             ' The zoom is then fixed at 12, whatever the fit chose.
             DRABETROMapp.Zoom = 12

@@ -1,7 +1,7 @@
 Public Class SendCommand
     '*******************************************************************************************
     '
-    Dim SendRepeate, SendCnt, ControllerAdCnt, RequestAddress, ResendMessage, FaultFlag As Integer
+    Dim SendRepeat, SendCnt, ControllerAdCnt, RequestAddress, ResendMessage, FaultFlag As Integer
     Dim CommandNumber As Byte
     ''' <summary>
     ''' Per-controller state, indexed by controller address: below 201 means still waiting, 254
@@ -95,12 +95,12 @@ Public Class SendCommand
         End If
         '
         If ControllerCnt > 0 Then ' Any controller assign to this group
-            ' This sends once immediately. With SendRepeate at 4 and a 4000 ms timer, four more
+            ' This sends once immediately. With SendRepeat at 4 and a 4000 ms timer, four more
             ' resends follow. The fifth tick, about 20 s after the start, marks everything still
             ' waiting as Error.
             SendCommandToAll()      ' load feed back to controller send list
             SendCommandTimer.Enabled = True
-            SendRepeate = 4                    ' repeat time = 4
+            SendRepeat = 4                    ' repeat time = 4
             SendCommandTimer.Start()    ' start send command timer
         Else
             Me.Text = "There is no controller assigned with this group"
@@ -160,7 +160,7 @@ Public Class SendCommand
         If ControllerCnt > 0 Then ' Any controller assign to this group
             SendPINlistToAll()      ' load PIN list to controller send list
             SendPinListTimer.Enabled = True
-            SendRepeate = 4                    ' repeat time = 4
+            SendRepeat = 4                    ' repeat time = 4
             SendPinListTimer.Start()    ' start send PIN list timer
         Else
             Me.Text = "There is no controller assigned with this group"
@@ -190,7 +190,7 @@ NextCnt0:
         ResultText.Text = ""
         ' Starting above 40 makes the first timer tick send the first request without waiting 8 s.
         SendCnt = 401
-        SendRepeate = 0
+        SendRepeat = 0
         ControllerAdCnt = 0
         UpdateDataBaseTimer.Enabled = True
         UpdateDataBaseTimer.Start()
@@ -206,8 +206,8 @@ NextCnt0:
     Private Sub SendCommandTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendCommandTimer.Tick
         Me.Focus()
         Me.CenterToScreen()
-        If SendRepeate > 0 Then
-            SendRepeate = SendRepeate - 1
+        If SendRepeat > 0 Then
+            SendRepeat = SendRepeat - 1
             SendCommandToAll()
         Else
             SendCommandTimer.Stop()         ' stop send command timer
@@ -336,7 +336,7 @@ NextCnt0:
         If ResendMessage = 0 Or ResendMessage = 1 Then
             ResultText.AppendText(vbNewLine & "Request Data From " & Main.Controller(RequestAddress) & " ......    ")
         End If
-        Main.DataBasCall(0)
+        Main.DataBaseCall(0)
     End Sub
     '
     '
@@ -369,11 +369,11 @@ NextCnt0:
         ' within 200 ms. The value 10 is chosen so the increment there lands on 11, the success
         ' case.
         SendCnt = 401
-        SendRepeate = 10
+        SendRepeat = 10
     End Sub
     '
     Private Sub UpdateDataBaseTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateDataBaseTimer.Tick
-        ' Each attempt waits 41 ticks of 200 ms, about 8.2 s. SendRepeate counts attempts: 1 to 3
+        ' Each attempt waits 41 ticks of 200 ms, about 8.2 s. SendRepeat counts attempts: 1 to 3
         ' are tries, and reaching 4 means a third timeout, so the controller is reported Failed.
         ' FeedBackExecuteDatabase sets it to 10, so the next tick makes it 11 and reports Success.
         SendCnt = SendCnt + 1
@@ -381,9 +381,9 @@ NextCnt0:
         Me.CenterToScreen()
         If SendCnt > 40 Then
             SendCnt = 0
-            SendRepeate = SendRepeate + 1
-            If SendRepeate > 3 Then
-                If SendRepeate = 4 Then
+            SendRepeat = SendRepeat + 1
+            If SendRepeat > 3 Then
+                If SendRepeat = 4 Then
                     ResultText.Select(ResultText.TextLength, 0)
                     ResultText.SelectionColor = Color.Red
                     ResultText.AppendText(" Failed ! ")
@@ -391,7 +391,7 @@ NextCnt0:
                     ResultText.SelectionColor = ResultText.ForeColor
                     FaultFlag = 1
                 End If
-                If SendRepeate = 11 Then
+                If SendRepeat = 11 Then
                     ResultText.Select(ResultText.TextLength, 0)
                     ResultText.SelectionColor = Color.Green
                     ResultText.AppendText(" Success. ")
@@ -403,7 +403,7 @@ NextCnt0:
                 ' This resets the attempt count for the next controller. Because it restarts at 1,
                 ' the following timeout makes it 2, not 1, so later controllers get one fewer
                 ' attempt than the first.
-                SendRepeate = 1
+                SendRepeat = 1
                 ResendMessage = 0
             End If
             If ResendMessage > 0 Then
@@ -466,8 +466,8 @@ NextCnt0:
     Private Sub SendPinListTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendPinListTimer.Tick
         Me.Focus()
         Me.CenterToScreen()
-        If SendRepeate > 0 Then
-            SendRepeate = SendRepeate - 1
+        If SendRepeat > 0 Then
+            SendRepeat = SendRepeat - 1
             SendPINlistToAll()
         Else
             SendPinListTimer.Stop()         ' stop send PIN list timer

@@ -59,7 +59,7 @@ Public Class WTfrm
             ' Address slots 63 to 66 pair by offset with login codes 67 to 70, so slot 64 uses
             ' code 68.
             If Main.SystemSettings(63 + I).Length = 16 Then 'we have remote device
-                Main.ReqestRemotedevice(Main.SystemSettings(63 + I), Main.SystemSettings(67 + I)) 'address, logincode
+                Main.RequestRemoteDevice(Main.SystemSettings(63 + I), Main.SystemSettings(67 + I)) 'address, logincode
             End If
         Next
 

@@ -9,7 +9,7 @@ Public Class comsettings
     Private Sub comsettings_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub comsettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
 
         portCnt = 0

@@ -30,7 +30,7 @@ Partial Public Class Main
 Line1:
 
         If InputFrm.Visible = True Then
-            InputFrm.UpdateInputSettingBoxs()
+            InputFrm.UpdateInputSettingBoxes()
         End If
 
     End Sub
@@ -97,7 +97,7 @@ Line1:
         End If
     End Sub
 
-    Private Sub ToolStripButton11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ETsettings.Click
+    Private Sub ETsettings_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ETsettings.Click
         ETfunction.MdiParent = Me
         ETfunction.Show()
 
@@ -116,9 +116,9 @@ Line1:
     End Sub
     Private Sub ReadTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadTimer.Tick
 
-        ' ReceveData = 1 means the last page was answered, so the next page is requested for the
+        ' ReceiveData = 1 means the last page was answered, so the next page is requested for the
         ' current mode: 0 program, 1 log, 2 database.
-        If ReceveData = 1 Then
+        If ReceiveData = 1 Then
             EEPROM_Page = EEPROM_Page + 1
             If EEPROM_Page < EEPROM_Max Then
                 If LogEEPROM_Flg = 0 Then
@@ -136,13 +136,13 @@ Line1:
             End If
 
             ResendFlg = 0
-            ResentCnt = 10
-            ReceveData = 0
+            ResendCnt = 10
+            ReceiveData = 0
         Else
             ' Without an answer, this waits 10 ticks and then forces one pass through the branch
             ' above.
-            If ResentCnt > 0 Then
-                ResentCnt -= 1
+            If ResendCnt > 0 Then
+                ResendCnt -= 1
             Else
                 If ResendFlg = 0 Then
                     ' The page is stepped back so that the increment on the next tick asks for the
@@ -150,8 +150,8 @@ Line1:
                     EEPROM_Page = EEPROM_Page - 1
                 End If
                 ResendFlg = 1
-                ResentCnt = 10
-                ReceveData = 1
+                ResendCnt = 10
+                ReceiveData = 1
             End If
         End If
 
@@ -332,7 +332,7 @@ Line1:
             UpdateFirmwareToolStripMenuItem1.Checked = True
         End If
     End Sub
-    Private Sub ControllerScanToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ControllerScanToolStripMenuItem.Click, ToolStripButton12.Click
+    Private Sub ControllerScanToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ControllerScanToolStripMenuItem.Click, ToolStripButton12.Click
         If ControllerScanToolStripMenuItem.Checked = False Then
             DatabaseFrm.MdiParent = Me
             DatabaseFrm.Show()
@@ -479,26 +479,26 @@ Line1:
 
     End Sub
 
-    Public Sub SaveRefferance()
+    Public Sub SaveReference()
         Dim FILE_NAME As String
         For i As Integer = 0 To 200
             FILE_NAME = "c:\SDScontroller\DB\Refferance" & Str(i) & ".xml"
             Dim FileReader As New System.IO.StreamWriter(FILE_NAME, False)
-            FileReader.Write(Refferance(i))
+            FileReader.Write(Reference(i))
 
             FileReader.Close()
         Next
 
     End Sub
 
-    Private Sub OpenRefferance()
+    Private Sub OpenReference()
         Dim FILE_NAME As String
 
         For i As Integer = 0 To 200
             FILE_NAME = "c:\SDScontroller\DB\Refferance" & Str(i) & ".xml"
             On Error GoTo Line1
             Dim FileReader As New System.IO.StreamReader(FILE_NAME, False)
-            Refferance(i) = FileReader.ReadToEnd
+            Reference(i) = FileReader.ReadToEnd
             FileReader.Close()
 
         Next
@@ -527,8 +527,8 @@ Line1:
     Private Sub WriteListTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteListTimer.Tick
         Dim NextLine As Integer = 1
         On Error GoTo Line1
-        If ReceveData = 1 Then
-            ReceveData = 0
+        If ReceiveData = 1 Then
+            ReceiveData = 0
             ' Feedback 18 ends a wiring-list write and 23 ends an input-list write; the success
             ' message appears only if it matches the list being written.
             If FeedBackNumber = 18 Then
@@ -643,10 +643,10 @@ Line1:
 
             End If
             ResendFlg = 0
-            ResentCnt = 10
+            ResendCnt = 10
         Else
-            If ResentCnt > 0 Then
-                ResentCnt -= 1
+            If ResendCnt > 0 Then
+                ResendCnt -= 1
             Else
                 If ResendFlg = 0 Then
                     ' After a time-out the write restarts several pages back: page 20 drops to 13,
@@ -655,7 +655,7 @@ Line1:
                     If EEPROM_Page > 5 Then EEPROM_Page = EEPROM_Page - 7
                 End If
                 ResendFlg = 1
-                ResentCnt = 10
+                ResendCnt = 10
                 ' Faking the acknowledgement makes the next tick run the write branch again.
                 Rx_FeedBack = 1
                 FeedBackNumber = 21
@@ -749,16 +749,16 @@ Line1:
             If Address = CByte(AddressNew) Then Exit Sub
             ControllerCombo.Text = Controller(Address)
             ToolStripLabel1.Text = "                                                           Address" + Str(AddressNew)
-            ' Address must change between SaveALLList and LaodAllList so that each runs against
+            ' Address must change between SaveALLList and LoadAllList so that each runs against
             ' the correct controller.
             Address = CByte(AddressNew)
-            LaodAllList()
+            LoadAllList()
             ControllerCombo.Text = Controller(Address)
             ' A remote device request is sent only when the SIM number is exactly 6 characters
             ' long and the IP address exactly 16.
             If DevicePassword(Address).Length = 6 And DeviceID(Address).Length = 16 Then
                 If RemotePortId(Address) = 0 Then
-                    ReqestRemotedevice(DeviceID(Address), DevicePassword(Address))
+                    RequestRemoteDevice(DeviceID(Address), DevicePassword(Address))
                 End If
             End If
         End If

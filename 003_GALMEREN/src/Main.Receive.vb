@@ -8,9 +8,9 @@ Partial Public Class Main
     ' Relay port of the sender, 0 for a frame from the serial line.
     Dim ReceivedAddress As Integer
     ' Length of a weather text reply, set by the shared parser.
-    Dim WeatherInputLenght As Integer
-    ' Set by OnRecieve on the socket thread; the chunk is handled here on the UI thread, and so is
-    ' the server lamp that OnConnect and OnRecieve leave to ServerConnectFlg.
+    Dim WeatherInputLength As Integer
+    ' Set by OnReceive on the socket thread; the chunk is handled here on the UI thread, and so is
+    ' the server lamp that OnConnect and OnReceive leave to ServerConnectFlg.
     Dim ServerDataAvailableFlg As Boolean
     Dim ServerDataLen As Integer
 
@@ -28,7 +28,7 @@ Partial Public Class Main
                     Dis_ConnectSDSserver()
                 Else
                     ProcessServerData(byteData, ServerDataLen)
-                    clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
+                    clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnReceive), clientSocket)
                 End If
             End If
             ' Read once two bytes wait: a last index of 0 means a relay frame.
@@ -50,7 +50,7 @@ Partial Public Class Main
         If SerialBuffer(4) = 8 Then
             FeedBackNumber = SerialBuffer(5)
             If ReceivedAddress = RemotePortId(Address) Then
-                ReceveData = 1
+                ReceiveData = 1
                 Rx_FeedBack = 1
                 Try
                     If ActiveMdiChild.Name = "SendCommand" Then SendCommand.FeedBackExecute()
@@ -102,7 +102,7 @@ Partial Public Class Main
                     WiringListToolStripMenuItem.Checked = True
                 End If
                 WiringList.UpdateWiringListBox()
-                ReceveData = 1
+                ReceiveData = 1
                 ' 18 is the command byte WriteWiringList sends.
                 FeedBackNumber = 18
             End If
@@ -117,8 +117,8 @@ Partial Public Class Main
                     InputFrm.Show()
                     InputListToolStripMenuItem.Checked = True
                 End If
-                InputFrm.UpdateInputSettingBoxs()
-                ReceveData = 1
+                InputFrm.UpdateInputSettingBoxes()
+                ReceiveData = 1
                 ' 23 is the command byte WriteInputSetting sends.
                 FeedBackNumber = 23
             End If
@@ -128,7 +128,7 @@ Partial Public Class Main
                 Temp = SerialBuffer(5)
                 If (Temp > 1) And (Temp < 27) Then
                     If Temp = EEPROM_Page Then
-                        ReceveData = 1
+                        ReceiveData = 1
                         Temp = (Temp - 4) * 224 - 161
                         For i = 0 To 223
                             Temp += 1
@@ -142,7 +142,7 @@ Partial Public Class Main
                 Temp = SerialBuffer(5)
                 If Temp < 28 Then
                     If Temp = EEPROM_Page Then
-                        ReceveData = 1
+                        ReceiveData = 1
                         Temp = Temp * 224
                         For i = 0 To 223
                             LogFile.LogFileBuffer(i + Temp) = SerialBuffer(i + 6)
@@ -155,7 +155,7 @@ Partial Public Class Main
             If SerialBuffer(4) = 26 Then
                 Temp = SerialBuffer(5)
                 If Temp = EEPROM_Page Then
-                    ReceveData = 1
+                    ReceiveData = 1
                     If Temp = 1 Then Temp = 168
                     For i = 0 To 167
                         DataBaseBuffer(i + Temp) = SerialBuffer(i + 6)

@@ -7,17 +7,17 @@ Partial Public Class Main
 
     Private clientSocket As Socket
     Private byteData As Byte()
-    Public DtaBaseRead_Sec, DtaBaseRead_Minute, DtaBaseRead_Hour As Integer
+    Public DataBaseRead_Sec, DataBaseRead_Minute, DataBaseRead_Hour As Integer
     Public ControllerRead_Sec, ControllerRead_Minute, ControllerRead_Hour As Integer
     Private RxBuffer() As Byte
-    Private DataLenght As Integer
+    Private DataLength As Integer
     Private EndPoint As Byte
     Private FooterCounter As Integer
     Private FWcounter As Integer
     Private Message As String
     Private PortActiveTimer(), PortErrorRecovery() As Integer
     Public USBid As String
-    Public sorcePort() As Byte
+    Public sourcePort() As Byte
     Private RemoteServerEn As Boolean
 
     Friend WithEvents ControllerSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -35,8 +35,8 @@ Partial Public Class Main
     Private Sub ReadListTimer_Tick(sender As System.Object, e As System.EventArgs) Handles ReadListTimer.Tick
         Dim Flg As Integer = 1
         On Error GoTo Error1
-        If (ReceveData = 1) Then
-            ReceveData = 0
+        If (ReceiveData = 1) Then
+            ReceiveData = 0
             If (FeedBackNumber = 18) Then
                 ReadListTimer.Stop()
                 If (WriteListStatus = 1) Then
@@ -266,8 +266,8 @@ Error1:
                 Address = 0
             End If
             TxBfst(3) = Address + 20
-            TxBfst(4) = sorcePort(0)
-            TxBfst(5) = sorcePort(1)
+            TxBfst(4) = sourcePort(0)
+            TxBfst(5) = sourcePort(1)
             sumchk1 = 0
             sumchk2 = 0
             ' The payload starts at TxBu(7) and lands one index later, which leaves bytes 6 and 7
@@ -301,7 +301,7 @@ Error1:
                 SendDataSdserver(TxBfst, Total + 1)
             Else
                 If (DevicePassword(Me.Address).Length = 6 And DeviceID(Me.Address).Length = 16) Then
-                    ReqestRemotedevice(DeviceID(Me.Address), DevicePassword(Me.Address))
+                    RequestRemoteDevice(DeviceID(Me.Address), DevicePassword(Me.Address))
                 Else
                     ' Writes are skipped while PortErrorRecovery for the port is non-zero; a
                     ' successful write arms its activity timer at 10.
@@ -385,17 +385,17 @@ Error1:
                 End If
             End If
         End If
-        If (DtaBaseRead_Sec > 0) Then
-            DtaBaseRead_Sec = DtaBaseRead_Sec - 1
+        If (DataBaseRead_Sec > 0) Then
+            DataBaseRead_Sec = DataBaseRead_Sec - 1
         Else
-            If (DtaBaseRead_Minute > 0) Then
-                DtaBaseRead_Minute -= 1
-                DtaBaseRead_Sec = 59
+            If (DataBaseRead_Minute > 0) Then
+                DataBaseRead_Minute -= 1
+                DataBaseRead_Sec = 59
             Else
-                If (DtaBaseRead_Hour > 0) Then
-                    DtaBaseRead_Hour -= 1
-                    DtaBaseRead_Minute = 59
-                    DtaBaseRead_Sec = 59
+                If (DataBaseRead_Hour > 0) Then
+                    DataBaseRead_Hour -= 1
+                    DataBaseRead_Minute = 59
+                    DataBaseRead_Sec = 59
                 Else
                     SendCommand.MdiParent = Me
                     SendCommand.Show()
@@ -403,13 +403,13 @@ Error1:
                     ' The next database run is 25 minus the current hour, with minutes and seconds
                     ' at zero. Started at 14:20, this gives 11:00:00 and the run comes around
                     ' 01:20.
-                    DtaBaseRead_Hour = 25 - Now.Hour
+                    DataBaseRead_Hour = 25 - Now.Hour
                 End If
             End If
         End If
         ' Str puts a leading space before each field.
         Label_ControllerUpdate.Text = "Next controller updates after: " + Str(ControllerRead_Hour) + ":" + Str(ControllerRead_Minute) + ":" + Str(ControllerRead_Sec)
-        Label_DataBaseUpdate.Text = "Next database update after: " + Str(DtaBaseRead_Hour) + ":" + Str(DtaBaseRead_Minute) + ":" + Str(DtaBaseRead_Sec)
+        Label_DataBaseUpdate.Text = "Next database update after: " + Str(DataBaseRead_Hour) + ":" + Str(DataBaseRead_Minute) + ":" + Str(DataBaseRead_Sec)
     End Sub
 
     Private Sub ControllerSettingsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ControllerSettingsToolStripMenuItem.Click
@@ -440,12 +440,12 @@ Error1:
         Try
             clientSocket.EndConnect(ar)
             ServerConnectFlg = True
-            clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), clientSocket)
+            clientSocket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnReceive), clientSocket)
         Catch ex As Exception
             ServerConnectFlg = False
         End Try
     End Sub
-    Private Sub OnRecieve(ByVal ar As IAsyncResult)
+    Private Sub OnReceive(ByVal ar As IAsyncResult)
         Dim socket As Socket = ar.AsyncState()
         Try
             ' UpdateSerialDataTimer handles the chunk and re-arms receiving into byteData.
@@ -455,7 +455,7 @@ Error1:
             ServerConnectFlg = False
         End Try
     End Sub
-    Dim DviceTempId, password As String
+    Dim DeviceTempId, password As String
     Private ServerDataPacketFlg As Boolean
     Private Sub ProcessServerData(ByVal data As Byte(), ByVal DataLength As Integer)
         Dim tempI, i As Integer
@@ -517,7 +517,7 @@ Error1:
     End Sub
     Private Sub makePasskey()
         Dim a As Char
-        DviceTempId = SystemSettings(56)
+        DeviceTempId = SystemSettings(56)
         password = SystemSettings(57)
         TxBuffer(0) = &HFD
         TxBuffer(1) = 20
@@ -525,7 +525,7 @@ Error1:
             ' Mid past the end returns an empty string and Convert.ToChar throws. An ID shorter
             ' than 16 characters or a password shorter than 6 therefore sends nothing.
             For i = 1 To 16
-                a = Convert.ToChar(Mid(DviceTempId, i, 1))
+                a = Convert.ToChar(Mid(DeviceTempId, i, 1))
                 TxBuffer(i + 1) = Convert.ToByte(a)
             Next
             TxBuffer(18) = 44
@@ -555,7 +555,7 @@ Error1:
         End Try
 
     End Sub
-    Public Sub ReqestRemotedevice(ByVal RemoteDeviceID As String, ByVal RemoteDevicePassword As String)
+    Public Sub RequestRemoteDevice(ByVal RemoteDeviceID As String, ByVal RemoteDevicePassword As String)
         Dim a As Char
         ' Relay use stays off until getRemotePort handles the answer.
         RemoteServerEn = False
@@ -614,8 +614,8 @@ Error1:
             End If
         Next
         ' The source port is repeated in bytes 4 and 5 of every relay frame.
-        sorcePort(0) = RxBuffer(4)
-        sorcePort(1) = RxBuffer(5)
+        sourcePort(0) = RxBuffer(4)
+        sourcePort(1) = RxBuffer(5)
         RemoteServerEn = True
     End Sub
 #End Region
@@ -625,7 +625,7 @@ Error1:
         WifiConfig.MdiParent = Me
         WifiConfig.Show()
     End Sub
-    Private Sub WeatherStationToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Menu_WifiConfig.Click
+    Private Sub Menu_WifiConfig_Click(sender As System.Object, e As System.EventArgs) Handles Menu_WifiConfig.Click
         If (Menu_WifiConfig.Checked = False) Then
             Weather_Frm.MdiParent = Me
             Weather_Frm.Show()

@@ -3,10 +3,10 @@ Imports SDScommunication
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    Dim ResentCnt As Integer
+    Dim ResendCnt As Integer
     Dim BulkReadFlg As Boolean
     Public DeviceID(), DevicePassword() As String
-    Public DataBase(), Refferance(), LastDataDatabase() As String
+    Public DataBase(), Reference(), LastDataDatabase() As String
     Public DataBaseBuffer() As Byte
     ' Cleared by the shared UpdateFirmware form when it closes.
     Public FirmwareUpdateFlg As Boolean
@@ -22,8 +22,8 @@ Partial Public Class Main
         ReDim Controller(200), SIMnumber(200), IPaddress(200), DeviceID(200), DevicePassword(200)
         ReDim GroupA(200), GroupB(200), GroupC(200), GroupD(200), MapPointerLat(200), MapPointerLng(200)
         ReDim ControllerNotes(200), RemotePortId(200), SystemSettings(99), WiringListBuffers(96)
-        ReDim InputSettingBuffer(43), ProgramBuffer(5999), PortActiveTimer(255), PortErrorRecovery(255), sorcePort(1)
-        ReDim DataBase(201), Refferance(201), LastDataDatabase(201), DataBaseBuffer(335)
+        ReDim InputSettingBuffer(43), ProgramBuffer(5999), PortActiveTimer(255), PortErrorRecovery(255), sourcePort(1)
+        ReDim DataBase(201), Reference(201), LastDataDatabase(201), DataBaseBuffer(335)
         DRABETRO_PORT = New DRABETRO_PORT
 
         MakeCheckDirectory()
@@ -41,11 +41,11 @@ Partial Public Class Main
         LoadControllerNotes()
         LoadETlog()
         OpenDatabase()
-        OpenRefferance()
+        OpenReference()
         LastDateinDatabase()
 
         Address = 0
-        LaodAllList()
+        LoadAllList()
 
         If SystemSettings(0) <> "" Then
             DRABETRO_PORT.OpenPorts(SystemSettings(0), Val(SystemSettings(1)))
@@ -58,14 +58,14 @@ Partial Public Class Main
         If SystemSettings(48) = "1" Then ControllerRead_Hour = 4
         If SystemSettings(48) = "2" Then ControllerRead_Hour = 8
         If SystemSettings(48) = "3" Then ControllerRead_Hour = 24
-        DtaBaseRead_Hour = 25 - Now.Hour
+        DataBaseRead_Hour = 25 - Now.Hour
         Sec_Timer.Start()
     End Sub
 
     Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         SaveAll()
         SaveDatabase()
-        SaveRefferance()
+        SaveReference()
         DRABETRO_PORT.ClosePort()
         Dis_ConnectSDSserver()
     End Sub

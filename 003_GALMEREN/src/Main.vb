@@ -42,7 +42,7 @@ Partial Public Class Main
     Public Rx_FeedBack As Byte
     Public ReadWriteFlg As Byte
     Public DRABETRO_PORT As DRABETRO_PORT
-    Public ReceveData As Byte
+    Public ReceiveData As Byte
     'string buffers
     Public ProgramString() As String
     Public Controller() As String
@@ -97,7 +97,7 @@ Partial Public Class Main
                 StopButton.Visible = True
                 EEPROM_Page = 3
                 EEPROM_Max = 23
-                ReceveData = 1
+                ReceiveData = 1
                 ReadTimer.Enabled = True
                 Program.ReadBtn.Enabled = False
                 Program.WriteBtn.Enabled = False
@@ -128,7 +128,7 @@ Partial Public Class Main
             InputFrm.ReadBtn.Enabled = False
             InputFrm.WriteBtn.Enabled = False
             ReadListTimer.Start()
-            ReceveData = 0
+            ReceiveData = 0
             WriteListStatus = 2
             WrRdCounter = 1
         End If
@@ -148,7 +148,7 @@ Partial Public Class Main
                 EEPROM_Page = -1
 
                 EEPROM_Max = 27
-                ReceveData = 1
+                ReceiveData = 1
                 ReadTimer.Enabled = True
                 ProgressBar1.Maximum = EEPROM_Max
                 ProgressBar1.Minimum = 0
@@ -164,7 +164,7 @@ Partial Public Class Main
             WiringList.ReadBtn.Enabled = False
             WiringList.WriteBtn.Enabled = False
             ReadListTimer.Start()
-            ReceveData = 0
+            ReceiveData = 0
             WrRdCounter = 1
             WriteListStatus = 1
         End If
@@ -179,7 +179,7 @@ Partial Public Class Main
 
             WrRdCounter = 0
 
-            ReceveData = 0
+            ReceiveData = 0
             WriteListTimer.Start()
             WiringList.ReadBtn.Enabled = False
             WiringList.WriteBtn.Enabled = False
@@ -222,7 +222,7 @@ Partial Public Class Main
             InputFrm.UpdateBuffer()
             WriteListStatus = 2
             WrRdCounter = 0
-            ReceveData = 0
+            ReceiveData = 0
             WriteListTimer.Start()
             InputFrm.ReadBtn.Enabled = False
             InputFrm.WriteBtn.Enabled = False
@@ -268,7 +268,7 @@ Partial Public Class Main
         MakingTxBuffer()
 
     End Sub
-    Public Sub DataBasCall(ByVal AddressScan As Byte)
+    Public Sub DataBaseCall(ByVal AddressScan As Byte)
 
         If WriteTimer.Enabled = False And ReadTimer.Enabled = False Then
             If keyboardToolStripMenuItem.Checked = True Then
@@ -280,7 +280,7 @@ Partial Public Class Main
             EEPROM_Page = -1
 
             EEPROM_Max = 2
-            ReceveData = 1
+            ReceiveData = 1
             ReadTimer.Enabled = True
             ProgressBar1.Maximum = EEPROM_Max
             ProgressBar1.Minimum = 0
@@ -449,7 +449,7 @@ Err1:
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WiringListToolStripMenuItem.Click, ToolStripButton2.Click
+    Private Sub WiringListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WiringListToolStripMenuItem.Click, ToolStripButton2.Click
 
         If WiringListToolStripMenuItem.Checked = False Then
             WiringList.MdiParent = Me
@@ -461,7 +461,7 @@ Err1:
 
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles keyboardToolStripMenuItem.Click, ToolStripButton1.Click
+    Private Sub keyboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles keyboardToolStripMenuItem.Click, ToolStripButton1.Click
         KeyboardFrmEnable()
     End Sub
     Public Sub KeyboardFrmEnable()
@@ -712,7 +712,7 @@ ErrL:
         SaveProgramList()
         SaveInputList()
     End Sub
-    Public Sub LaodAllList()
+    Public Sub LoadAllList()
         LoadWiringList()
         LoadProgramList()
         LoadInputList()

@@ -19,7 +19,7 @@ Public Class MapEdit
 
     'Startup loading of the map form initiate the map components
     Private Sub MapEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        InitiliseMAP() 'Initialise the map control
+        InitialiseMAP() 'Initialise the map control
         DataGridView1.Columns.Item(0).Width = 170 'set the size of the controller column
         DataGridView1.RowCount = 200 'set number of rows in the controller column
         LoadController() 'populate the controller List
@@ -53,7 +53,7 @@ errorr:
     End Sub
 
     ' initialise the map control
-    Private Sub InitiliseMAP()
+    Private Sub InitialiseMAP()
         'Show Map
         'Configure the map motor to display SAT or Road Map with various set fixed parameters
         If MapType = 0 Then
@@ -95,7 +95,7 @@ errorr:
         End If
         ' Reapplying the map keeps the centre and zoom captured by the drag and zoom handlers, so
         ' switching view stays in place.
-        InitiliseMAP()
+        InitialiseMAP()
     End Sub
 
 
@@ -126,7 +126,7 @@ errorr:
     Private Sub DRABETROMapp_OnMapDrag() Handles DRABETROMapp.OnMapDrag
         Dim pos As New GMap.NET.PointLatLng
         pos = DRABETROMapp.Position
-        ' This is kept so InitiliseMAP can restore the view after a map type switch.
+        ' This is kept so InitialiseMAP can restore the view after a map type switch.
         MapCenterLat = pos.Lat
         MapCenterLun = pos.Lng
     End Sub

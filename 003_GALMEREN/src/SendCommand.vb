@@ -8,7 +8,7 @@ Public Class SendCommand
     ''' SendCnt counts 200 ms timer ticks. A step runs once it passes 40, so attempts are about 8.2
     ''' s (41 ticks) apart.
     ''' </summary>
-    Dim SendRepeate As Integer
+    Dim SendRepeat As Integer
     Dim SendCnt As Integer
     Dim ControllerAdCnt As Integer
     Dim RequestAddress As Integer
@@ -113,7 +113,7 @@ Public Class SendCommand
         ResultText.Text = ""
         ' 401 is already past the 40-tick threshold, so the first tick sends at once.
         SendCnt = 401
-        SendRepeate = 0
+        SendRepeat = 0
         ControllerAdCnt = 0
         SendCommandTimer.Enabled = True
         SendCommandTimer.Start()
@@ -142,7 +142,7 @@ Public Class SendCommand
 
         ResultText.Text = ""
         SendCnt = 401
-        SendRepeate = 0
+        SendRepeat = 0
         ControllerAdCnt = 0
         UpdateDataBaseTimer.Enabled = True
         UpdateDataBaseTimer.Start()
@@ -160,14 +160,14 @@ Public Class SendCommand
         ' resend, and repeat 4 gives up and moves on.
         If SendCnt > 40 Then
             SendCnt = 0
-            SendRepeate = SendRepeate + 1
-            If SendRepeate > 3 Then
-                If SendRepeate = 4 Then
+            SendRepeat = SendRepeat + 1
+            If SendRepeat > 3 Then
+                If SendRepeat = 4 Then
                     ResultText.Text = ResultText.Text & " Failed ! "
                     FaultFlag = ControllerAdCnt
                 End If
                 ' FeedBackExecute sets the count to 10, so this step reports success.
-                If SendRepeate = 11 Then
+                If SendRepeat = 11 Then
                     ' FaultFlag holds the index of the last controller that gave no reply. It is
                     ' cleared only if that same controller answered.
                     If FaultFlag = ControllerAdCnt Then
@@ -178,7 +178,7 @@ Public Class SendCommand
                 End If
                 ControllerAdCnt = ControllerAdCnt + 1
                 ' The send below is the first try for the next controller.
-                SendRepeate = 1
+                SendRepeat = 1
                 ResendMessage = 0
 
             End If
@@ -250,7 +250,7 @@ Public Class SendCommand
         If ResendMessage = 1 Then
             ResultText.Text = ResultText.Text & vbCrLf & "Request Data From " & Main.Controller(RequestAddress) & "......"
         End If
-        Main.DataBasCall(0)
+        Main.DataBaseCall(0)
 
     End Sub
 
@@ -260,7 +260,7 @@ Public Class SendCommand
     ''' </summary>
     Public Sub FeedBackExecute()
         SendCnt = 401
-        SendRepeate = 10
+        SendRepeat = 10
     End Sub
 
 
@@ -270,19 +270,19 @@ Public Class SendCommand
         Me.CenterToScreen()
         If SendCnt > 40 Then
             SendCnt = 0
-            SendRepeate = SendRepeate + 1
-            If SendRepeate > 3 Then
-                If SendRepeate = 4 Then
+            SendRepeat = SendRepeat + 1
+            If SendRepeat > 3 Then
+                If SendRepeat = 4 Then
                     ResultText.Text = ResultText.Text & " Failed ! "
                     FaultFlag = 1
                 End If
-                If SendRepeate = 11 Then
+                If SendRepeat = 11 Then
 
                     ResultText.Text = ResultText.Text & " Success. "
 
                 End If
                 ControllerAdCnt = ControllerAdCnt + 1
-                SendRepeate = 1
+                SendRepeat = 1
                 ResendMessage = 0
 
             End If

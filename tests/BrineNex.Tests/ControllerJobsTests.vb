@@ -63,7 +63,7 @@ Public Class ControllerJobsTests
                 Assert.Equal(m.DataBase(i), File.ReadAllText(Ui.Root & "DB\Address" & Str(i) & ".xml"))
             Next
             Dim Stored As String = m.DataBase(3)
-            Ui.Call(m, "ToolStripMenuItem1_Click_1")
+            Ui.Call(m, "ToolStripMenuItem1_Click")
             m.ChangeAddress(3)
             MyProject.Forms.DatabaseFrm.ReadDataBase()
             Dim g As DataGridView = MyProject.Forms.DatabaseFrm.DataGridView

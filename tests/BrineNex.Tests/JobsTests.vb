@@ -90,7 +90,7 @@ Public Class JobsTests
     Public Sub WeatherStationConfig_SavedAndShownNextStart()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            Ui.Call(m, "WeatherStationToolStripMenuItem_Click")
+            Ui.Call(m, "Menu_WifiConfig_Click")
             Dim f = MyProject.Forms.Weather_Frm
             f.TextBox_Name1.Text = "Hill"
             f.TextBox_StationId1.Text = "S1"
@@ -99,7 +99,7 @@ Public Class JobsTests
             f.Button1.PerformClick()
             Assert.False(m.Menu_WifiConfig.Checked)
             m = u.Restart()
-            Ui.Call(m, "WeatherStationToolStripMenuItem_Click")
+            Ui.Call(m, "Menu_WifiConfig_Click")
             f = MyProject.Forms.Weather_Frm
             Assert.Equal({"Hill", "S1", m.SystemSettings(41), "Every 24 hours"}, {f.TextBox_Name1.Text, f.TextBox_StationId1.Text, f.ComboBox_Group1.Text, f.ComboBox_UpdateOption1.Text})
         End Using
@@ -133,14 +133,14 @@ Public Class JobsTests
                 b.Save(u.PickFile, Imaging.ImageFormat.Png)
             End Using
             Dim m As Main = u.Start()
-            Ui.Call(m, "ToolStripMenuItem2_Click_1")
+            Ui.Call(m, "ToolStripMenuItem2_Click")
             MyProject.Forms.PictureFrm.RichTextBox_note.Text = "pump at gate"
             Ui.Call(m, "AddImageToolStripMenuItem_Click")
             MyProject.Forms.AddImageFrm.OpenFileDialog1.InitialDirectory = Path.GetDirectoryName(u.PickFile)
             MyProject.Forms.AddImageFrm.Button1.PerformClick()
             Assert.NotNull(MyProject.Forms.PictureFrm.PictureBox1.Image)
             m = u.Restart()
-            Ui.Call(m, "ToolStripMenuItem2_Click_1")
+            Ui.Call(m, "ToolStripMenuItem2_Click")
             Assert.Equal("pump at gate", MyProject.Forms.PictureFrm.RichTextBox_note.Text)
             Assert.NotNull(MyProject.Forms.PictureFrm.PictureBox1.Image)
         End Using
@@ -150,7 +150,7 @@ Public Class JobsTests
     Public Sub WiringList_EditDefaultClearAndExport()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
             Dim w = MyProject.Forms.WiringList
             w.TextBox5.Text = "7"
             Assert.Equal(7, m.WiringListBuffers(5))
@@ -212,11 +212,11 @@ Public Class JobsTests
     Public Sub EtSettings_EditKeptForNextStart()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            Ui.Call(m, "ToolStripButton11_Click")
+            Ui.Call(m, "ETsettings_Click")
             MyProject.Forms.ETfunction.TextBox1.Text = "rain 4mm"
             MyProject.Forms.ETfunction.Close()
             m = u.Restart()
-            Ui.Call(m, "ToolStripButton11_Click")
+            Ui.Call(m, "ETsettings_Click")
             Assert.Equal("rain 4mm", MyProject.Forms.ETfunction.TextBox1.Text)
         End Using
     End Sub
@@ -225,8 +225,8 @@ Public Class JobsTests
     Public Sub WindowsMenu_TileCascadeCloseAll()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            Ui.Call(m, "ToolStripMenuItem1_Click")
-            Ui.Call(m, "ToolStripButton11_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
+            Ui.Call(m, "ETsettings_Click")
             Ui.Call(m, "TileVerticalToolStripMenuItem_Click")
             Dim k = m.MdiChildren
             Assert.Equal(k(0).Top, k(1).Top)

@@ -146,14 +146,14 @@ Public Class ProgramListTests
             Dim tx As Byte() = Ui.Fetch(m, "TxBuffer")
             SetField(m, "EEPROM_Page", 20)
             SetField(m, "EEPROM_Max", 181)
-            SetField(m, "ResentCnt", 10)
+            SetField(m, "ResendCnt", 10)
             m.Rx_FeedBack = 0
             For i = 0 To 11 : Ui.Call(m, "WriteTimer_Tick") : Next
             Assert.Equal({21, 47}, {tx(7), tx(9)})
             SetField(m, "EEPROM_Page", 9)
             SetField(m, "EEPROM_Max", 23)
-            SetField(m, "ResentCnt", 10)
-            SetField(m, "ReceveData", 0)
+            SetField(m, "ResendCnt", 10)
+            SetField(m, "ReceiveData", 0)
             For i = 0 To 11 : Ui.Call(m, "ReadTimer_Tick") : Next
             Assert.Equal({20, 9}, {tx(7), tx(9)})
             m.WriteTimer.Stop() : m.ReadTimer.Stop()

@@ -57,7 +57,7 @@ Public Class RelayTests
     Public Sub WiringList_WriteThenReadThroughRelay()
         Using u As New Ui(MyProject.Forms), r As New Relay()
             Dim m As Main = Paired(u)
-            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
             m.ReadWiringlistClick()
             WaitFor(u, "Reading Wiring List Success")
             Assert.Equal(Relay.ControllerPort, m.RemotePortId(0))
@@ -114,7 +114,7 @@ Public Class RelayTests
             ' The controller is paired as any send to it pairs it; otherwise the first ET frame would
             ' go out as the pairing request and the next only when the station's totals rise.
             Until(Function() m.ControllerEtresult(0) = "Success", Sub()
-                                                                       If m.RemotePortId(0) = 0 Then m.ReqestRemotedevice(Relay.ControllerID, Relay.ControllerPassword)
+                                                                       If m.RemotePortId(0) = 0 Then m.RequestRemoteDevice(Relay.ControllerID, Relay.ControllerPassword)
                                                                        m.SendWeatherRequest()
                                                                    End Sub, 30)
             Assert.Equal({"150", "40"}, {r.State("controller.txt", "et"), r.State("controller.txt", "rain")})
@@ -160,9 +160,9 @@ Public Class RelayTests
             Dim ack() As Byte = FromRelay(4321, 8, 18)
             ack(6) += 1
             Receive(m, ack)
-            Assert.Equal(0, m.ReceveData)
+            Assert.Equal(0, m.ReceiveData)
             Receive(m, FromRelay(4321, 8, 18))
-            Assert.Equal({1, 18}, {CInt(m.ReceveData), CInt(Ui.Fetch(m, "FeedBackNumber"))})
+            Assert.Equal({1, 18}, {CInt(m.ReceiveData), CInt(Ui.Fetch(m, "FeedBackNumber"))})
         End Using
     End Sub
 

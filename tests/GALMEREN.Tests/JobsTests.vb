@@ -91,7 +91,7 @@ Public Class JobsTests
     Public Sub WeatherStationConfig_SavedAndShownNextStart()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            Ui.Call(m, "WeatherStationToolStripMenuItem_Click")
+            Ui.Call(m, "Menu_WifiConfig_Click")
             Dim f = MyProject.Forms.Weather_Frm
             f.TextBox_Name4.Text = "Hill"
             f.TextBox_StnPassword4.Text = "654321"
@@ -100,7 +100,7 @@ Public Class JobsTests
             f.Button1.PerformClick()
             Assert.False(m.Menu_WifiConfig.Checked)
             m = u.Restart()
-            Ui.Call(m, "WeatherStationToolStripMenuItem_Click")
+            Ui.Call(m, "Menu_WifiConfig_Click")
             f = MyProject.Forms.Weather_Frm
             Assert.Equal({"Hill", "654321", m.SystemSettings(43), "Every 48 hours"}, {f.TextBox_Name4.Text, f.TextBox_StnPassword4.Text, f.ComboBox_Group4.Text, f.ComboBox_UpdateOption4.Text})
         End Using
@@ -169,7 +169,7 @@ Public Class JobsTests
     Public Sub WiringList_EditMarksDuplicatesAndSaves()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
             Dim w = MyProject.Forms.WiringList
             w.DefaultBtn.PerformClick()
             w.TextBox5.Text = "12"
@@ -216,7 +216,7 @@ Public Class JobsTests
     Public Sub WindowsMenu_TileCascadeCloseAll()
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
-            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
             Ui.Call(m, "SettingsToolStripMenuItem_Click")
             Ui.Call(m, "TileVerticalToolStripMenuItem_Click")
             Dim k = m.MdiChildren

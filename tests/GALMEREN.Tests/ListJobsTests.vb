@@ -40,7 +40,7 @@ Public Class ListJobsTests
             CType(Ui.Fetch(c, "cbbCOMPorts"), ComboBox).Text = s.Line
             Ui.Call(c, "btnConnect_Click")
             WaitFor(u, s.Line & " Connected")
-            Ui.Call(m, "ToolStripMenuItem2_Click")
+            Ui.Call(m, "keyboardToolStripMenuItem_Click")
             Dim k = MyProject.Forms.Keyboard
             WaitUntil(Function() k.LcdLabel.Text = "CONTROLLER      " & vbCrLf & "READY           ")
             Ui.Call(k, "Key_Click", k.Key5, EventArgs.Empty)
@@ -52,7 +52,7 @@ Public Class ListJobsTests
     Public Sub WiringList_WriteThenReadBringsItBack_OnlineLampsLit()
         Using u As New Ui(MyProject.Forms), s As New StandIn()
             Dim m As Main = Connect(u, s)
-            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
             Dim f = MyProject.Forms.WiringList
             For v = 1 To 96
                 m.WiringListBuffers(v) = (v Mod 20) + 1
@@ -76,7 +76,7 @@ Public Class ListJobsTests
         Using u As New Ui(MyProject.Forms)
             Dim m As Main = u.Start()
             u.Answer = DialogResult.Yes
-            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
             Ui.Call(MyProject.Forms.WiringList, "WriteBtn_Click")
             WaitFor(u, "Time-out- Communication Error!")
             Assert.True(MyProject.Forms.WiringList.WriteBtn.Enabled)
@@ -127,7 +127,7 @@ Public Class ListJobsTests
             Directory.CreateDirectory(Ui.Root & "LastData")
             File.WriteAllText(Ui.Root & "controller.txt", "Alpha;;;;;;;" & vbCrLf & "Beta;;;;;;;" & vbCrLf)
             Dim m As Main = Connect(u, s)
-            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
             Dim combo As ComboBox = Ui.Fetch(m, "ControllerCombo")
             combo.DroppedDown = True
             m.WiringListBuffers(5) = 42

@@ -25,7 +25,7 @@ Public Class RelayTests
             m.Controller(0) = "Relayed" : m.DeviceID(0) = Relay.ControllerID : m.DevicePassword(0) = Relay.ControllerPassword
             m = u.Restart()
             u.Answer = DialogResult.Yes
-            Ui.Call(m, "ToolStripMenuItem1_Click")
+            Ui.Call(m, "WiringListToolStripMenuItem_Click")
             m.ReadWiringlistClick()
             WaitFor(u, "Reading Wiring List Success")
             Assert.Equal(Relay.ControllerPort, m.RemotePortId(0))
