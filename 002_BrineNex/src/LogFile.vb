@@ -90,10 +90,10 @@ Public Class LogFile
 
 
         RowCount = 0
-        ' A low pointer byte of zero sends the pointer search to OverFlowLogNUmberChecking. Its
+        ' A low pointer byte of zero sends the pointer search to OverflowLogNumberChecking. Its
         ' result is used only when it found a record.
         If LogFileBuffer(1) = 0 Then
-            OverFlowLogNUmberChecking()
+            OverflowLogNumberChecking()
             If newLogPointer > 0 Then
                 logpntr = newLogPointer
             End If
@@ -159,7 +159,7 @@ Public Class LogFile
 
     End Sub
 
-    Private Sub OverFlowLogNUmberChecking()
+    Private Sub OverflowLogNumberChecking()
         Dim LogVerb As Integer              'to store and process      which all we need
         Dim LogSub As Integer
         Dim Day As Integer

@@ -374,7 +374,7 @@ Partial Public Class Main
         If Keyboard.Enabled = True Then Keyboard.Dispose()
         If WiringList.Enabled = True Then WiringList.Dispose()
         If InputFrm.Enabled = True Then InputFrm.Dispose()
-        If Comsettings.Enabled = True Then Comsettings.Dispose()
+        If comsettings.Enabled = True Then comsettings.Dispose()
 
         ResetController()
         ' Characters 3 to 5 of the first program line give the block count after subtracting 98.
@@ -726,7 +726,7 @@ ErrL:
             If LogFile.Visible = True Then LogFile.Close()
             If CommandList.Visible = True Then CommandList.Text = "Command List @ " + Controller(Address)
             If DatabaseFrm.Visible = True Then DatabaseFrm.ReadDataBase()
-            If Picturefrm.Visible = True Then Picturefrm.RichTextBox_note.Text = ControllerNotes(Address)
+            If PictureFrm.Visible = True Then PictureFrm.RichTextBox_note.Text = ControllerNotes(Address)
         Catch ex As Exception
 
         End Try

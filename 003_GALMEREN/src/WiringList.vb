@@ -8,7 +8,7 @@ Partial Public Class WiringList
     ''' <summary>
     ''' Upper index 96, so 97 entries.
     ''' </summary>
-    Dim ValvOnLed(96) As Label
+    Dim ValveOnLed(96) As Label
     Dim ValveOnLineLed(96) As Label
     Dim ValveText(97) As Label
     Dim value As Integer
