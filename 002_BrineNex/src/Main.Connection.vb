@@ -170,7 +170,7 @@ Partial Public Class Main
         Dim TempTxBu(255) As Byte
         ' Every byte on the wire carries an offset of 20. Receivers subtract it, as getRemotePort
         ' does for the port bytes.
-        Dim SumChk As Byte = 20
+        Dim ByteOffset As Byte = 20
         Dim segment, i As Integer
         Dim TxSumcheck1, TxSumcheck2 As Integer
         Dim ControllerAddress As Integer
@@ -204,14 +204,14 @@ Partial Public Class Main
                     TxSumcheck1 = TxSumcheck1 - 200
                     TxSumcheck2 = TxSumcheck2 + 1
                 End If
-                TempTxBu(i) = Convert.ToByte(segment + SumChk)
+                TempTxBu(i) = Convert.ToByte(segment + ByteOffset)
             Next
-            TempTxBu(Total + 1) = Convert.ToByte(TxSumcheck2 + SumChk)
-            TempTxBu(Total + 2) = Convert.ToByte(TxSumcheck1 + SumChk)
+            TempTxBu(Total + 1) = Convert.ToByte(TxSumcheck2 + ByteOffset)
+            TempTxBu(Total + 2) = Convert.ToByte(TxSumcheck1 + ByteOffset)
             TempTxBu(Total + 3) = 254
             TempTxBu(Total + 4) = 254
             ' Controller address is the payload's byte 3 without the offset.
-            ControllerAddress = TempTxBu(3) - SumChk
+            ControllerAddress = TempTxBu(3) - ByteOffset
         End If
 
         ' Relay frame: 253 and 22, the destination port as hundreds and remainder, two source-port
@@ -226,13 +226,13 @@ Partial Public Class Main
             If segment > 100 Then
                 segment = 0
             End If
-            TempTxBu(2) = Convert.ToByte(segment + SumChk)
+            TempTxBu(2) = Convert.ToByte(segment + ByteOffset)
             segment = segment * 100
             ControllerAddress = ControllerAddress - segment
             If ControllerAddress > 100 Then
                 ControllerAddress = 0
             End If
-            TempTxBu(3) = Convert.ToByte(ControllerAddress + SumChk)
+            TempTxBu(3) = Convert.ToByte(ControllerAddress + ByteOffset)
             TempTxBu(4) = sourcePort(0)
             TempTxBu(5) = sourcePort(1)
 
@@ -247,7 +247,7 @@ Partial Public Class Main
                 ' As in the serial frame, bytes above 235 go out as 20.
                 segment = TxBu(i)
                 If segment > 235 Then segment = 0
-                TempTxBu(i + 1) = segment + SumChk
+                TempTxBu(i + 1) = segment + ByteOffset
 
             Next
             ' From here Total indexes the 254 terminator, and Total+1 bytes are sent.
@@ -255,7 +255,7 @@ Partial Public Class Main
 
 
             For i = 8 To Total - 1
-                TxSumcheck1 = TxSumcheck1 + TempTxBu(i) - SumChk
+                TxSumcheck1 = TxSumcheck1 + TempTxBu(i) - ByteOffset
                 If TxSumcheck1 > 199 Then
                     TxSumcheck1 = TxSumcheck1 - 200
                     TxSumcheck2 = TxSumcheck2 + 1
@@ -268,8 +268,8 @@ Partial Public Class Main
 
 
             ' Low part first here, the reverse of the serial frame.
-            TempTxBu(6) = Convert.ToByte(TxSumcheck1 + SumChk)
-            TempTxBu(7) = Convert.ToByte(TxSumcheck2 + SumChk)
+            TempTxBu(6) = Convert.ToByte(TxSumcheck1 + ByteOffset)
+            TempTxBu(7) = Convert.ToByte(TxSumcheck2 + ByteOffset)
             TempTxBu(Total) = 254
             ' A known relay port sends the frame. With an ID and password of the right length,
             ' only the pairing request goes out and this frame is not sent. Otherwise the frame
@@ -334,29 +334,29 @@ portError:
     ''' </summary>
     Sub MakeSumCheckAndsendWeatherPort(ByVal TxBu() As Byte, ByVal Total As Integer, ByVal WeAddress As Integer)
         Dim TempTxBu(255) As Byte
-        Dim SumChk As Byte = 20
+        Dim ByteOffset As Byte = 20
 
         Dim segment As Integer
         Dim TxSumcheck1, TxSumcheck2 As Integer
-        Dim ControllerAddress As Integer
+        Dim PortNumber As Integer
 
         ServerDisconnectTimer = 60
 
         TempTxBu(0) = 253
         TempTxBu(1) = 22
-        ControllerAddress = WeatherPort(WeAddress)
-        segment = ControllerAddress \ 100
+        PortNumber = WeatherPort(WeAddress)
+        segment = PortNumber \ 100
 
         If segment > 100 Then
             segment = 0
         End If
-        TempTxBu(2) = CByte(segment + SumChk)
+        TempTxBu(2) = CByte(segment + ByteOffset)
         segment = segment * 100
-        ControllerAddress = ControllerAddress - segment
-        If ControllerAddress > 100 Then
-            ControllerAddress = 0
+        PortNumber = PortNumber - segment
+        If PortNumber > 100 Then
+            PortNumber = 0
         End If
-        TempTxBu(3) = CByte(ControllerAddress + SumChk)
+        TempTxBu(3) = CByte(PortNumber + ByteOffset)
         TempTxBu(4) = sourcePort(0)
         TempTxBu(5) = sourcePort(1)
 
@@ -366,13 +366,13 @@ portError:
 
         For i As Integer = 7 To Total
 
-            TempTxBu(i + 1) = TxBu(i) + SumChk
+            TempTxBu(i + 1) = TxBu(i) + ByteOffset
 
         Next
         Total = Total + 2
 
         For i As Integer = 8 To Total - 1
-            TxSumcheck1 = TxSumcheck1 + TempTxBu(i) - SumChk
+            TxSumcheck1 = TxSumcheck1 + TempTxBu(i) - ByteOffset
             If TxSumcheck1 > 199 Then
                 TxSumcheck1 = TxSumcheck1 - 200
                 TxSumcheck2 = TxSumcheck2 + 1
@@ -384,8 +384,8 @@ portError:
         Next
 
 
-        TempTxBu(6) = Convert.ToByte(TxSumcheck1 + SumChk)
-        TempTxBu(7) = Convert.ToByte(TxSumcheck2 + SumChk)
+        TempTxBu(6) = Convert.ToByte(TxSumcheck1 + ByteOffset)
+        TempTxBu(7) = Convert.ToByte(TxSumcheck2 + ByteOffset)
         TempTxBu(Total) = 254
         If WeatherPort(WeAddress) > 0 Then
 
@@ -810,11 +810,11 @@ portError:
 
     Private Sub getRemotePort()
         Dim remoteId As String = ""
-        Dim SumChk As Byte = 20
+        Dim ByteOffset As Byte = 20
         Dim port As Integer
 
         ' Reverses the sender's split: bytes 32 and 54 give (12)*100+34 = 1234.
-        port = (RxBuffer(2) - SumChk) * 100 + RxBuffer(3) - SumChk
+        port = (RxBuffer(2) - ByteOffset) * 100 + RxBuffer(3) - ByteOffset
         For i As Integer = 7 To 22
             remoteId = remoteId + Convert.ToChar(RxBuffer(i))
         Next
