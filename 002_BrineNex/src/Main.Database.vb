@@ -218,7 +218,7 @@ Partial Public Class Main
         Dim TempStr2, NewData, SearchString As String
         Dim dates(7) As Date
         Dim DateSub(316) As Integer
-        Dim ptr1, yy1, mm1, dd1 As Integer
+        Dim ptr1, yy1, mm1 As Integer
         Dim MatchTrue(7) As Boolean
 
         TempString = LastDataDatabase(DatabaseAddress)
