@@ -71,7 +71,7 @@ Public Class HydroTimeUpdate
                 textboxCurrent.Select()
             Else
                 temp = Val(textboxCurrent.Text)
-                Formatetext()
+                FormatTemp()
                 textboxCurrent.Text = FormatText
             End If
         End If
@@ -85,7 +85,7 @@ Public Class HydroTimeUpdate
                 textboxCurrent.Select()
             Else
                 temp = Val(textboxCurrent.Text)
-                Formatetext()
+                FormatTemp()
                 textboxCurrent.Text = FormatText
             End If
         End If
@@ -99,7 +99,7 @@ Public Class HydroTimeUpdate
                 textboxCurrent.Select()
             Else
                 temp = Val(textboxCurrent.Text)
-                Formatetext()
+                FormatTemp()
                 textboxCurrent.Text = FormatText
             End If
         End If
@@ -123,10 +123,10 @@ Public Class HydroTimeUpdate
         Next
     End Sub
     Private Sub AmpmClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim textboxCurrent As Control : textboxCurrent = CType(sender, Control)
-        If textboxCurrent.Text = "AM" Then textboxCurrent.Text = "PM" Else textboxCurrent.Text = "AM"
+        Dim labelCurrent As Control : labelCurrent = CType(sender, Control)
+        If labelCurrent.Text = "AM" Then labelCurrent.Text = "PM" Else labelCurrent.Text = "AM"
     End Sub
-    Private Sub Formatetext()
+    Private Sub FormatTemp()
         ' Str gives non-negative numbers a leading space, and only 0-9 are zero-padded. For
         ' example, 7 becomes "07" and 10 becomes " 10".
         FormatText = Str(temp)
@@ -158,11 +158,11 @@ Public Class HydroTimeUpdate
                 AmFlag = 0
                 If temp = 0 Then temp = 12 Else If temp > 11 Then AmFlag = 1
                 If temp > 12 Then temp = temp - 12
-                Formatetext() : StartHour(k).Text = FormatText
+                FormatTemp() : StartHour(k).Text = FormatText
                 temp = Main.ProgramBuffer(k + 208)
-                Formatetext() : StartMinute(k).Text = FormatText
+                FormatTemp() : StartMinute(k).Text = FormatText
                 temp = Main.ProgramBuffer(k + 212)
-                Formatetext() : StartSecond(k).Text = FormatText
+                FormatTemp() : StartSecond(k).Text = FormatText
                 If AmFlag = 1 Then AmPm(k).Text = "PM" Else AmPm(k).Text = "AM"
             End If
         Next
@@ -228,11 +228,11 @@ Public Class HydroTimeUpdate
             End If
         Next
     End Sub
-    Private Sub TimeUpdate_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub HydroTimeUpdate_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ActivateFlg = 1
     End Sub
 
-    Private Sub TimeUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub HydroTimeUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ControlArray()
         LoadHydrosector()
     End Sub
@@ -241,7 +241,6 @@ Public Class HydroTimeUpdate
     ''' From..To station range. A station that appears twice in the wiring list gets two shares.
     ''' </summary>
     Private Sub RewriteProgram()
-        Dim Address As Integer
         Dim hour As Long
         Dim min As Long
         Dim sec As Long
@@ -265,7 +264,6 @@ Public Class HydroTimeUpdate
                         If i = Main.WiringListBuffers(k) Then Cnt = Cnt + 1
                     Next
                 Next
-                Address = 196 + f
                 If Program.VolumetricFlg(f) = 0 Then Totaltime = (Val(Me.Hour(f).Text) * 3600) + (Val(Minute(f).Text) * 60) + Val(Second(f).Text) Else Totaltime = Val(Me.Hour(f).Text)
                 ' Assigning the Double quotient to a Long rounds it. For example, 3600 s over 3
                 ' entries gives 1200 per entry. When Cnt is 0, every per-station count below is
@@ -339,9 +337,9 @@ Public Class HydroTimeUpdate
 
     End Sub
     Private Sub AmpmMouseMove(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim textboxCurrent As Control : textboxCurrent = CType(sender, Control) : textboxCurrent.ForeColor = Color.Red
+        Dim labelCurrent As Control : labelCurrent = CType(sender, Control) : labelCurrent.ForeColor = Color.Red
     End Sub
     Private Sub AmpmMouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim textboxCurrent As Control : textboxCurrent = CType(sender, Control) : textboxCurrent.ForeColor = Color.Black
+        Dim labelCurrent As Control : labelCurrent = CType(sender, Control) : labelCurrent.ForeColor = Color.Black
     End Sub
 End Class

@@ -315,30 +315,30 @@ Public Class calander
         For Counter = 0 To 3
 
             temp = Val(StartHour(Counter).Text)
-            Formatetext()
+            FormatTemp()
             StartHour(Counter).Text = FormatText
             temp = Val(StartMinute(Counter).Text)
-            Formatetext()
+            FormatTemp()
             StartMinute(Counter).Text = FormatText
             temp = Val(StartSecond(Counter).Text)
-            Formatetext()
+            FormatTemp()
             StartSecond(Counter).Text = FormatText
         Next
 
         temp = Val(StartMinute(4).Text)
-        Formatetext()
+        FormatTemp()
         StartMinute(4).Text = FormatText
 
         temp = Val(StartSecond(4).Text)
-        Formatetext()
+        FormatTemp()
         StartSecond(4).Text = FormatText
 
         temp = Val(StartMinute(5).Text)
-        Formatetext()
+        FormatTemp()
         StartMinute(5).Text = FormatText
 
         temp = Val(StartSecond(5).Text)
-        Formatetext()
+        FormatTemp()
         StartSecond(5).Text = FormatText
 
         ' Loop mode and hydrosector lock each other out: when either is on, the other's box is
@@ -508,7 +508,7 @@ L0:
             obj.Select()
         Else
             temp = Val(obj.Text)
-            Formatetext()
+            FormatTemp()
             obj.Text = FormatText
         End If
     End Sub
@@ -523,7 +523,7 @@ L0:
             obj.Select()
         Else
             temp = Val(obj.Text)
-            Formatetext()
+            FormatTemp()
             obj.Text = FormatText
         End If
     End Sub
@@ -538,7 +538,7 @@ L0:
             obj.Select()
         Else
             temp = Val(obj.Text)
-            Formatetext()
+            FormatTemp()
             obj.Text = FormatText
         End If
     End Sub
@@ -649,7 +649,7 @@ L0:
 
     End Sub
 
-    Private Sub Formatetext()
+    Private Sub FormatTemp()
         ' Str puts a leading space before non-negative numbers, so values from 10 up read as "
         ' 45". Only 0 to 9 get the two-digit form. Val ignores the space when the text is read
         ' back.
