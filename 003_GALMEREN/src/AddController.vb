@@ -279,10 +279,7 @@ h:
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
-        Dim crow As Integer
-
-        crow = e.RowIndex
-        SaveGroupControllertoBuffer(crow)
+        SaveGroupControllertoBuffer(e.RowIndex)
 
         LoadControllerToGroup()
 

@@ -20,7 +20,6 @@ Public Class SendCommand
     ''' </summary>
     Dim ControllerAddress(251) As Byte
     Dim Programs(9) As Byte
-    Dim SendData() As Byte
     ''' <summary>
     ''' Re-enables the caller's button whatever state the send loop reached.
     ''' </summary>
@@ -33,7 +32,7 @@ Public Class SendCommand
             Case True
                 Me.Select()
                 Me.Focus()
-                ' Of the shown code, only SendCommandList starts this timer.
+                ' Only SendCommandList starts this timer.
                 SendCommandTimer.Stop()
         End Select
 
@@ -43,7 +42,7 @@ Public Class SendCommand
     ''' Group 0 targets Main.Address alone. Groups 1 to 4 take the members marked "A" in groups A to
     ''' D. Any other value leaves the list empty, and the first tick stops the timer.
     ''' </summary>
-    Public Sub SendCommandList(ByVal CommandBuffer() As Byte, ByVal CommandNub As Byte, ByVal Group As Integer)
+    Public Sub SendCommandList(ByVal CommandBuffer() As Byte, ByVal CommandNum As Byte, ByVal Group As Integer)
         Dim i As Integer
         Dim ga As Integer
         Dim gb As Integer
@@ -53,9 +52,8 @@ Public Class SendCommand
         FaultFlag = 0
         Me.Text = "Sending Command"
         j = 0
-        SendData = CommandBuffer
-        CommandNumber = CommandNub
-        ' Programs and SendData refer to the CommandBuffer array itself, not a copy.
+        CommandNumber = CommandNum
+        ' Programs refers to the CommandBuffer array itself, not a copy.
         Programs = CommandBuffer
         For i = 0 To 200
             ControllerAddress(i) = 254
@@ -239,8 +237,6 @@ Public Class SendCommand
     End Sub
 
     Private Sub RequestDataBase()
-        Dim SendBuffer(18) As Byte
-
         Main.ChangeAddress(RequestAddress)
 
 
