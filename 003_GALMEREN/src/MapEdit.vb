@@ -4,12 +4,12 @@ Public Class MapEdit
     ''' <summary>
     ''' This is used as the tooltip of markers dropped by a click.
     ''' </summary>
-    Private controllerName As String 'holds mouse position information
+    Private controllerName As String 'holds the name of the selected controller
     Private Address As Integer = 0 'Holds the selected controller information
     Private MapType As Integer      'holds the current map type Sat or map view
     Private zoom As Double          'holds the zoom level
     Private MapCenterLat As Double  'holds the Latitude information of the map Centre point
-    Private MapCenterLun As Double  'holds the lunitude information of the map centre point
+    Private MapCenterLng As Double  'holds the longitude information of the map centre point
     Private overlayOne As New GMap.NET.WindowsForms.GMapOverlay 'Overlay used to add pointers to the maps.
 
     'close the map control
@@ -28,7 +28,7 @@ Public Class MapEdit
 
     'load controllers to the datagrid
     Private Sub LoadController()
-        On Error GoTo errorr
+        On Error GoTo errorExit
         Dim TotalCount As Integer = 0
         ' 250 marks "none found yet", since real slot indices stop at 200.
         Dim FirstController As Integer = 250
@@ -49,7 +49,7 @@ Public Class MapEdit
             SetMapFocus()
         End If
 
-errorr:
+errorExit:
     End Sub
 
     ' initialise the map control
@@ -74,8 +74,8 @@ errorr:
 
         ' A saved centre is restored only when both values are nonzero, so a centre exactly on the
         ' equator or the prime meridian falls back to Perth.
-        If MapCenterLat <> 0 And MapCenterLun <> 0 Then 'Go to the last Map focus position
-            DRABETROMapp.Position = New GMap.NET.PointLatLng(MapCenterLat, MapCenterLun)
+        If MapCenterLat <> 0 And MapCenterLng <> 0 Then 'Go to the last Map focus position
+            DRABETROMapp.Position = New GMap.NET.PointLatLng(MapCenterLat, MapCenterLng)
         Else
             DRABETROMapp.SetCurrentPositionByKeywords("Perth,WA,Australia")
         End If
@@ -128,7 +128,7 @@ errorr:
         pos = DRABETROMapp.Position
         ' This is kept so InitialiseMAP can restore the view after a map type switch.
         MapCenterLat = pos.Lat
-        MapCenterLun = pos.Lng
+        MapCenterLng = pos.Lng
     End Sub
 
     'updates the current zoom level, and the location information once zoom changed
@@ -137,7 +137,7 @@ errorr:
         pos = DRABETROMapp.Position
         zoom = DRABETROMapp.Zoom
         MapCenterLat = pos.Lat
-        MapCenterLun = pos.Lng
+        MapCenterLng = pos.Lng
     End Sub
 
 

@@ -440,7 +440,7 @@ Partial Public Class WiringList
     End Sub
 
     ''' <summary>
-    ''' LED and LEDswOn are indexed 1..96, while the lamp arrays are indexed 0..95, so lamp a shows
+    ''' LED and LEDOnLine are indexed 1..96, while the lamp arrays are indexed 0..95, so lamp a shows
     ''' valve a + 1.
     ''' </summary>
     Private Sub LEDs()
@@ -451,7 +451,7 @@ Partial Public Class WiringList
             ValveOnLed(a).BackColor = Color.LightGray
             ValveOnLineLed(a).BackColor = Color.LightGray
             ' Only a value of exactly 1 lights a lamp. Any other byte leaves it grey.
-            If (LEDswOn(a + 1) = 1) Then
+            If (LEDOnLine(a + 1) = 1) Then
                 ValveOnLineLed(a).BackColor = Color.Red
             End If
             If LED(a + 1) = 1 Then
@@ -471,7 +471,7 @@ L0:
             ValveOnLineLed(a).BackColor = Color.LightGray
         Next
         For a As Integer = 1 To 96
-            LEDswOn(a) = 0
+            LEDOnLine(a) = 0
         Next
     End Sub
 
@@ -495,7 +495,7 @@ L0:
             ' byte 101. The on-line flags and text colours are reset here, so only the lists in
             ' this reply take effect.
             LED(a) = Buffer(a + 5)
-            LEDswOn(a) = 0
+            LEDOnLine(a) = 0
             ValveText(a).ForeColor = Color.Black
         Next
 
@@ -505,7 +505,7 @@ L0:
             ' An entry of 0 or above 96 is skipped. A number listed twice sets the same flag again
             ' and does no harm.
             If value < 97 And value > 0 Then
-                LEDswOn(value) = 1
+                LEDOnLine(value) = 1
             End If
         Next
 
@@ -553,10 +553,8 @@ L0:
         For a As Integer = 1 To 96
             ' Val takes the leading number in the text and gives 0 for empty or non-numeric text,
             ' so such a box stores 0.
-            TempByte = Val(TextboxArray(a).Text)
-            Main.WiringListBuffers(a) = TempByte
+            Main.WiringListBuffers(a) = Val(TextboxArray(a).Text)
         Next
-        TempByte = 0
     End Sub
 
     Private Sub ReadBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadBtn.Click

@@ -4,7 +4,7 @@ Partial Public Class WiringList
     ''' </summary>
     Dim TextboxArray(97) As TextBox
     Dim LED(97) As Byte
-    Dim LEDswOn(97) As Byte
+    Dim LEDOnLine(97) As Byte
     ''' <summary>
     ''' Upper index 96, so 97 entries.
     ''' </summary>
@@ -12,7 +12,6 @@ Partial Public Class WiringList
     Dim ValveOnLineLed(96) As Label
     Dim ValveText(97) As Label
     Dim value As Integer
-    Dim TempByte As Byte
     Dim Online As Byte
 
     Public Sub New()

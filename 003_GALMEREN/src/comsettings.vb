@@ -1,5 +1,4 @@
 Public Class comsettings
-    Private DeviceID As String
     Private portCnt As Integer
     Private Sub comsettings_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
