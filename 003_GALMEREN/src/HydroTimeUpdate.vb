@@ -251,7 +251,7 @@ Public Class HydroTimeUpdate
         Dim k As Integer
         Dim Cnt As Integer
         Dim f As Integer
-        Dim TimeStamp As Long
+        Dim PerEntry As Long
         For f = 0 To 7
             If FromCombo(f).Enabled Then
                 v = Val(FromCombo(f).Text)
@@ -268,7 +268,7 @@ Public Class HydroTimeUpdate
                 ' Assigning the Double quotient to a Long rounds it. For example, 3600 s over 3
                 ' entries gives 1200 per entry. When Cnt is 0, every per-station count below is
                 ' also 0, so all slots end up zero.
-                If Cnt > 0 Then TimeStamp = Totaltime / Cnt
+                If Cnt > 0 Then PerEntry = Totaltime / Cnt
                 ' Clears both 288-byte tables for program f (96 stations × 3 bytes), at base 216
                 ' and base 2520. This keeps stations outside the new range from keeping old
                 ' values.
@@ -288,7 +288,7 @@ Public Class HydroTimeUpdate
                         For k = 1 To 96
                             If i = Main.WiringListBuffers(k) Then Cnt = Cnt + 1
                         Next
-                        totalvalue = Cnt * TimeStamp
+                        totalvalue = Cnt * PerEntry
                         ' Splits seconds into h/m/s. For example, 3725 becomes 1, 2 and 5.
                         hour = totalvalue \ 3600
                         totalvalue = totalvalue - hour * 3600
@@ -307,7 +307,7 @@ Public Class HydroTimeUpdate
                         For k = 1 To 96
                             If i = Main.WiringListBuffers(k) Then Cnt = Cnt + 1
                         Next
-                        totalvalue = Cnt * TimeStamp
+                        totalvalue = Cnt * PerEntry
                         ' Splits the volume into three base-100 parts. For example, 123456 is
                         ' stored as 12, 34 and 56.
                         hour = totalvalue \ 10000

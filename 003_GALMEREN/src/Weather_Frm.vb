@@ -12,14 +12,14 @@ Public Class Weather_Frm
     ''' entries.
     ''' </summary>
     Private Sub Weather_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        CreateVariables()
+        FillComboLists()
         Load_Variables()
     End Sub
     ''' <summary>
     ''' The group choices are the names in settings 40 to 43, in that order. Their position is what
     ''' the letters A to D stand for when loading and saving.
     ''' </summary>
-    Private Sub CreateVariables()
+    Private Sub FillComboLists()
         ComboBox_Group1.Items.Add(Main.SystemSettings(40))
         ComboBox_Group1.Items.Add(Main.SystemSettings(41))
         ComboBox_Group1.Items.Add(Main.SystemSettings(42))
