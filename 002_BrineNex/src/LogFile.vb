@@ -38,7 +38,6 @@ Public Class LogFile
     End Sub
 
     Private Sub LogFile_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim i As Integer
         ExportFlg = 0
         With DataGridView
             .ColumnCount = 4
@@ -52,7 +51,7 @@ Public Class LogFile
             .Columns(3).Width = 110
             .GridColor = Color.Green
             .ColumnHeadersHeight = 21
-            i = .Rows.Add()
+            .Rows.Add()
             .RowHeadersVisible = False
         End With
         Me.Left = 0
@@ -63,19 +62,14 @@ Public Class LogFile
 
     Public Sub LoadtoFrame()
 
-        Dim M_Pntr As Integer = -1
-    
         Dim LogVerb As Integer              'to store and process      which all we need
         Dim LogSub As Integer
         Dim Day As Integer
         Dim Month As Integer
-        Dim Year As Integer
         Dim Hour As Integer
         Dim Minute As Integer
         Dim logpntr As Integer
         Dim lgstart As Integer
-        Dim LineStr As String
-        Dim X As Integer
         Dim i As Integer
         Dim z As Integer
         Rem-- find the top of buffer
@@ -116,15 +110,15 @@ Public Class LogFile
                 .RowCount = 36
                 'first load the top part of the buffer
                 For i = logpntr To lgstart Step -1
-                    ' A record holds the verb, sub value, day, month, hour and minute, in that
-                    ' order. For example, record 10 starts at byte 60.
+                    ' A record holds the day, month, hour, minute, event code and sub value, in
+                    ' that order. For example, record 10 starts at byte 60.
                     z = i * 6
-                    LogVerb = LogFileBuffer(z) : LogSub = LogFileBuffer(z + 1) : Day = LogFileBuffer(z + 2) : Month = LogFileBuffer(z + 3) : Hour = LogFileBuffer(z + 4) : Minute = LogFileBuffer(z + 5)
-                    ' Hour values 60 to 69 are shown as 1. For example, 65 becomes 1.
-                    If Hour > 59 And Hour < 70 Then Hour = 1
-                    ' Only hours 1 to 39 make a row. A zero or out-of-range byte is treated as an
-                    ' empty slot and skipped.
-                    If Hour > 0 And Hour < 40 Then CreateCells(Hour, Minute, Day, Month, LogVerb, LogSub)
+                    Day = LogFileBuffer(z) : Month = LogFileBuffer(z + 1) : Hour = LogFileBuffer(z + 2) : Minute = LogFileBuffer(z + 3) : LogVerb = LogFileBuffer(z + 4) : LogSub = LogFileBuffer(z + 5)
+                    ' Event codes 60 to 69 are shown as 1. For example, 65 becomes 1.
+                    If LogVerb > 59 And LogVerb < 70 Then LogVerb = 1
+                    ' Only event codes 1 to 39 make a row. A zero or out-of-range byte is treated
+                    ' as an empty slot and skipped.
+                    If LogVerb > 0 And LogVerb < 40 Then CreateCells(LogVerb, LogSub, Hour, Minute, Day, Month)
                 Next
                 'now check or take remaining part of buffer 
                 If LogFileBuffer(2) > 0 Then           ' is buffer loaded with more data
@@ -134,17 +128,17 @@ Public Class LogFile
                     ' This picks up the older part of the buffer.
                     For i = 999 To logpntr Step -1
                         z = i * 6
-                        LogVerb = LogFileBuffer(z) : LogSub = LogFileBuffer(z + 1) : Day = LogFileBuffer(z + 2) : Month = LogFileBuffer(z + 3) : Hour = LogFileBuffer(z + 4) : Minute = LogFileBuffer(z + 5)
-                        If Hour > 59 And Hour < 70 Then Hour = 1
-                        If Hour > 0 And Hour < 40 Then CreateCells(Hour, Minute, Day, Month, LogVerb, LogSub)
+                        Day = LogFileBuffer(z) : Month = LogFileBuffer(z + 1) : Hour = LogFileBuffer(z + 2) : Minute = LogFileBuffer(z + 3) : LogVerb = LogFileBuffer(z + 4) : LogSub = LogFileBuffer(z + 5)
+                        If LogVerb > 59 And LogVerb < 70 Then LogVerb = 1
+                        If LogVerb > 0 And LogVerb < 40 Then CreateCells(LogVerb, LogSub, Hour, Minute, Day, Month)
                     Next
                 End If
             Else
                 For i = logpntr To lgstart Step -1
                     z = i * 6
-                    LogVerb = LogFileBuffer(z) : LogSub = LogFileBuffer(z + 1) : Day = LogFileBuffer(z + 2) : Month = LogFileBuffer(z + 3) : Hour = LogFileBuffer(z + 4) : Minute = LogFileBuffer(z + 5)
-                    If Hour > 59 And Hour < 70 Then Hour = 1
-                    If Hour > 0 And Hour < 40 Then CreateCells(Hour, Minute, Day, Month, LogVerb, LogSub)
+                    Day = LogFileBuffer(z) : Month = LogFileBuffer(z + 1) : Hour = LogFileBuffer(z + 2) : Minute = LogFileBuffer(z + 3) : LogVerb = LogFileBuffer(z + 4) : LogSub = LogFileBuffer(z + 5)
+                    If LogVerb > 59 And LogVerb < 70 Then LogVerb = 1
+                    If LogVerb > 0 And LogVerb < 40 Then CreateCells(LogVerb, LogSub, Hour, Minute, Day, Month)
                 Next
             End If
         End With
@@ -160,11 +154,8 @@ Public Class LogFile
     End Sub
 
     Private Sub OverflowLogNumberChecking()
-        Dim LogVerb As Integer              'to store and process      which all we need
-        Dim LogSub As Integer
         Dim Day As Integer
         Dim Month As Integer
-        Dim logpntr As Integer
         Dim bufloc As Integer
         Dim X, Y, Z, K As Integer
         K = 0
@@ -176,14 +167,14 @@ Public Class LogFile
             Rem-- High Number Scann
             For X = 200 To 255
                 bufloc = X * 6
-                LogVerb = LogFileBuffer(bufloc) : Month = LogFileBuffer(bufloc + 1)
+                Day = LogFileBuffer(bufloc) : Month = LogFileBuffer(bufloc + 1)
                 ' Adding 256 pushes X past the loop limit, so the scan ends after this pass when a
                 ' record is empty or invalid.
-                If LogVerb = 0 Or LogVerb > 31 Then X += 256
+                If Day = 0 Or Day > 31 Then X += 256
                 If Month = 0 Or Month > 12 Then X += 256
                 ' K is the month of the last accepted record. A month lower than K, or more than
                 ' one above it, is not taken.
-                If Month >= K And Month < 13 And LogVerb < 32 And LogVerb > 0 Then
+                If Month >= K And Month < 13 And Day < 32 And Day > 0 Then
                     If K = 0 Then
                         K = Month
                         newLogPointer = 200
@@ -206,11 +197,11 @@ Public Class LogFile
             Rem-- High Number Scann
             For Y = 455 To 510
                 bufloc = Y * 6
-                LogVerb = LogFileBuffer(bufloc) : Month = LogFileBuffer(bufloc + 1)
+                Day = LogFileBuffer(bufloc) : Month = LogFileBuffer(bufloc + 1)
                 ' Adding 511 pushes Y past 510 and ends this scan.
-                If LogVerb = 0 Or LogVerb > 31 Then Y = Y + 511
+                If Day = 0 Or Day > 31 Then Y = Y + 511
                 If Month = 0 Or Month > 12 Then Y = Y + 511
-                If Month >= K And Month < 13 And LogVerb < 32 And LogVerb > 0 Then
+                If Month >= K And Month < 13 And Day < 32 And Day > 0 Then
                     If K = 0 Then
                         K = Month
                         newLogPointer = 455
@@ -230,10 +221,10 @@ Public Class LogFile
             Rem-- High Number Scann
             For Z = 710 To 765
                 bufloc = Z * 6
-                LogVerb = LogFileBuffer(bufloc) : Month = LogFileBuffer(bufloc + 1)
-                If LogVerb = 0 Or LogVerb > 31 Then Z = Z + 256
+                Day = LogFileBuffer(bufloc) : Month = LogFileBuffer(bufloc + 1)
+                If Day = 0 Or Day > 31 Then Z = Z + 256
                 If Month = 0 Or Month > 12 Then Z = Z + 256
-                If Month >= K And Month < 13 And LogVerb < 32 And LogVerb > 0 Then
+                If Month >= K And Month < 13 And Day < 32 And Day > 0 Then
                     If K = 0 Then
                         K = Month
                         newLogPointer = 710
@@ -257,7 +248,6 @@ Public Class LogFile
     ''' </summary>
     Private Sub CreateCells(ByVal LogVerb As Integer, ByVal LogSub As Integer, ByVal Hour As Integer, ByVal Minute As Integer, ByVal Day As Integer, ByVal Month As Integer)
         Dim Temp As Integer
-        Dim Ans As DialogResult
         Dim TimeStr As String
         Dim CellStr As String
         Dim Color1 As Color
@@ -293,12 +283,12 @@ Public Class LogFile
             Case 5
                 CellStr = "Manual Start Program " & Str(LogSub)
             Case 6
-                CellStr = "Manual Stop Program " & Str((LogSub))
+                CellStr = "Manual Stop Program " & Str(LogSub)
             Case 7
-                CellStr = "High Pressure @ " & Str((LogSub))
+                CellStr = "High Pressure @ " & Str(LogSub)
                 Color1 = Color.Red
             Case 8
-                CellStr = "Low Pressure @ " & Str((LogSub))
+                CellStr = "Low Pressure @ " & Str(LogSub)
                 Color1 = Color.Red
             Case 9
                 CellStr = "Skip Pressure @" & Str(LogSub)
@@ -311,7 +301,7 @@ Public Class LogFile
                 Color1 = Color.Red
 
             Case 12
-                CellStr = "Water Meter Error @" & Str((LogSub))
+                CellStr = "Water Meter Error @" & Str(LogSub)
                 Color1 = Color.Red
 
             Case 13
@@ -466,10 +456,9 @@ Public Class LogFile
         Dim Excel As New Excel.ApplicationClass                  '' create excel object 
         Dim Workbook As Excel.Workbook = Excel.Workbooks.Add()
         Dim Sheet As Excel.Worksheet = Workbook.Worksheets(1)
-        Dim LastRow As Integer
         Dim HeadStr As String
-        Dim FmLl, startterm As String
-        Dim i, j, terms, x As Integer
+        Dim startterm As String
+        Dim j, terms, x As Integer
         With Excel
 
             ' Excel is shown while the cells are filled, so the user can watch the export.
@@ -482,19 +471,15 @@ Public Class LogFile
 
                     Case 0
                         startterm = "A1"
-                        FmLl = "A:A"
                         HeadStr = "SNo."
                     Case 1
                         startterm = "B1"
-                        FmLl = "B:B"
                         HeadStr = "Events"
                     Case 2
                         startterm = "C1"
-                        FmLl = "C:C"
                         HeadStr = "Time"
                     Case 3
                         startterm = "D1"
-                        FmLl = "D:D"
                         HeadStr = "Date"
                 End Select
                 .Range(startterm).Select() : .ActiveCell.FormulaR1C1 = HeadStr
