@@ -1,18 +1,16 @@
 Public Class SendCommand
     '*******************************************************************************************
     '
-    Dim SendRepeat, SendCnt, ControllerAdCnt, RequestAddress, ResendMessage, FaultFlag As Integer
+    Dim SendRepeat, SendCnt, ControllerAdCnt, RequestAddress, ResendMessage As Integer
     Dim CommandNumber As Byte
     ''' <summary>
     ''' Per-controller state, indexed by controller address: below 201 means still waiting, 254
     ''' means acknowledged or idle and is shown green, 253 means given up and is shown red.
     ''' UpdateDataBaseAll uses the array differently, as a packed list of addresses.
     ''' </summary>
-    Dim ControllerAddress(201) As Integer
+    Dim ControllerAddress(Main.TotalController) As Integer
     Dim Programs(9) As Byte
-    Dim SendData As Byte()
-    Dim StringResult(201) As String
-    Dim resulMsg As String
+    Dim StringResult(Main.TotalController) As String
     Private Sub SendCommand_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Closing hands control back to the calling forms. Stopping the command timer keeps a
         ' pending tick from writing to this closed form.
@@ -36,13 +34,11 @@ Public Class SendCommand
         Next
     End Sub
     '
-    Public Sub SendCommandList(ByVal CommandBuffer() As Byte, ByVal CommandNub As Byte, ByVal Group As Integer)
+    Public Sub SendCommandList(ByVal CommandBuffer() As Byte, ByVal CommandNo As Byte, ByVal Group As Integer)
         Dim GrpA, GrpB, GrpC, GrpD As Integer
         Dim ControllerCnt As Integer
-        FaultFlag = 0
         ControllerCnt = 0
-        SendData = CommandBuffer
-        CommandNumber = CommandNub
+        CommandNumber = CommandNo
         ' Arrays are reference types, so Programs now shares the caller's array. CommandSet reads
         ' Programs(0) to Programs(7), so CommandBuffer needs at least 8 elements.
         Programs = CommandBuffer
@@ -109,7 +105,6 @@ Public Class SendCommand
     Public Sub sendPINlist(ByVal Group As Integer)
         Dim GrpA, GrpB, GrpC, GrpD As Integer
         Dim ControllerCnt As Integer
-        FaultFlag = 0
         ControllerCnt = 0
         For i = 0 To 200
             ControllerAddress(i) = 254
@@ -219,7 +214,7 @@ NextCnt0:
     Private Sub SendCommandToAll()
         '
         For Cnt = 0 To 200
-            If ControllerAddress(Cnt) < 201 Then
+            If ControllerAddress(Cnt) < Main.TotalController Then
                 CommandSet(Cnt)
                 StringResult(Cnt) = "Sending command to " & Main.Controller(Cnt) & " ..."
             End If
@@ -331,7 +326,6 @@ NextCnt0:
     '   ****************************************************** Date base *****************************************
     '
     Private Sub RequestDataBase()
-        Dim txData(18) As Byte
         Main.ChangeAddress(RequestAddress)
         If ResendMessage = 0 Or ResendMessage = 1 Then
             ResultText.AppendText(vbNewLine & "Request Data From " & Main.Controller(RequestAddress) & " ......    ")
@@ -389,7 +383,6 @@ NextCnt0:
                     ResultText.AppendText(" Failed ! ")
                     ResultText.Select(ResultText.TextLength, 0)
                     ResultText.SelectionColor = ResultText.ForeColor
-                    FaultFlag = 1
                 End If
                 If SendRepeat = 11 Then
                     ResultText.Select(ResultText.TextLength, 0)
@@ -411,9 +404,8 @@ NextCnt0:
                 ResultText.AppendText(" Failed ! ")
                 ResultText.Select(ResultText.TextLength, 0)
                 ResultText.SelectionColor = ResultText.ForeColor
-                FaultFlag = 1
             End If
-            If ControllerAdCnt < 201 And ControllerAddress(ControllerAdCnt) < 201 Then
+            If ControllerAdCnt < Main.TotalController And ControllerAddress(ControllerAdCnt) < Main.TotalController Then
                 RequestAddress = ControllerAddress(ControllerAdCnt)
                 RequestDataBase()
                 ResendMessage = 1
@@ -433,7 +425,7 @@ NextCnt0:
     Private Sub SendPINlistToAll()
         '
         For Cnt = 0 To 200
-            If ControllerAddress(Cnt) < 201 Then
+            If ControllerAddress(Cnt) < Main.TotalController Then
                 StringResult(Cnt) = "Sending PIN List to " & Main.Controller(Cnt) & " ..."
                 PinListSet(Cnt)
             End If
