@@ -1,4 +1,3 @@
-Imports System.Management
 Partial Public Class StatusFrm
     Inherits System.Windows.Forms.Form
 
@@ -8,10 +7,10 @@ Partial Public Class StatusFrm
     ''' 160-167, loop at 168-175, pause at 176-183, rain at 184-191 and HydroSector at 200-207.
     ''' </summary>
     Sub UpdateControls()
-        Dim tempBoard As Integer = 0, tempPrg As Integer
+        Dim Slot As Integer = 0, StartHour As Integer
         Dim tempString As String = ""
         ' BurlyWood marks fields whose stored values are all zero.
-        Dim NowBack As Drawing.Color = Drawing.Color.BurlyWood
+        Dim ZeroBack As Drawing.Color = Drawing.Color.BurlyWood
         ' IrriCheck has nine slots (0 to 8), but only 0 to 7 are read, one per program. It ends
         ' True only for a program with a usable start time and a non-zero total.
         Dim IrriCheck(8) As Boolean
@@ -24,25 +23,25 @@ Partial Public Class StatusFrm
             For x = 0 To 3
                 ' Hours for the 32 start slots are at 0-31, minutes at 32-63 and seconds at 64-95,
                 ' all at the same slot index.
-                tempPrg = Main.ProgramStatusBuffer(tempBoard)
+                StartHour = Main.ProgramStatusBuffer(Slot)
                 ' A stored hour of 0 is displayed as 12, and it still counts as a valid start.
-                If tempPrg = 0 Then
-                    tempPrg = 12
+                If StartHour = 0 Then
+                    StartHour = 12
                 End If
 
                 ' Any hour above 23 means the slot has no start time. It shows "-:-:-" and does
                 ' not mark the program.
-                If tempPrg > 23 Then
+                If StartHour > 23 Then
                     tempString = "-:-:-"
                 Else
                     ' For example, hour 6, minute 5 and second 0 show as "06:05:00".
-                    tempString = tempPrg.ToString("00") & ":" & Main.ProgramStatusBuffer(32 + tempBoard).ToString("00") _
-                        & ":" & Main.ProgramStatusBuffer(64 + tempBoard).ToString("00")
+                    tempString = StartHour.ToString("00") & ":" & Main.ProgramStatusBuffer(32 + Slot).ToString("00") _
+                        & ":" & Main.ProgramStatusBuffer(64 + Slot).ToString("00")
                     IrriCheck(y) = True
                 End If
-                StartTimeLabel(tempBoard).Text = tempString
+                StartTimeLabel(Slot).Text = tempString
 
-                tempBoard = tempBoard + 1
+                Slot = Slot + 1
             Next
         Next
 
@@ -86,7 +85,7 @@ Partial Public Class StatusFrm
             ' works because this loop comes after the start-time loop.
             If Main.ProgramStatusBuffer(96 + y) = 0 And Main.ProgramStatusBuffer(104 + y) = 0 And Main.ProgramStatusBuffer(112 + y) = 0 Then
                 IrriCheck(y) = False
-                TotalTimeLabel(y).BackColor = NowBack
+                TotalTimeLabel(y).BackColor = ZeroBack
             End If
         Next
 
@@ -103,14 +102,14 @@ Partial Public Class StatusFrm
         CalendarLabel_8.Text = binaryConverter(Main.ProgramStatusBuffer(127)) + binaryConverter(Main.ProgramStatusBuffer(135))
 
         ' A calendar is greyed out only when both of its bytes are zero.
-        If Main.ProgramStatusBuffer(120) = 0 And Main.ProgramStatusBuffer(128) = 0 Then CalendarLabel_1.BackColor = NowBack
-        If Main.ProgramStatusBuffer(121) = 0 And Main.ProgramStatusBuffer(129) = 0 Then CalendarLabel_2.BackColor = NowBack
-        If Main.ProgramStatusBuffer(122) = 0 And Main.ProgramStatusBuffer(130) = 0 Then CalendarLabel_3.BackColor = NowBack
-        If Main.ProgramStatusBuffer(123) = 0 And Main.ProgramStatusBuffer(131) = 0 Then CalendarLabel_4.BackColor = NowBack
-        If Main.ProgramStatusBuffer(124) = 0 And Main.ProgramStatusBuffer(132) = 0 Then CalendarLabel_5.BackColor = NowBack
-        If Main.ProgramStatusBuffer(125) = 0 And Main.ProgramStatusBuffer(133) = 0 Then CalendarLabel_6.BackColor = NowBack
-        If Main.ProgramStatusBuffer(126) = 0 And Main.ProgramStatusBuffer(134) = 0 Then CalendarLabel_7.BackColor = NowBack
-        If Main.ProgramStatusBuffer(127) = 0 And Main.ProgramStatusBuffer(135) = 0 Then CalendarLabel_8.BackColor = NowBack
+        If Main.ProgramStatusBuffer(120) = 0 And Main.ProgramStatusBuffer(128) = 0 Then CalendarLabel_1.BackColor = ZeroBack
+        If Main.ProgramStatusBuffer(121) = 0 And Main.ProgramStatusBuffer(129) = 0 Then CalendarLabel_2.BackColor = ZeroBack
+        If Main.ProgramStatusBuffer(122) = 0 And Main.ProgramStatusBuffer(130) = 0 Then CalendarLabel_3.BackColor = ZeroBack
+        If Main.ProgramStatusBuffer(123) = 0 And Main.ProgramStatusBuffer(131) = 0 Then CalendarLabel_4.BackColor = ZeroBack
+        If Main.ProgramStatusBuffer(124) = 0 And Main.ProgramStatusBuffer(132) = 0 Then CalendarLabel_5.BackColor = ZeroBack
+        If Main.ProgramStatusBuffer(125) = 0 And Main.ProgramStatusBuffer(133) = 0 Then CalendarLabel_6.BackColor = ZeroBack
+        If Main.ProgramStatusBuffer(126) = 0 And Main.ProgramStatusBuffer(134) = 0 Then CalendarLabel_7.BackColor = ZeroBack
+        If Main.ProgramStatusBuffer(127) = 0 And Main.ProgramStatusBuffer(135) = 0 Then CalendarLabel_8.BackColor = ZeroBack
 
         'days labels
         tempString = ""
@@ -327,28 +326,28 @@ Partial Public Class StatusFrm
         ' Percentages are padded to three digits, so 85 shows as "085 %". A zero percentage is
         ' greyed out like the other empty fields.
         If Main.ProgramStatusBuffer(144) = 0 Then
-            percentageLabel_1.BackColor = NowBack
+            percentageLabel_1.BackColor = ZeroBack
         End If
         If Main.ProgramStatusBuffer(145) = 0 Then
-            percentageLabel_2.BackColor = NowBack
+            percentageLabel_2.BackColor = ZeroBack
         End If
         If Main.ProgramStatusBuffer(146) = 0 Then
-            percentageLabel_3.BackColor = NowBack
+            percentageLabel_3.BackColor = ZeroBack
         End If
         If Main.ProgramStatusBuffer(147) = 0 Then
-            percentageLabel_4.BackColor = NowBack
+            percentageLabel_4.BackColor = ZeroBack
         End If
         If Main.ProgramStatusBuffer(148) = 0 Then
-            percentageLabel_5.BackColor = NowBack
+            percentageLabel_5.BackColor = ZeroBack
         End If
         If Main.ProgramStatusBuffer(149) = 0 Then
-            percentageLabel_6.BackColor = NowBack
+            percentageLabel_6.BackColor = ZeroBack
         End If
         If Main.ProgramStatusBuffer(150) = 0 Then
-            percentageLabel_7.BackColor = NowBack
+            percentageLabel_7.BackColor = ZeroBack
         End If
         If Main.ProgramStatusBuffer(151) = 0 Then
-            percentageLabel_8.BackColor = NowBack
+            percentageLabel_8.BackColor = ZeroBack
         End If
 
 
@@ -390,7 +389,6 @@ Partial Public Class StatusFrm
     ''' </summary>
     Private Function binaryConverter(ByVal data As Byte) As String
         Dim DayString, tempBinary As String
-        Dim tempString As String = ""
 
         ' Adding 128 sets bit 7, so any value below 128 always gives eight binary digits, and the
         ' Mid positions below always refer to the same bits. For example, 5 becomes 133, which is
