@@ -11,7 +11,7 @@ Public Class MapEdit
     Dim MapType As Integer
     Dim zoom As Double
     Dim MapCenterLat As Double
-    Dim MapCenterLun As Double
+    Dim MapCenterLng As Double
     Dim overlayOne As New GMapOverlay()
     Private Sub MapEdit_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         DRABETROMapp.Dispose()
@@ -31,18 +31,18 @@ Public Class MapEdit
         Dim addr As Integer
         ' 250 means no controller found yet. The first name longer than one character becomes the
         ' selected Address.
-        Dim H_address As Integer = 250
+        Dim FirstAddress As Integer = 250
         For addr = 0 To 200
             If Main.Controller(addr).Length > 1 Then
                 DataGridView1.Rows(count).Cells(0).Value = Main.Controller(addr)
-                If H_address = 250 Then
-                    H_address = addr
+                If FirstAddress = 250 Then
+                    FirstAddress = addr
                 End If
                 count = count + 1
             End If
         Next
-        If H_address < 250 Then
-            Address = H_address
+        If FirstAddress < 250 Then
+            Address = FirstAddress
             SetMapFocus()
         End If
 SETIT:
@@ -67,8 +67,8 @@ SETIT:
         DRABETROMapp.DragButton = Windows.Forms.MouseButtons.Left
         ' Both values must be non-zero. A centre on the equator or the prime meridian falls back
         ' to the keyword search.
-        If Not MapCenterLat = 0 And Not MapCenterLun = 0 Then
-            DRABETROMapp.Position = New GMap.NET.PointLatLng(MapCenterLat, MapCenterLun)
+        If Not MapCenterLat = 0 And Not MapCenterLng = 0 Then
+            DRABETROMapp.Position = New GMap.NET.PointLatLng(MapCenterLat, MapCenterLng)
         Else
             DRABETROMapp.SetCurrentPositionByKeywords("Perth,WA,Australia")
         End If
@@ -86,8 +86,7 @@ SETIT:
         If Address < 200 Then   ''Limit to 200 sites
             Dim marker As GMarkerGoogle = New GMarkerGoogle(DRABETROMapp.FromLocalToLatLng(e.X, e.Y), GMarkerGoogleType.red_pushpin)
             marker.ToolTipText = controllerName
-            Dim addingPoint As PointLatLng = New PointLatLng()
-            addingPoint = marker.Position
+            Dim addingPoint As PointLatLng = marker.Position
             ' Only one marker is kept, so each click replaces the previous pin.
             overlayOne.Clear()
             overlayOne.Markers.Add(marker)
@@ -97,18 +96,16 @@ SETIT:
         End If
     End Sub
     Private Sub DRABETROMapp_OnMapDrag() Handles DRABETROMapp.OnMapDrag
-        Dim MapPosition As PointLatLng = New PointLatLng()
-        MapPosition = DRABETROMapp.Position
+        Dim MapPosition As PointLatLng = DRABETROMapp.Position
         ' The centre and zoom are kept so a later InitialiseMAP call restores the same view.
         MapCenterLat = MapPosition.Lat
-        MapCenterLun = MapPosition.Lng
+        MapCenterLng = MapPosition.Lng
     End Sub
     Private Sub DRABETROMapp_OnMapZoomChanged() Handles DRABETROMapp.OnMapZoomChanged
-        Dim MapPosition As PointLatLng = New PointLatLng()
-        MapPosition = DRABETROMapp.Position
+        Dim MapPosition As PointLatLng = DRABETROMapp.Position
         zoom = DRABETROMapp.Zoom
         MapCenterLat = MapPosition.Lat
-        MapCenterLun = MapPosition.Lng
+        MapCenterLng = MapPosition.Lng
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Me.Close()

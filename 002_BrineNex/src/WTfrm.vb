@@ -4,7 +4,7 @@ Public Class WTfrm
     ''' Sends whatever command bytes 14 and 15 already hold, so each button must set them before
     ''' calling this. Bytes 3 to 13 are rewritten on every send.
     ''' </summary>
-    Private Sub SetPAckGo()
+    Private Sub SetPacketAndSend()
         Dim comport As Integer = 0 'set it to sdi12 port
         TxBuffer(3) = Convert.ToByte(Main.Address)
         TxBuffer(4) = 18
@@ -50,7 +50,7 @@ Public Class WTfrm
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         TxBuffer(14) = &H31
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
 
     End Sub
     Private Sub requestremoteAddress()
@@ -69,55 +69,53 @@ Public Class WTfrm
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         TxBuffer(14) = &H33
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         TxBuffer(14) = &H34
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         TxBuffer(14) = &H35
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         TxBuffer(14) = &H36
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         TxBuffer(14) = &H37
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         TxBuffer(14) = &H38
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         TxBuffer(14) = &H39
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         TxBuffer(14) = &H32
         TxBuffer(15) = 13
-        SetPAckGo()
+        SetPacketAndSend()
     End Sub
     Public Sub UpdateResult(ByVal data() As Byte)
-        Dim tekst As String
         ' Bytes above 127 decode as '?', and the reply replaces the wait text.
-        tekst = System.Text.Encoding.ASCII.GetString(data)
-        TextBox1.Text = tekst
+        TextBox1.Text = System.Text.Encoding.ASCII.GetString(data)
     End Sub
 
 End Class

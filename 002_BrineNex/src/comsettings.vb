@@ -1,6 +1,4 @@
 Public Class comsettings
-    Dim DevicePassword As String
-
     Dim portCnt As Integer
     Private Sub comsettings_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
