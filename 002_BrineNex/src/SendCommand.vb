@@ -57,7 +57,7 @@ Public Class SendCommand
         If Group = 1 Then
             For GrpA = 0 To 200
                 If Main.GroupA(GrpA) = "A" And Main.Controller(GrpA).Length > 1 Then
-                    ControllerAddress(GrpA) = CByte(GrpA)
+                    ControllerAddress(GrpA) = GrpA
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -66,7 +66,7 @@ Public Class SendCommand
         If Group = 2 Then
             For GrpB = 0 To 200
                 If Main.GroupB(GrpB) = "A" And Main.Controller(GrpB).Length > 1 Then
-                    ControllerAddress(GrpB) = CByte(GrpB)
+                    ControllerAddress(GrpB) = GrpB
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -75,7 +75,7 @@ Public Class SendCommand
         If Group = 3 Then
             For GrpC = 0 To 200
                 If Main.GroupC(GrpC) = "A" And Main.Controller(GrpC).Length > 1 Then
-                    ControllerAddress(GrpC) = CByte(GrpC)
+                    ControllerAddress(GrpC) = GrpC
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -84,7 +84,7 @@ Public Class SendCommand
         If Group = 4 Then
             For GrpD = 0 To 200
                 If Main.GroupD(GrpD) = "A" And Main.Controller(GrpD).Length > 1 Then
-                    ControllerAddress(GrpD) = CByte(GrpD)
+                    ControllerAddress(GrpD) = GrpD
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -119,7 +119,7 @@ Public Class SendCommand
         If Group = 1 Then
             For GrpA = 0 To 200
                 If Main.GroupA(GrpA) = "A" And Main.Controller(GrpA).Length > 1 Then
-                    ControllerAddress(GrpA) = CByte(GrpA)
+                    ControllerAddress(GrpA) = GrpA
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -128,7 +128,7 @@ Public Class SendCommand
         If Group = 2 Then
             For GrpB = 0 To 200
                 If Main.GroupB(GrpB) = "A" And Main.Controller(GrpB).Length > 1 Then
-                    ControllerAddress(GrpB) = CByte(GrpB)
+                    ControllerAddress(GrpB) = GrpB
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -137,7 +137,7 @@ Public Class SendCommand
         If Group = 3 Then
             For GrpC = 0 To 200
                 If Main.GroupC(GrpC) = "A" And Main.Controller(GrpC).Length > 1 Then
-                    ControllerAddress(GrpC) = CByte(GrpC)
+                    ControllerAddress(GrpC) = GrpC
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -146,7 +146,7 @@ Public Class SendCommand
         If Group = 4 Then
             For GrpD = 0 To 200
                 If Main.GroupD(GrpD) = "A" And Main.Controller(GrpD).Length > 1 Then
-                    ControllerAddress(GrpD) = CByte(GrpD)
+                    ControllerAddress(GrpD) = GrpD
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -178,7 +178,7 @@ Public Class SendCommand
             ' The list is packed from index 0, so the poll loop ends at the first entry still
             ' holding 254. Example: if only controllers 3 and 7 are named, entries 0 and 1 hold 3
             ' and 7, and entry 2 is 254.
-            ControllerAddress(ControllerCnt) = CByte(Cnt)
+            ControllerAddress(ControllerCnt) = Cnt
             ControllerCnt = ControllerCnt + 1
 NextCnt0:
         Next
