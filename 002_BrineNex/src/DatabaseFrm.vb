@@ -65,7 +65,6 @@ Public Class DatabaseFrm
 
         Dim Excel As New Excel.ApplicationClass                  '' create excel object 
         Dim Workbook As Excel.Workbook = Excel.Workbooks.Add()
-        Dim Sheet As Excel.Worksheet = Workbook.Worksheets(1)
         Dim i, j As Integer
         With Excel
             .Visible = True

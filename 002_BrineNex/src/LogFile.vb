@@ -455,7 +455,6 @@ Public Class LogFile
 
         Dim Excel As New Excel.ApplicationClass                  '' create excel object 
         Dim Workbook As Excel.Workbook = Excel.Workbooks.Add()
-        Dim Sheet As Excel.Worksheet = Workbook.Worksheets(1)
         Dim HeadStr As String
         Dim startterm As String
         Dim j, terms, x As Integer
