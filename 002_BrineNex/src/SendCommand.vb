@@ -1,18 +1,16 @@
 Public Class SendCommand
     '*******************************************************************************************
     '
-    Dim SendRepeat, SendCnt, ControllerAdCnt, RequestAddress, ResendMessage, FaultFlag As Integer
+    Dim SendRepeat, SendCnt, ControllerAdCnt, RequestAddress, ResendMessage As Integer
     Dim CommandNumber As Byte
     ''' <summary>
     ''' Per-controller state, indexed by controller address: below 201 means still waiting, 254
     ''' means acknowledged or idle and is shown green, 253 means given up and is shown red.
     ''' UpdateDataBaseAll uses the array differently, as a packed list of addresses.
     ''' </summary>
-    Dim ControllerAddress(201) As Integer
+    Dim ControllerAddress(Main.TotalController) As Integer
     Dim Programs(9) As Byte
-    Dim SendData As Byte()
-    Dim StringResult(201) As String
-    Dim resulMsg As String
+    Dim StringResult(Main.TotalController) As String
     Private Sub SendCommand_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Closing hands control back to the calling forms. Stopping the command timer keeps a
         ' pending tick from writing to this closed form.
@@ -36,13 +34,11 @@ Public Class SendCommand
         Next
     End Sub
     '
-    Public Sub SendCommandList(ByVal CommandBuffer() As Byte, ByVal CommandNub As Byte, ByVal Group As Integer)
+    Public Sub SendCommandList(ByVal CommandBuffer() As Byte, ByVal CommandNo As Byte, ByVal Group As Integer)
         Dim GrpA, GrpB, GrpC, GrpD As Integer
         Dim ControllerCnt As Integer
-        FaultFlag = 0
         ControllerCnt = 0
-        SendData = CommandBuffer
-        CommandNumber = CommandNub
+        CommandNumber = CommandNo
         ' Arrays are reference types, so Programs now shares the caller's array. CommandSet reads
         ' Programs(0) to Programs(7), so CommandBuffer needs at least 8 elements.
         Programs = CommandBuffer
@@ -61,7 +57,7 @@ Public Class SendCommand
         If Group = 1 Then
             For GrpA = 0 To 200
                 If Main.GroupA(GrpA) = "A" And Main.Controller(GrpA).Length > 1 Then
-                    ControllerAddress(GrpA) = CByte(GrpA)
+                    ControllerAddress(GrpA) = GrpA
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -70,7 +66,7 @@ Public Class SendCommand
         If Group = 2 Then
             For GrpB = 0 To 200
                 If Main.GroupB(GrpB) = "A" And Main.Controller(GrpB).Length > 1 Then
-                    ControllerAddress(GrpB) = CByte(GrpB)
+                    ControllerAddress(GrpB) = GrpB
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -79,7 +75,7 @@ Public Class SendCommand
         If Group = 3 Then
             For GrpC = 0 To 200
                 If Main.GroupC(GrpC) = "A" And Main.Controller(GrpC).Length > 1 Then
-                    ControllerAddress(GrpC) = CByte(GrpC)
+                    ControllerAddress(GrpC) = GrpC
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -88,7 +84,7 @@ Public Class SendCommand
         If Group = 4 Then
             For GrpD = 0 To 200
                 If Main.GroupD(GrpD) = "A" And Main.Controller(GrpD).Length > 1 Then
-                    ControllerAddress(GrpD) = CByte(GrpD)
+                    ControllerAddress(GrpD) = GrpD
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -109,7 +105,6 @@ Public Class SendCommand
     Public Sub sendPINlist(ByVal Group As Integer)
         Dim GrpA, GrpB, GrpC, GrpD As Integer
         Dim ControllerCnt As Integer
-        FaultFlag = 0
         ControllerCnt = 0
         For i = 0 To 200
             ControllerAddress(i) = 254
@@ -124,7 +119,7 @@ Public Class SendCommand
         If Group = 1 Then
             For GrpA = 0 To 200
                 If Main.GroupA(GrpA) = "A" And Main.Controller(GrpA).Length > 1 Then
-                    ControllerAddress(GrpA) = CByte(GrpA)
+                    ControllerAddress(GrpA) = GrpA
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -133,7 +128,7 @@ Public Class SendCommand
         If Group = 2 Then
             For GrpB = 0 To 200
                 If Main.GroupB(GrpB) = "A" And Main.Controller(GrpB).Length > 1 Then
-                    ControllerAddress(GrpB) = CByte(GrpB)
+                    ControllerAddress(GrpB) = GrpB
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -142,7 +137,7 @@ Public Class SendCommand
         If Group = 3 Then
             For GrpC = 0 To 200
                 If Main.GroupC(GrpC) = "A" And Main.Controller(GrpC).Length > 1 Then
-                    ControllerAddress(GrpC) = CByte(GrpC)
+                    ControllerAddress(GrpC) = GrpC
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -151,7 +146,7 @@ Public Class SendCommand
         If Group = 4 Then
             For GrpD = 0 To 200
                 If Main.GroupD(GrpD) = "A" And Main.Controller(GrpD).Length > 1 Then
-                    ControllerAddress(GrpD) = CByte(GrpD)
+                    ControllerAddress(GrpD) = GrpD
                     ControllerCnt = ControllerCnt + 1
                 End If
             Next
@@ -183,7 +178,7 @@ Public Class SendCommand
             ' The list is packed from index 0, so the poll loop ends at the first entry still
             ' holding 254. Example: if only controllers 3 and 7 are named, entries 0 and 1 hold 3
             ' and 7, and entry 2 is 254.
-            ControllerAddress(ControllerCnt) = CByte(Cnt)
+            ControllerAddress(ControllerCnt) = Cnt
             ControllerCnt = ControllerCnt + 1
 NextCnt0:
         Next
@@ -219,7 +214,7 @@ NextCnt0:
     Private Sub SendCommandToAll()
         '
         For Cnt = 0 To 200
-            If ControllerAddress(Cnt) < 201 Then
+            If ControllerAddress(Cnt) < Main.TotalController Then
                 CommandSet(Cnt)
                 StringResult(Cnt) = "Sending command to " & Main.Controller(Cnt) & " ..."
             End If
@@ -331,7 +326,6 @@ NextCnt0:
     '   ****************************************************** Date base *****************************************
     '
     Private Sub RequestDataBase()
-        Dim txData(18) As Byte
         Main.ChangeAddress(RequestAddress)
         If ResendMessage = 0 Or ResendMessage = 1 Then
             ResultText.AppendText(vbNewLine & "Request Data From " & Main.Controller(RequestAddress) & " ......    ")
@@ -389,7 +383,6 @@ NextCnt0:
                     ResultText.AppendText(" Failed ! ")
                     ResultText.Select(ResultText.TextLength, 0)
                     ResultText.SelectionColor = ResultText.ForeColor
-                    FaultFlag = 1
                 End If
                 If SendRepeat = 11 Then
                     ResultText.Select(ResultText.TextLength, 0)
@@ -411,9 +404,8 @@ NextCnt0:
                 ResultText.AppendText(" Failed ! ")
                 ResultText.Select(ResultText.TextLength, 0)
                 ResultText.SelectionColor = ResultText.ForeColor
-                FaultFlag = 1
             End If
-            If ControllerAdCnt < 201 And ControllerAddress(ControllerAdCnt) < 201 Then
+            If ControllerAdCnt < Main.TotalController And ControllerAddress(ControllerAdCnt) < Main.TotalController Then
                 RequestAddress = ControllerAddress(ControllerAdCnt)
                 RequestDataBase()
                 ResendMessage = 1
@@ -433,7 +425,7 @@ NextCnt0:
     Private Sub SendPINlistToAll()
         '
         For Cnt = 0 To 200
-            If ControllerAddress(Cnt) < 201 Then
+            If ControllerAddress(Cnt) < Main.TotalController Then
                 StringResult(Cnt) = "Sending PIN List to " & Main.Controller(Cnt) & " ..."
                 PinListSet(Cnt)
             End If
