@@ -42,7 +42,7 @@ Public Class SendCommand
     ''' Group 0 targets Main.Address alone. Groups 1 to 4 take the members marked "A" in groups A to
     ''' D. Any other value leaves the list empty, and the first tick stops the timer.
     ''' </summary>
-    Public Sub SendCommandList(ByVal CommandBuffer() As Byte, ByVal CommandNum As Byte, ByVal Group As Integer)
+    Public Sub SendCommandList(ByVal CommandBuffer() As Byte, ByVal CommandNo As Byte, ByVal Group As Integer)
         Dim i As Integer
         Dim ga As Integer
         Dim gb As Integer
@@ -52,7 +52,7 @@ Public Class SendCommand
         FaultFlag = 0
         Me.Text = "Sending Command"
         j = 0
-        CommandNumber = CommandNum
+        CommandNumber = CommandNo
         ' Programs refers to the CommandBuffer array itself, not a copy.
         Programs = CommandBuffer
         For i = 0 To 200
